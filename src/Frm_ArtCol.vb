@@ -4,6 +4,9 @@ Public Class Frm_ArtCol
 
     Dim table As DataTable
     Dim NewRow As DataRow
+    Dim iLngArt As Integer = LUN_ARTICOLO
+    Dim iLngCol As Integer = LUN_COLORE
+    Dim iLngBarCod As Integer = LUN_ARTICOLO + LUN_COLORE
     
     Private Sub Frm_ArtCol_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If Asc(e.KeyChar) = System.Windows.Forms.Keys.Escape Then

@@ -84,60 +84,60 @@ Public Class Frm_Menu_Movimenti
                 index_button = index_button + 1
 
                 'se tali id_entità sono inseriti nell'app.config, allora riportano la dicitura corrispondente.
-                If sCodiceTipoMovimento.Item(i).Equals("I") Then
+                If sCodiceTipoMovimento(i).Equals("I") Then
                     'entità Inventari
                     idInventario = i
                     ' The id kept is the configuration index i, which the click handler passes on.
                     ' If two entries share a code, the later one overwrites the id and moves the
                     ' same button, leaving the earlier slot empty.
                     abilita_button(inventariob, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("V") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("V") Then
                     idVendita = i
                     abilita_button(Venditab, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("P") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("P") Then
                     idPrelievo = i
                     abilita_button(Prelievob, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("S") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("S") Then
                     idStoccaggio = i
                     abilita_button(Stoccaggiob, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("X") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("X") Then
                     idRientroMag = i
                     abilita_button(RientroMagb, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("Y") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("Y") Then
                     idInvio = i
                     abilita_button(Inviob, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("A") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("A") Then
                     idAssociazione = i
                     abilita_button(Associazioneb, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("O") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("O") Then
                     idRientroOrd = i
                     abilita_button(RientroOrdb, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("T") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("T") Then
                     idInvioTess = i
                     abilita_button(InvioTessb, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("D") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("D") Then
                     idInvioOrd = i
                     abilita_button(InvioOrdb, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("E") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("E") Then
                     idRientroTess = i
                     abilita_button(RientroTessb, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("G") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("G") Then
                     idDettaglio = i
                     abilita_button(Dettagliob, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("N") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("N") Then
                     idAssegnazione = i
                     abilita_button(Assegnazioneb, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("0") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("0") Then
                     idCarico = i
                     abilita_button(Caricob, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("1") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("1") Then
                     idScarico = i
                     abilita_button(Scaricob, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("R") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("R") Then
                     idReso = i
                     ' Reso keeps its designer caption instead of the configured description.
                     abilita_button(Resob, Resob.Text, bottone_0, w_size, h_size, font_button)
-                ElseIf sCodiceTipoMovimento.Item(i).Equals("L") Then
+                ElseIf sCodiceTipoMovimento(i).Equals("L") Then
                     idEtichetta = i
                     abilita_button(Etichettab, sDescrizioneMovimento(i), bottone_0, w_size, h_size, font_button)
                 End If

@@ -808,7 +808,7 @@ L0:
         ' returns "02/01/1970".
         Dim DeltaGiorni As Long = CLng(sData) - 36523 - 25569
 
-        sDataout = Format(DateAdd(DateInterval.Day, CDbl(DeltaGiorni), "01/01/1970"), "dd/MM/yyyy")
+        sDataout = Format(DateAdd(DateInterval.Day, CDbl(DeltaGiorni), #1/1/1970#), "dd/MM/yyyy")
         Return sDataout
 
     End Function
@@ -818,7 +818,7 @@ L0:
 
         ' Inverse of DataGiulianoDa: on 01/01/1970 this returns "62092", and it adds 1 per day
         ' after that.
-        sdataout = (DateDiff(DateInterval.Day, "01/01/1970", Now) + 36523 + 25569).ToString
+        sdataout = (DateDiff(DateInterval.Day, #1/1/1970#, Now) + 36523 + 25569).ToString
 
         Return sdataout
 

@@ -1,0 +1,4 @@
+Namespace System.Data.SqlServerCe
+Public Class SqlCeDummy
+End Class
+End Namespace
