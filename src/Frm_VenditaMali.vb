@@ -105,7 +105,7 @@ Public Class Frm_VenditaMali
         ' The company, location and first six characters of boxMagIn are quoted with single quotes
         ' doubled, so a quote in the input stays inside its literal. boxMagIn must hold at least
         ' six characters, or Substring throws before anything is sent.
-        sSQL = "UbicazioneCapi '" & Replace(Sys.sDitta, "'", "''") & "','" & Replace(txtUbic.Text, "'", "''") & "','" & Replace(boxMagIn.Text.Substring(0, 6), "'", "''") & "'"
+        sSQL = "UbicazioneCapi '" & Replace(Sys.sDitta, "'", "''") & "','" & Replace(boxMagIn.Text.Substring(0, 6), "'", "''") & "','" & Replace(txtUbic.Text, "'", "''") & "'"
         messaggio(sSQL, "")
 
         If esegui_Pull(sSQL, DSmovPalm.Tab_Appoggio) = False Then

@@ -361,6 +361,10 @@ redo:
                     add_param("@quantita", SqlDbType.NVarChar, 20, 6, "")
                     add_param("@qualitafinito", SqlDbType.NVarChar, 20, 6, "")
                     add_param("@qualitagreggio", SqlDbType.NVarChar, 20, 6, "")
+                Case "dispofilati"
+                    add_param("@ditta", SqlDbType.NVarChar, 3, 1, param(0))
+                    add_param("@sigla", SqlDbType.NVarChar, 1, 1, param(1))
+                    add_param("@dispo", SqlDbType.NVarChar, 6, 1, param(2))
                 Case "disposcatole"
                     add_param("@ditta", SqlDbType.NVarChar, 3, 1, param(0))
                     add_param("@sigla", SqlDbType.NVarChar, 1, 1, param(1))
@@ -464,10 +468,14 @@ redo:
                     add_param("@fornitore", SqlDbType.NVarChar, 6, 1, param(1))
                     add_param("@conto", SqlDbType.NVarChar, 20, 6, "")
                     add_param("@anrag", SqlDbType.NVarChar, 20, 6, "")
-                ' These names add no parameters. Passed without a space they take the
-                ' ExecuteNonQuery path. A trailing space makes param a single empty piece and
-                ' sends them through Fill instead.
+                Case "metriassrigoordine"
+                    add_param("@ditta", SqlDbType.NVarChar, 3, 1, param(0))
+                    add_param("@numord", SqlDbType.NVarChar, 6, 1, param(1))
+                    add_param("@articolo", SqlDbType.NVarChar, 8, 1, param(2))
+                    add_param("@colore", SqlDbType.NVarChar, 6, 1, param(3))
                 Case "numerobolla"
+                    add_param("@ditta", SqlDbType.NVarChar, 3, 1, param(0))
+                    add_param("@bolla", SqlDbType.NVarChar, 14, 1, param(1))
                 Case "ordinicliente"
                     add_param("@ditta", SqlDbType.NVarChar, 3, 1, param(0))
                     add_param("@cliente", SqlDbType.NVarChar, 6, 1, param(1))
@@ -512,7 +520,7 @@ redo:
                     add_param("@numordine", SqlDbType.NVarChar, 20, 6, "")
                     add_param("@prgordine", SqlDbType.NVarChar, 20, 6, "")
                     add_param("@forzata", SqlDbType.NVarChar, 20, 6, "")
-                Case "pezzaliberaordine"
+                Case "pezzaliberaperordine"
                     add_param("@ditta", SqlDbType.NVarChar, 3, 1, param(0))
                     add_param("@pezza", SqlDbType.NVarChar, 6, 1, param(1))
                     'caricamenti

@@ -1,0 +1,8 @@
+-- inputs: @specula, @progw2p, @datiw2p, @com1w2p, @com2w2p, @utenteprotex
+-- Stand-in for the ERP procedure tx2Server (Concentratore, not the real ERP), which MovMag uses
+-- instead of tx2protex for Resi and VenditaMali: it stores the record it receives in Ricevuti.
+-- Inputs not sent (add_param leaves empty values unset, they arrive as NULL) are stored as ''.
+INSERT INTO Ricevuti (procedura, specula, progw2p, record, com1, com2, utente, ora)
+VALUES ('tx2Server', coalesce(@specula, ''), coalesce(@progw2p, ''), coalesce(@datiw2p, ''),
+        coalesce(@com1w2p, ''), coalesce(@com2w2p, ''), coalesce(@utenteprotex, ''),
+        strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime'));

@@ -1,4 +1,0 @@
-Namespace System.Data.SqlServerCe
-Public Class SqlCeDummy
-End Class
-End Namespace

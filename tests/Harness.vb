@@ -1,0 +1,196 @@
+Imports System.Collections.Concurrent
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helpers: one UI thread for all the program's forms, answers to its message boxes,
+''' the hub stand-in (stubs/Concentratore) on a free loopback port, and the configuration.
+''' </summary>
+Public Module Harness
+
+    Private ReadOnly lavori As New BlockingCollection(Of Action)
+    Private uiThread As Thread
+    Private WithEvents timer As System.Windows.Forms.Timer
+
+    ''' <summary>Text and title of every message box the program showed, in order.</summary>
+    Public ReadOnly Messaggi As New List(Of String)
+    ''' <summary>Answers for the next Yes/No boxes (Yes when empty).</summary>
+    Public ReadOnly Risposte As New Queue(Of DialogResult)
+
+    Public ReadOnly Root As String = TrovaRoot()
+    Public HubPort As Integer
+    Private hubProcess As Process
+    Private fermaAllaFine As Boolean
+
+    Private Function TrovaRoot() As String
+        Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until Directory.Exists(Path.Combine(d.FullName, "stubs"))
+            d = d.Parent
+        Loop
+        Return d.FullName
+    End Function
+
+    ''' <summary>Runs the action on the UI thread and waits for it; its exception is rethrown.</summary>
+    Public Sub Ui(ByVal azione As Action)
+        If uiThread Is Nothing Then
+            uiThread = New Thread(AddressOf CicloUi)
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.IsBackground = True
+            uiThread.Start()
+        End If
+        Dim errore As Exception = Nothing
+        Dim fatto As New ManualResetEventSlim
+        lavori.Add(Sub()
+                       Try
+                           azione()
+                           System.Windows.Forms.Application.DoEvents()
+                       Catch ex As Exception
+                           errore = ex
+                       End Try
+                       fatto.Set()
+                   End Sub)
+        If Not fatto.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI action")
+        If errore IsNot Nothing Then Throw New Exception("UI action failed", errore)
+    End Sub
+
+    Private Sub CicloUi()
+        timer = New System.Windows.Forms.Timer With {.Interval = 100}
+        timer.Start()
+        For Each azione In lavori.GetConsumingEnumerable()
+            azione()
+        Next
+    End Sub
+
+    ''' <summary>Answers a message box that is open: records its text, then presses a button.</summary>
+    Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
+        For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList
+            If Not f.GetType.Name.Contains("MessageBox") OrElse Not f.Visible Then Continue For
+            Dim testo As String = f.Text
+            For Each campo In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+                If campo.FieldType Is GetType(String) Then testo &= "|" & CStr(campo.GetValue(f))
+            Next
+            Messaggi.Add(testo)
+            Dim voluta = If(Risposte.Count > 0, Risposte.Dequeue(), DialogResult.Yes)
+            Dim bottoni = TuttiControlli(f).OfType(Of Button).ToList
+            Dim scelto = If(bottoni.FirstOrDefault(Function(b) b.DialogResult = voluta), bottoni.FirstOrDefault())
+            If scelto IsNot Nothing Then scelto.PerformClick() Else f.Close()
+        Next
+    End Sub
+
+    Public Function TuttiControlli(ByVal c As Control) As IEnumerable(Of Control)
+        Dim lista As New List(Of Control)
+        For Each figlio As Control In c.Controls
+            lista.Add(figlio)
+            lista.AddRange(TuttiControlli(figlio))
+        Next
+        Return lista
+    End Function
+
+    ''' <summary>The first message recorded since the index that contains the text.</summary>
+    Public Function Messaggio(ByVal contiene As String) As Boolean
+        Return Messaggi.Any(Function(m) m.Contains(contiene))
+    End Function
+
+    ''' <summary>Starts the hub stand-in with its sample data on a free port.</summary>
+    Public Sub AvviaHub()
+        FermaHub()
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        HubPort = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim exe = Path.Combine(Root, "stubs", "Concentratore", "bin", "Debug", "net48", "Concentratore.exe")
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & HubPort) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        hubProcess = Process.Start(psi)
+        If Not fermaAllaFine Then
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() FermaHub()
+            fermaAllaFine = True
+        End If
+        hubProcess.StandardOutput.ReadLine()
+    End Sub
+
+    Public Sub FermaHub()
+        If hubProcess IsNot Nothing AndAlso Not hubProcess.HasExited Then
+            hubProcess.Kill()
+            hubProcess.WaitForExit()
+        End If
+        hubProcess = Nothing
+        SqlConnection.ClearAllPools()
+    End Sub
+
+    Public ReadOnly Property HubConnString As String
+        Get
+            Return "Data Source=127.0.0.1," & HubPort & ";Initial Catalog=Concentratore;User ID=movmag;Password=movmag;Encrypt=false"
+        End Get
+    End Property
+
+    ''' <summary>Runs a query on the hub stand-in (what it received, its tables).</summary>
+    Public Function Hub(ByVal sql As String) As DataTable
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(HubConnString)
+            Using adp As New SqlDataAdapter(sql, cn)
+                adp.Fill(dt)
+            End Using
+        End Using
+        Return dt
+    End Function
+
+    ''' <summary>Records the hub stand-in received through tx2protex / tx2Server.</summary>
+    Public Function Ricevuti() As List(Of String)
+        Return Hub("select record from Ricevuti order by id").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToList
+    End Function
+
+    ''' <summary>Writes the program's configuration \configurazione\MovMag.txt for the stand-in.</summary>
+    Public Sub ScriviConfig(Optional ByVal url As String = "", Optional ByVal concentratore As String = Nothing)
+        Directory.CreateDirectory("/configurazione")
+        File.WriteAllText("/configurazione/MovMag.txt",
+            "DB_Concentratore:" & If(concentratore, HubConnString) & vbLf &
+            "URL:" & url & vbLf &
+            "DB_locale:Data Source=\configurazione\MovMag.sdf" & vbLf &
+            "Output:\configurazione\MovMag.log" & vbLf &
+            "Server:127.0.0.1" & vbLf &
+            "DittaDettPez:" & vbLf)
+    End Sub
+
+    ''' <summary>
+    ''' Starts the program as its start does: the hub, the configuration, then the login form,
+    ''' whose Load shows the start-up loading form. With nuovoDb the local database is made anew.
+    ''' </summary>
+    Public Sub AvviaProgramma(Optional ByVal nuovoDb As Boolean = True, Optional ByVal url As String = "")
+        AvviaHub()
+        ScriviConfig(url)
+        Ui(Sub()
+               For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList
+                   f.Close()
+               Next
+               If Scrivi IsNot Nothing Then Scrivi.Close()
+               If nuovoDb Then File.Delete("/configurazione/MovMag.sdf")
+               Messaggi.Clear()
+               Risposte.Clear()
+               Fr_attesa = New Frm_attesa
+               Global.MovMag.My.MyProject.Forms.Frm_Utente.Show()
+           End Sub)
+    End Sub
+
+    ''' <summary>Logs in through the login form as the user does.</summary>
+    Public Sub Login(ByVal utente As String, ByVal password As String)
+        Ui(Sub()
+               Dim f = Global.MovMag.My.MyProject.Forms.Frm_Utente
+               f.User.Text = utente
+               f.Pass.Text = password
+               f.ok.PerformClick()
+           End Sub)
+    End Sub
+
+    ''' <summary>The open form of the given type, or Nothing.</summary>
+    Public Function Aperto(Of T As Form)() As T
+        Return System.Windows.Forms.Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+    End Function
+
+End Module
