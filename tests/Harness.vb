@@ -188,6 +188,33 @@ Public Module Harness
            End Sub)
     End Sub
 
+    ''' <summary>
+    ''' From the login form, as the user does: logs in (ADMIN has every operation), presses the
+    ''' operation's button in the operations menu, then the movement's button in the movements
+    ''' menu (buttons found by their text, the descriptions of TipoOperazione / TipoMovimento).
+    ''' </summary>
+    Public Sub ApriMovimento(ByVal operazione As String, ByVal movimento As String, Optional ByVal utente As String = "ADMIN", Optional ByVal password As String = "1")
+        Login(utente, password)
+        Ui(Sub() Premi(Aperto(Of Frm_Menu_operazioni)(), operazione))
+        Ui(Sub() Premi(Aperto(Of Frm_Menu_Movimenti)(), movimento))
+    End Sub
+
+    ''' <summary>Clicks the visible button of the form whose text is the given one.</summary>
+    Public Sub Premi(ByVal f As Form, ByVal testo As String)
+        Dim b = TuttiControlli(f).OfType(Of Button).First(Function(x) x.Visible AndAlso String.Equals(x.Text.Trim, testo, StringComparison.OrdinalIgnoreCase))
+        b.PerformClick()
+    End Sub
+
+    ''' <summary>Types a value in a text box and presses Enter in it, as the scanner does.</summary>
+    Public Sub Scansiona(ByVal t As TextBox, ByVal valore As String)
+        t.Focus()
+        t.Text = valore
+        Dim tasto As New KeyEventArgs(Keys.Enter)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {tasto})
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {New KeyPressEventArgs(ChrW(13))})
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {tasto})
+    End Sub
+
     ''' <summary>The open form of the given type, or Nothing.</summary>
     Public Function Aperto(Of T As Form)() As T
         Return System.Windows.Forms.Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)

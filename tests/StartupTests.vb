@@ -17,4 +17,26 @@ Public Class StartupTests
         Assert.Equal("001", Sys.sDitta)
     End Sub
 
+    <Fact>
+    Public Sub Login_vuoto_sconosciuto_e_menu_fino_al_movimento()
+        AvviaProgramma()
+        Login("", "")
+        Assert.True(Messaggio("Inserire utente e password"))
+        Risposte.Enqueue(DialogResult.No)
+        Login("NESSUNO", "x")
+        Assert.True(Messaggio("Utente non trovato"))
+        ApriMovimento("Pezze", "Inventario")
+        Ui(Sub() Assert.NotNull(Aperto(Of Frm_Inventario)()))
+    End Sub
+
+    <Fact>
+    Public Sub Utente_con_una_operazione_e_un_movimento_apre_il_form()
+        AvviaProgramma()
+        Login("UNO", "2")
+        Ui(Sub()
+               Assert.Null(Aperto(Of Frm_Menu_operazioni)())
+               Assert.NotNull(Aperto(Of Frm_Inventario)())
+           End Sub)
+    End Sub
+
 End Class
