@@ -647,7 +647,7 @@ Module Mod_importazione
                         End If
 
                     End If
-                    Exit Function
+                    If binvio_dati_bradaren Then Exit Function
                 Catch ex As SqlCeException
                     If conta_tentativi = 1 Then
                         invio_riga_bradaren = False

@@ -173,7 +173,7 @@ Module Mod_utente
 
     End Sub
 
-    Function trova_utente(ByVal sUser As String, ByVal sPass As String, ByVal bErrore As Boolean) As Boolean
+    Function trova_utente(ByVal sUser As String, ByVal sPass As String, ByRef bErrore As Boolean) As Boolean
 
         Dim conn As New MovPalmDataSet
         Dim i As Integer

@@ -76,9 +76,9 @@ Public Module Harness
                 If campo.FieldType Is GetType(String) Then testo &= "|" & CStr(campo.GetValue(f))
             Next
             Messaggi.Add(testo)
-            Dim voluta = If(Risposte.Count > 0, Risposte.Dequeue(), DialogResult.Yes)
             Dim bottoni = TuttiControlli(f).OfType(Of Button).ToList
-            Dim scelto = If(bottoni.FirstOrDefault(Function(b) b.DialogResult = voluta), bottoni.FirstOrDefault())
+            Dim voluta = If(Risposte.Count > 0 AndAlso bottoni.Count > 1, Risposte.Dequeue(), DialogResult.Yes)
+            Dim scelto = If(bottoni.FirstOrDefault(Function(b) b.DialogResult = voluta OrElse b.Text = voluta.ToString), bottoni.FirstOrDefault())
             If scelto IsNot Nothing Then scelto.PerformClick() Else f.Close()
         Next
     End Sub

@@ -18,6 +18,55 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub Avvio_con_db_pieno_non_reimporta_e_download_dati_utente_si()
+        AvviaProgramma()
+        Hub("update Utenti set Password = '7' where CodiceUtente = 'UNO'")
+        AvviaProgramma(nuovoDb:=False)
+        Hub("update Utenti set Password = '7' where CodiceUtente = 'UNO'")
+        Risposte.Enqueue(DialogResult.No)
+        Login("UNO", "7")
+        Assert.True(Messaggio("Utente non trovato"))
+        Ui(Sub() Global.MovMag.My.MyProject.Forms.Frm_Utente.Sincronizza.PerformClick())
+        Assert.True(Messaggio("Aggiornamento completato"))
+        Login("UNO", "7")
+        Ui(Sub() Assert.NotNull(Aperto(Of Frm_Inventario)()))
+    End Sub
+
+    <Fact>
+    Public Sub Configurazione_errata_o_mancante_da_errore()
+        AvviaHub()
+        ScriviConfig()
+        File.WriteAllText("/configurazione/MovMag.txt", File.ReadAllText("/configurazione/MovMag.txt").Replace("URL:", "INDIRIZZO:"))
+        Ui(Sub()
+               Messaggi.Clear()
+               Fr_attesa = New Frm_attesa
+               Fr_attesa.ShowDialog()
+           End Sub)
+        Assert.True(Messaggio("Errore fatale 2"))
+        File.Delete("/configurazione/MovMag.txt")
+        Ui(Sub()
+               Fr_attesa = New Frm_attesa
+               Fr_attesa.ShowDialog()
+           End Sub)
+        Assert.True(Messaggio("Manca il file di configurazione"))
+    End Sub
+
+    Private Sub Clicca(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub Uscita_dal_login_chiude_il_programma()
+        AvviaProgramma()
+        Risposte.Enqueue(DialogResult.No)
+        Ui(Sub() Clicca(Global.MovMag.My.MyProject.Forms.Frm_Utente.picShutdown))
+        Ui(Sub() Assert.NotNull(Aperto(Of Frm_Utente)()))
+        Ui(Sub() Clicca(Global.MovMag.My.MyProject.Forms.Frm_Utente.picShutdown))
+        Assert.True(Messaggio("Confermi la chiusura del programma"))
+        Ui(Sub() Assert.Null(Aperto(Of Frm_Utente)()))
+    End Sub
+
+    <Fact>
     Public Sub Login_vuoto_sconosciuto_e_menu_fino_al_movimento()
         AvviaProgramma()
         Login("", "")
