@@ -28,6 +28,7 @@ Partial Class Frm_VenditaMali
         Me.btnInviaTutti = New System.Windows.Forms.Button
         Me.pnlCapo = New System.Windows.Forms.Panel
         Me.btnInvio = New System.Windows.Forms.Button
+        Me.btnOkCapo = New System.Windows.Forms.Button
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
         Me.txtTag = New System.Windows.Forms.TextBox
@@ -109,6 +110,7 @@ Partial Class Frm_VenditaMali
         '
         Me.pnlCapo.BackColor = System.Drawing.Color.LightGray
         Me.pnlCapo.Controls.Add(Me.btnInvio)
+        Me.pnlCapo.Controls.Add(Me.btnOkCapo)
         Me.pnlCapo.Controls.Add(Me.Label2)
         Me.pnlCapo.Controls.Add(Me.Label3)
         Me.pnlCapo.Controls.Add(Me.txtTag)
@@ -132,6 +134,15 @@ Partial Class Frm_VenditaMali
         Me.btnInvio.Size = New System.Drawing.Size(81, 28)
         Me.btnInvio.TabIndex = 475
         Me.btnInvio.Text = "Invia"
+        '
+        'btnOkCapo
+        '
+        Me.btnOkCapo.BackColor = System.Drawing.Color.RoyalBlue
+        Me.btnOkCapo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Bold)
+        Me.btnOkCapo.Location = New System.Drawing.Point(94, 42)
+        Me.btnOkCapo.Name = "btnOkCapo"
+        Me.btnOkCapo.Size = New System.Drawing.Size(56, 28)
+        Me.btnOkCapo.Text = "OK"
         '
         'Label2
         '
@@ -240,5 +251,6 @@ Partial Class Frm_VenditaMali
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents txtArt As System.Windows.Forms.TextBox
     Friend WithEvents btnInvio As System.Windows.Forms.Button
+    Friend WithEvents btnOkCapo As System.Windows.Forms.Button
     Friend WithEvents btnDelUbic As System.Windows.Forms.Button
 End Class

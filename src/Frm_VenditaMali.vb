@@ -7,7 +7,9 @@ Public Class Frm_VenditaMali
 #Region "Gestione Form"
     Private Sub Frm_VenditaMali_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If Asc(e.KeyChar) = Keys.Escape Then
-            trova_menu_precedente(idMovSel)
+            ' chiudi_movimento has no case for this form, so it closes itself.
+            Me.Close()
+            trova_menu_precedente("")
         Else
             e.Handled = False
         End If
@@ -34,7 +36,8 @@ Public Class Frm_VenditaMali
     End Sub
 
     Private Sub indietroClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        trova_menu_precedente(idMovSel)
+        Me.Close()
+        trova_menu_precedente("")
     End Sub
 #End Region
 
@@ -72,6 +75,7 @@ Public Class Frm_VenditaMali
         ' A width of 0 hides the location in the grid. It stays in the row because prepara_invio
         ' reads it from there.
         crea_colonna_table(table, tableStyle, "Ubicazione", 0)
+        crea_colonna_table(table, tableStyle, "PosTaglia", 0)
 
         dgCapi.TableStyles.Clear()
         dgCapi.TableStyles.Add(tableStyle)
@@ -127,6 +131,7 @@ Public Class Frm_VenditaMali
                 ' lower it with numQta.
                 NewRow("QtaDa") = DSmovPalm.Tab_Appoggio.Rows(i)("Qta")
                 NewRow("Ubicazione") = txtUbic.Text
+                NewRow("PosTaglia") = DSmovPalm.Tab_Appoggio.Rows(i)("PosTaglia")
                 table.Rows.Add(NewRow)
             Next
 
@@ -158,7 +163,7 @@ Public Class Frm_VenditaMali
 
     End Sub
 
-    Private Sub btnOkCapo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnOkCapo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOkCapo.Click
         Dim riga As Integer
 
         riga = dgCapi.CurrentRowIndex

@@ -146,7 +146,8 @@ INSERT INTO GestioneCampi VALUES
 (6,6,1,'magazzino_in','s','s','n','s','MAG001',NULL),
 (6,6,1,'ubicazione','s','s','n','n',NULL,NULL),
 (6,6,1,'quantita','s','s','n','n',NULL,NULL),
-(6,2,1,'magazzino_in','s','s','n','s','MAG001',NULL),
+-- V with T opens Frm_VenditaMali, whose warehouse box is hidden: a set value (Flag_set)
+(6,2,1,'magazzino_in','n','n','s','n','MAG001',NULL),
 (6,2,1,'ubicazione','s','s','n','n',NULL,NULL),
 (6,2,1,'quantita','s','s','n','n',NULL,NULL),
 -- user 2 (UNO): only Pezze / Inventario
