@@ -1,0 +1,73 @@
+Imports System.Reflection
+
+''' <summary>B21 Taglie (Frm_Taglie), B22 Vendita capi per ubicazione (Frm_VenditaMali).</summary>
+Public Class TaglieTests
+
+    ' Record positions (crea_dati_bradaren, txRecord "PAL", ditta "001", sigla "ABC").
+    Private Const pOper = 9, pMov = 10, pArt = 50, pCol = 58, pQta = 121, pUbic = 136, pMagIn = 142, pFlag3 = 157, pTaglia = 166
+
+    <Fact>
+    Public Sub Taglie_capi_spostati_arrivano_con_tx2Server()
+        AvviaProgramma()
+        ApriMovimento("Taglie", "Stoccaggio")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Taglie)()
+               Assert.Equal("MAG001", f.boxMagIn.Text.Substring(0, 6))
+               Scansiona(f.txtUbic, "D01002")
+               Scansiona(f.txtCapo, "800000000099")
+               Scansiona(f.txtCapo, "800000000011")
+               Scansiona(f.txtCapo, "800000000011")
+               Scansiona(f.txtCapo, "800000000021")
+               Assert.Equal("Invia 2", f.btnInvia.Text)
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.True(Messaggio("Codice Capo 800000000099 non definito"))
+        Assert.Equal(New String() {"tx2Server", "tx2Server"}, Hub("select procedura from Ricevuti order by id").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray)
+        Dim r = Ricevuti()
+        ' The oldest row first: CAPO0001 colour 000002 size M (position 2) twice.
+        Assert.Equal("TS", r(0).Substring(pOper, 1) & r(0).Substring(pMov, 1))
+        Assert.Equal("CAPO0001000002", r(0).Substring(pArt, 8) & r(0).Substring(pCol, 6))
+        Assert.Equal("0000000200", r(0).Substring(pQta, 10))
+        Assert.Equal("D01002MAG001", r(0).Substring(pUbic, 6) & r(0).Substring(pMagIn, 6))
+        Assert.Equal("2", r(0).Substring(pFlag3, 1))
+        Assert.Equal("M   ", r(0).Substring(pTaglia, 4))
+        Assert.Equal("CAPO0002000001", r(1).Substring(pArt, 8) & r(1).Substring(pCol, 6))
+        Assert.Equal("0000000100", r(1).Substring(pQta, 10))
+        Assert.Equal("44  ", r(1).Substring(pTaglia, 4))
+    End Sub
+
+    <Fact>
+    Public Sub Vendita_capi_presi_da_una_ubicazione()
+        AvviaProgramma()
+        ApriMovimento("Taglie", "Vendita")
+        Ui(Sub()
+               Assert.Null(Aperto(Of Frm_Taglie)())
+               Dim f = Aperto(Of Frm_VenditaMali)()
+               Dim ubic = TuttiControlli(f).OfType(Of TextBox).First(Function(t) t.Name = "txtUbic")
+               Scansiona(ubic, "A01001")
+               Scansiona(ubic, "D01001")
+               Assert.Equal(2, CType(f.dgCapi.DataSource, DataTable).Rows.Count)
+               ' The first row (size M, 5 garments): only 2 taken.
+               f.dgCapi.CurrentRowIndex = 0
+               GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.dgCapi, {EventArgs.Empty})
+               f.numQta.Value = 2
+               f.btnOkCapo.PerformClick()
+               f.btnInviaTutti.PerformClick()
+               f.Menu.MenuItems(0).PerformClick()
+               Assert.Null(Aperto(Of Frm_VenditaMali)())
+               Assert.NotNull(Aperto(Of Frm_Menu_Movimenti)())
+           End Sub)
+        Assert.True(Messaggio("Nessun capo all'ubicazione A01001"))
+        Dim r = Ricevuti()
+        Assert.Equal(2, r.Count)
+        ' Sent from the last row: size L (3) first, then M with the 2 taken.
+        Assert.Equal("TV", r(1).Substring(pOper, 1) & r(1).Substring(pMov, 1))
+        Assert.Equal("CAPO0001000002", r(1).Substring(pArt, 8) & r(1).Substring(pCol, 6))
+        Assert.Equal("2".PadLeft(10), r(1).Substring(pQta, 10))
+        Assert.Equal("D01001MAG001", r(1).Substring(pUbic, 6) & r(1).Substring(pMagIn, 6))
+        Assert.Equal("1", r(1).Substring(pFlag3, 1))
+        Assert.Equal("M   ", r(1).Substring(pTaglia, 4))
+        Assert.Equal("3".PadLeft(10), r(0).Substring(pQta, 10))
+    End Sub
+
+End Class
