@@ -72,8 +72,8 @@ Public Module Harness
         For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList
             If Not f.GetType.Name.Contains("MessageBox") OrElse Not f.Visible Then Continue For
             Dim testo As String = f.Text
-            For Each campo In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
-                If campo.FieldType Is GetType(String) Then testo &= "|" & CStr(campo.GetValue(f))
+            For Each membro In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+                If membro.FieldType Is GetType(String) Then testo &= "|" & CStr(membro.GetValue(f))
             Next
             Messaggi.Add(testo)
             Dim bottoni = TuttiControlli(f).OfType(Of Button).ToList
@@ -214,6 +214,14 @@ Public Module Harness
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {New KeyPressEventArgs(ChrW(13))})
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {tasto})
     End Sub
+
+    ''' <summary>Field n of a record of crea_dati_bradaren (widths of inizializza_dati_bradaren).</summary>
+    Public Function Campo(ByVal record As String, ByVal n As Integer) As String
+        Dim larghezze() As Integer = {3, 3, 3, 1, 1, 2, 1, 8, 6, 1, 1, 8, 3, 3, 6, 8, 6, 6, 6, 2, 6, 8, 6, 6, 6, 1, 4, 6,
+            10, 5, 6, 6, 6, 1, 1, 1, 1, 8, 4, 10, 12, 8, 6, 8, 6, 2, 4, 7, 8, 6}
+        Dim inizio = larghezze.Take(n).Sum()
+        Return record.Substring(inizio, larghezze(n))
+    End Function
 
     ''' <summary>The open form of the given type, or Nothing.</summary>
     Public Function Aperto(Of T As Form)() As T
