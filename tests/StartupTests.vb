@@ -13,6 +13,9 @@ Public Class StartupTests
                Assert.True(bOpImporta)
            End Sub)
         Assert.True(File.Exists("/configurazione/MovMag.sdf"))
+        Dim ds As New MovPalmDataSet
+        Call New MovPalmDataSetTableAdapters.UtentiTableAdapter().Fill(ds.Utenti)
+        Assert.Equal(2, ds.Utenti.Rows.Count)
         Assert.True(max_num_operazioni >= 9)
         Assert.Equal("001", Sys.sDitta)
     End Sub
