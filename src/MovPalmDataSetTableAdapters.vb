@@ -546,7 +546,7 @@ Namespace MovPalmDataSetTableAdapters
 
         ''' <summary>The highest operation id: the upper bound of the arrays indexed by operation id.</summary>
         Public Overridable Overloads Function numero_operazioni() As Global.System.Nullable(Of Integer)
-            Return LocalDb.ScalarInteger(Me.Connection, "SELECT MAX(idTipoOperazione) FROM TipoOperazione")
+            Return LocalDb.ScalarInteger(Me.Connection, "SELECT MAX(CAST(idTipoOperazione AS int)) FROM TipoOperazione")
         End Function
     End Class
 
@@ -568,7 +568,7 @@ Namespace MovPalmDataSetTableAdapters
 
         ''' <summary>The highest movement id: the upper bound of the arrays indexed by movement id.</summary>
         Public Overridable Overloads Function numero_movimenti() As Global.System.Nullable(Of Integer)
-            Return LocalDb.ScalarInteger(Me.Connection, "SELECT MAX(idTipoMovimento) FROM TipoMovimento")
+            Return LocalDb.ScalarInteger(Me.Connection, "SELECT MAX(CAST(idTipoMovimento AS int)) FROM TipoMovimento")
         End Function
     End Class
 
