@@ -121,7 +121,7 @@ Public Class Frm_FilatiTess
             ' iNr ends equal to Rows.Count, and the piece update below is skipped.
             For iNr = 0 To tableArtCol.Rows.Count - 1
                 If tableArtCol.Rows(iNr).Item("articolo").Equals(Fil.sArticolo.Trim) And tableArtCol.Rows(iNr).Item("CodCol").Equals(Fil.sColore.Trim) Then
-                    If (Sys.iInvioFilatiTess And 1) = True Then
+                    If CBool(Sys.iInvioFilatiTess And 1) Then
                         If Not tableArtCol.Rows(iNr).Item("Partita").Equals(Fil.sPartita.Trim) Or Not tableArtCol.Rows(iNr).Item("Bagno").Equals(Fil.sBagno.Trim) Then
                             Continue For
                         End If
@@ -156,7 +156,7 @@ Public Class Frm_FilatiTess
                 ' order.
                 For iNrf = 0 To tablePezze.Rows.Count - 1
                     If tablePezze.Rows(iNrf).Item("articolo").Equals(Fil.sArticolo.Trim) And tablePezze.Rows(iNrf).Item("colore").Equals(Fil.sColore.Trim) Then
-                        If (Sys.iInvioFilatiTess And 1) = True Then
+                        If CBool(Sys.iInvioFilatiTess And 1) Then
                             If Not tablePezze.Rows(iNrf).Item("Partita").Equals(Fil.sPartita.Trim) Or Not tablePezze.Rows(iNrf).Item("Bagno").Equals(Fil.sBagno.Trim) Then
                                 Continue For
                             End If
@@ -326,7 +326,7 @@ Public Class Frm_FilatiTess
                 Else
                     For iNr = 0 To tableArtCol.Rows.Count - 1
                         If tableArtCol.Rows(iNr).Item("articolo").Equals(Fil.sArticolo.Trim) And tableArtCol.Rows(iNr).Item("CodCol").Equals(Fil.sColore.Trim) Then
-                            If (Sys.iInvioFilatiTess And 1) <> True Then
+                            If Not CBool(Sys.iInvioFilatiTess And 1) Then
                                 Exit For
                             Else
                                 If tableArtCol.Rows(iNr).Item("Partita").Equals(Fil.sPartita.Trim) And tableArtCol.Rows(iNr).Item("Bagno").Equals(Fil.sBagno.Trim) Then
@@ -451,8 +451,8 @@ Public Class Frm_FilatiTess
             colTableStyle.MappingName = "table_ArtCol"
 
             ' Grid cells are read by position in dgArtCol_Click, so the column order here must
-            ' stay in step with those indices. Partita and Bagno exist only with bit 1 or in a
-            ' return.
+            ' stay in step with those indices. Partita, Bagno, Confezione and Ordine exist only with bit 1 or
+            ' in a return.
             Call Mod_FunzioniGlobali.crea_colonna_table(tableArtCol, colTableStyle, "Qta", 32)
             Call Mod_FunzioniGlobali.crea_colonna_table(tableArtCol, colTableStyle, "Prel", 32)
 
@@ -464,6 +464,8 @@ Public Class Frm_FilatiTess
             If (Sys.iInvioFilatiTess And 1) Or (idMovSel = idRientroTess) Then
                 Call Mod_FunzioniGlobali.crea_colonna_table(tableArtCol, colTableStyle, "Partita", 40)
                 Call Mod_FunzioniGlobali.crea_colonna_table(tableArtCol, colTableStyle, "Bagno", 40)
+                Call Mod_FunzioniGlobali.crea_colonna_table(tableArtCol, colTableStyle, "Confezione", 0)
+                Call Mod_FunzioniGlobali.crea_colonna_table(tableArtCol, colTableStyle, "Ordine", 0)
             End If
 
             dgArtCol.TableStyles.Clear()
@@ -593,7 +595,7 @@ Public Class Frm_FilatiTess
             End If
 
             If CBool(Sys.iInvioFilatiTess And 1) Then
-                campo = testo_sql(dgArtCol.Item(dgArtCol.CurrentRowIndex, 4)) & "','" & testo_sql(dgArtCol.Item(dgArtCol.CurrentRowIndex, 5))
+                campo = testo_sql(dgArtCol.Item(dgArtCol.CurrentRowIndex, 5)) & "','" & testo_sql(dgArtCol.Item(dgArtCol.CurrentRowIndex, 6))
             Else
                 ' Without bit 1 this passes empty partita and bagno arguments to the procedure.
                 campo = "','"
@@ -608,8 +610,8 @@ Public Class Frm_FilatiTess
                 msg = "Art. " & dgArtCol.Item(dgArtCol.CurrentRowIndex, 2) & vbCrLf & _
                          "Col. " & dgArtCol.Item(dgArtCol.CurrentRowIndex, 3)
                 If CBool(Sys.iInvioFilatiTess And 1) Then
-                    msg = msg & vbCrLf & "Part. " & dgArtCol.Item(dgArtCol.CurrentRowIndex, 4) & vbCrLf & _
-                          "Bagno " & dgArtCol.Item(dgArtCol.CurrentRowIndex, 5)
+                    msg = msg & vbCrLf & "Part. " & dgArtCol.Item(dgArtCol.CurrentRowIndex, 5) & vbCrLf & _
+                          "Bagno " & dgArtCol.Item(dgArtCol.CurrentRowIndex, 6)
                 End If
                 Cursor.Current = Cursors.Default
                 Me.dgArtCol.Visible = True
@@ -945,7 +947,7 @@ Public Class Frm_FilatiTess
 
         ' Only sends compare against the theoretical quantity. Answering No resets the entry to
         ' that quantity, and the operator must confirm again.
-        If CSng(txtQta.Text) > CSng(txtQtaTeo.Text) And idMovSel = idInvioTess Then
+        If idMovSel = idInvioTess AndAlso CSng(txtQta.Text) > CSng(txtQtaTeo.Text) Then
             If MessageBox.Show("Attenzione: la quantità definita (" & txtQta.Text & ") è maggiore della quantità filato (" & txtQtaTeo.Text & ") Confermi ?", "Filato", _
                                MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.No Then
                 txtQta.Text = txtQtaTeo.Text
@@ -1029,7 +1031,7 @@ Public Class Frm_FilatiTess
                         If tableArtCol.Rows(iNrArt).Item("articolo").Equals(ds.Tab_Appoggio.Rows(iNr).Item("Articolo")) And _
                         tableArtCol.Rows(iNrArt).Item("CodCol").Equals(ds.Tab_Appoggio.Rows(iNr).Item("Colore")) Then
                             If idMovSel = idInvioTess Then
-                                If (Sys.iInvioFilatiTess And 1) <> True Then
+                                If Not CBool(Sys.iInvioFilatiTess And 1) Then
                                     Exit For
                                 Else
                                     If tableArtCol.Rows(iNrArt).Item("partita").Equals(ds.Tab_Appoggio.Rows(iNr).Item("partita").ToString) And _
