@@ -272,7 +272,11 @@ Module Mod_Menu_Movimenti
                         Fr_filatitess.Close()
                     End If
                 Case "G" 'dettaglio
-                    Fr_dettaglio.Close()
+                    If idOperazSel = idFilato Then
+                        Fr_dettaglioFilato.Close()
+                    Else
+                        Fr_dettaglio.Close()
+                    End If
                 Case "L" 'etichetta
                     Fr_etichetta.Close()
                 Case "N" 'Assegnazione a cliente
