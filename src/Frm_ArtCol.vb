@@ -182,7 +182,7 @@ Public Class Frm_ArtCol
         ' Showing a message box moves focus away; this guard keeps that from starting another
         ' lookup.
         If bMsgAttivo Then Exit Sub
-        If txtOper.Text = "" Then Exit Sub
+        If txtCod.Text = "" Then Exit Sub
         If bOper_ok Then Exit Sub
 
         Call ricerca_artcol()

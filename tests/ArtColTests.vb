@@ -1,0 +1,41 @@
+''' <summary>B16 Carico/scarico campionario (Frm_ArtCol).</summary>
+Public Class ArtColTests
+
+    <Fact>
+    Public Sub Carico_campionario_con_stampa_e_barcode_errato()
+        AvviaProgramma()
+        ApriMovimento("ArtCol", "Carico")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_ArtCol)()
+               ' Mono's DataGrid takes the focus when a row is added (the device's does not), and
+               ' the quantity field's LostFocus would add the row again: the grid stays hidden.
+               f.dgArtCol.Visible = False
+               Scansiona(f.txtCod, "ART0000100000")
+               Assert.True(Messaggio("Lunghezza barcode 'ART0000100000'"))
+               ' A code typed and left (no Enter) is looked up when the field loses the focus.
+               f.txtCod.Focus()
+               f.txtCod.Text = "ART00001000001"
+               f.txtQta.Focus()
+               Assert.Equal("12", f.txtQtaOrig.Text)
+               f.chkStampa.Checked = True
+               Scansiona(f.txtQta, "5")
+               ' Not in the warehouse's samples: a load starts from 0 metres.
+               Scansiona(f.txtCod, "ART00002000001")
+               Assert.Equal("0", f.txtQtaOrig.Text)
+               Scansiona(f.txtQta, "3")
+               Assert.Equal(2, CType(f.dgArtCol.DataSource, DataTable).Rows.Count)
+               f.btnInvia.PerformClick()
+           End Sub)
+        Dim r = Ricevuti()
+        Assert.Equal(2, r.Count)
+        Assert.Equal("A0", CampoTx(r(0), 3) & CampoTx(r(0), 4))
+        Assert.Equal("ART00001000001", CampoTx(r(0), 15) & CampoTx(r(0), 16))
+        Assert.Equal("0000000500", CampoTx(r(0), 28))
+        Assert.Equal("MAG001", CampoTx(r(0), 31))
+        Assert.Equal("S", CampoTx(r(0), 35))
+        Assert.Equal("ART00002000001", CampoTx(r(1), 15) & CampoTx(r(1), 16))
+        Assert.Equal("0000000300", CampoTx(r(1), 28))
+        Assert.Equal(" ", CampoTx(r(1), 35))
+    End Sub
+
+End Class
