@@ -198,7 +198,7 @@ Public Class Frm_CaricoScarico
                                 + "'" & CStr(table.Rows(k)("Subbio")).Replace("'", "''") & "'," _
                                 & "'" & CStr(table.Rows(k)("Fornitore")).Replace("'", "''") & "'," _
                                 & "'" & DataGiulianoA() & "'," _
-                                & "'" & IIf(idMovSel = "0", "1", "0") & "'"
+                                & "'" & IIf(idMovSel = idCarico, "1", "0") & "'"
 
             ' Up to three attempts per row. A row is deleted only when its send succeeds, so rows
             ' that fail all attempts stay in the grid and can be sent again.
