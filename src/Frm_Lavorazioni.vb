@@ -64,7 +64,7 @@ Public Class Frm_Lavorazioni
     End Sub
 
     Private Sub indietro()
-        trova_menu_precedente("L")
+        trova_menu_precedente("2")
     End Sub
 
     Private Sub inizializza1()
