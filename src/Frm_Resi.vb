@@ -27,7 +27,7 @@ Public Class Frm_Resi
         ' 27 is ESC; it goes back to the previous menu.
         If Asc(e.KeyChar) = 27 Then
             ' Tasto ESC 
-            trova_menu_precedente(idMovSel)
+            trova_menu_precedente("R")
         Else
             e.Handled = False
         End If
@@ -56,10 +56,10 @@ Public Class Frm_Resi
         Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
     Private Sub Indietro_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Indietro.Click
-        trova_menu_precedente(idMovSel)
+        trova_menu_precedente("R")
     End Sub
     Private Sub indietroClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        trova_menu_precedente(idMovSel)
+        trova_menu_precedente("R")
     End Sub
 
     Private Sub inizializza(ByVal bInit As Boolean)

@@ -1070,7 +1070,7 @@ L0:
             If Not esegui_Pull("CapoTest1 '" & sql_testo(Sys.sDitta) & "','" & sql_testo(RTrim(Cap.sArticolo)) & "'", Ds.Tab_Appoggio) Then
             Else
                 If get_nr_righe(Ds.Tab_Appoggio) > 0 Then
-                    For ii = 1 To Ds.Tab_Appoggio.Columns.Count
+                    For ii = 1 To 8
                         If Ds.Tab_Appoggio.Rows(0)("TAGLIATT" & ii) = sTaglia Then
                             ' The stored position counts from 0 and is padded to two digits: a
                             ' match in TAGLIATT3 gives "02".

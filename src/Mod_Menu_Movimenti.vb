@@ -293,6 +293,8 @@ Module Mod_Menu_Movimenti
                     End If
                 Case "2" 'Lavorazioni
                     Fr_lavorazioni.Close()
+                Case "R" 'Resi
+                    Fr_resi.Close()
 
             End Select
 

@@ -10,6 +10,11 @@ Friend Module Tracciato
         Return record.Substring(Larghezze.Take(n).Sum(), Larghezze(n))
     End Function
 
+    ''' <summary>Fields n of the record joined by "|".</summary>
+    Public Function CampiTx(ByVal record As String, ByVal ParamArray n As Integer()) As String
+        Return String.Join("|", n.Select(Function(i) CampoTx(record, i)))
+    End Function
+
 End Module
 
 ''' <summary>B10 Filati in tessitura, invio and rientro (Frm_FilatiTess).</summary>

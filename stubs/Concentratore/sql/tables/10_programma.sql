@@ -263,3 +263,6 @@ INSERT INTO A_Velocizza VALUES
 CREATE TABLE Ricevuti (id integer primary key autoincrement, procedura nvarchar(20), specula nvarchar(2),
     progw2p nvarchar(6), record nvarchar(250), com1 nvarchar(60), com2 nvarchar(60),
     utente nvarchar(8), ora nvarchar(30));
+
+-- R Resi (Frm_Resi): the warehouse the garments come back from (its choice opens the customer).
+INSERT INTO GestioneCampi VALUES (6,16,1,'magazzino_out','s','s','n','s',NULL,NULL);
