@@ -451,8 +451,8 @@ Public Class Frm_FilatiTess
             colTableStyle.MappingName = "table_ArtCol"
 
             ' Grid cells are read by position in dgArtCol_Click, so the column order here must
-            ' stay in step with those indices. Partita, Bagno, Confezione and Ordine exist only with bit 1 or
-            ' in a return.
+            ' stay in step with those indices. Partita, Bagno, Confezione and Ordine exist only
+            ' with bit 1 or in a return.
             Call Mod_FunzioniGlobali.crea_colonna_table(tableArtCol, colTableStyle, "Qta", 32)
             Call Mod_FunzioniGlobali.crea_colonna_table(tableArtCol, colTableStyle, "Prel", 32)
 
