@@ -28,14 +28,14 @@ Public Class ArtColTests
            End Sub)
         Dim r = Ricevuti()
         Assert.Equal(2, r.Count)
-        Assert.Equal("A0", CampoTx(r(0), 3) & CampoTx(r(0), 4))
-        Assert.Equal("ART00001000001", CampoTx(r(0), 15) & CampoTx(r(0), 16))
-        Assert.Equal("0000000500", CampoTx(r(0), 28))
-        Assert.Equal("MAG001", CampoTx(r(0), 31))
-        Assert.Equal("S", CampoTx(r(0), 35))
-        Assert.Equal("ART00002000001", CampoTx(r(1), 15) & CampoTx(r(1), 16))
-        Assert.Equal("0000000300", CampoTx(r(1), 28))
-        Assert.Equal(" ", CampoTx(r(1), 35))
+        Assert.Equal("A0", Campo(r(0), 3) & Campo(r(0), 4))
+        Assert.Equal("ART00001000001", Campo(r(0), 15) & Campo(r(0), 16))
+        Assert.Equal("0000000500", Campo(r(0), 28))
+        Assert.Equal("MAG001", Campo(r(0), 31))
+        Assert.Equal("S", Campo(r(0), 35))
+        Assert.Equal("ART00002000001", Campo(r(1), 15) & Campo(r(1), 16))
+        Assert.Equal("0000000300", Campo(r(1), 28))
+        Assert.Equal(" ", Campo(r(1), 35))
     End Sub
 
 End Class

@@ -25,7 +25,7 @@ Public Class DettaglioFilatoTests
                Assert.Equal("000124", righe.Rows(1)("Partita"))
                f.dgF.Visible = True
                f.dgF.CurrentRowIndex = 0
-               GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.dgF, {EventArgs.Empty})
+               Clicca(f.dgF)
                Assert.Equal("100", f.txtKg.Text)
                f.txtUbicNew.Text = "C03002"
                f.txtKg.Text = "40"
@@ -34,9 +34,9 @@ Public Class DettaglioFilatoTests
            End Sub)
         Dim r = Ricevuti().Single()
         ' Operation F, movement P, causale CU, mandate I; the lot moves to C03002 in MAG001.
-        Assert.Equal("FPCUI", CampoTx(r, 3) & CampoTx(r, 4) & CampoTx(r, 5) & CampoTx(r, 6))
-        Assert.Equal("FIL00001 000000 000123 000045 RO", String.Join(" ", {15, 16, 17, 18, 19}.Select(Function(n) CampoTx(r, n))))
-        Assert.Equal("0000004000 00004 C03002 MAG001 MAG001", String.Join(" ", {28, 29, 30, 31, 32}.Select(Function(n) CampoTx(r, n))))
+        Assert.Equal("FPCUI", Campo(r, 3) & Campo(r, 4) & Campo(r, 5) & Campo(r, 6))
+        Assert.Equal("FIL00001 000000 000123 000045 RO", String.Join(" ", {15, 16, 17, 18, 19}.Select(Function(n) Campo(r, n))))
+        Assert.Equal("0000004000 00004 C03002 MAG001 MAG001", String.Join(" ", {28, 29, 30, 31, 32}.Select(Function(n) Campo(r, n))))
         ' The back key closes this form and shows the movements menu.
         Ui(Sub()
                Dim f = Aperto(Of Frm_dettaglioFilato)()

@@ -1,28 +1,9 @@
 Imports System.Reflection
 
 ''' <summary>The fields of the record crea_dati_bradaren builds (Mod_InvioBradaren.vb), for the tests.</summary>
-Friend Module Tracciato
-
-    Private ReadOnly Larghezze As Integer() = {3, 3, 3, 1, 1, 2, 1, 8, 6, 1, 1, 8, 3, 3, 6, 8, 6, 6, 6, 2, 6, 8, 6, 6, 6, 1, 4, 6, 10, 5, 6, 6, 6, 1, 1, 1, 1, 8, 4, 10, 12, 8, 6, 8, 6, 2, 4, 7, 8, 6}
-
-    ''' <summary>Field n of the record (its index in sVettDati).</summary>
-    Public Function CampoTx(ByVal record As String, ByVal n As Integer) As String
-        Return record.Substring(Larghezze.Take(n).Sum(), Larghezze(n))
-    End Function
-
-    ''' <summary>Fields n of the record joined by "|".</summary>
-    Public Function CampiTx(ByVal record As String, ByVal ParamArray n As Integer()) As String
-        Return String.Join("|", n.Select(Function(i) CampoTx(record, i)))
-    End Function
-
-End Module
-
 ''' <summary>B10 Filati in tessitura, invio and rientro (Frm_FilatiTess).</summary>
 Public Class FilatiTessTests
 
-    Private Shared Sub Clic(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     <Fact>
     Public Sub Invio_per_lotto_e_rientro_dal_tessitore()
@@ -41,7 +22,7 @@ Public Class FilatiTessTests
                Assert.Equal("10", lista.Rows(0)("Prel"))
                ' The list row of lot 000124 shows where that lot lies.
                f.dgArtCol.CurrentRowIndex = 2
-               Clic(f.dgArtCol)
+               Clicca(f.dgArtCol)
                Assert.True(f.dgUbicaz.Visible)
                Dim posti = CType(f.dgUbicaz.DataSource, DataTable)
                Assert.Equal(1, posti.Rows.Count)
@@ -55,13 +36,13 @@ Public Class FilatiTessTests
                f.btnInvia.PerformClick()
            End Sub)
         Dim r = Ricevuti().Single()
-        Assert.Equal("FT", CampoTx(r, 3) & CampoTx(r, 4))
-        Assert.Equal("TR", CampoTx(r, 5))
-        Assert.Equal("FIL00001", CampoTx(r, 15))
-        Assert.Equal("000124000046", CampoTx(r, 17) & CampoTx(r, 18))
-        Assert.Equal("000201", CampoTx(r, 27))
-        Assert.Equal("0000003000", CampoTx(r, 28))
-        Assert.Equal("MAG002MAG001", CampoTx(r, 31) & CampoTx(r, 32))
+        Assert.Equal("FT", Campo(r, 3) & Campo(r, 4))
+        Assert.Equal("TR", Campo(r, 5))
+        Assert.Equal("FIL00001", Campo(r, 15))
+        Assert.Equal("000124000046", Campo(r, 17) & Campo(r, 18))
+        Assert.Equal("000201", Campo(r, 27))
+        Assert.Equal("0000003000", Campo(r, 28))
+        Assert.Equal("MAG002MAG001", Campo(r, 31) & Campo(r, 32))
 
         AvviaProgramma()
         ApriMovimento("Filato", "Rientro da tessitura")
@@ -71,20 +52,20 @@ Public Class FilatiTessTests
                Dim lista = CType(f.dgArtCol.DataSource, DataTable)
                Assert.Equal(2, lista.Rows.Count)
                f.dgArtCol.CurrentRowIndex = 1
-               Clic(f.dgArtCol)
+               Clicca(f.dgArtCol)
                f.txtQta.Text = "5"
                f.btnOk.PerformClick()
                Assert.Equal("5", lista.Rows(1)("Prel"))
                f.btnInvia.PerformClick()
            End Sub)
         r = Ricevuti().Single()
-        Assert.Equal("FE", CampoTx(r, 3) & CampoTx(r, 4))
-        Assert.Equal("RI", CampoTx(r, 5))
-        Assert.Equal("FIL00002", CampoTx(r, 15))
-        Assert.Equal("000125000047", CampoTx(r, 17) & CampoTx(r, 18))
-        Assert.Equal("000203", CampoTx(r, 27))
-        Assert.Equal("0000000500", CampoTx(r, 28))
-        Assert.Equal("MAG001MAG002", CampoTx(r, 31) & CampoTx(r, 32))
+        Assert.Equal("FE", Campo(r, 3) & Campo(r, 4))
+        Assert.Equal("RI", Campo(r, 5))
+        Assert.Equal("FIL00002", Campo(r, 15))
+        Assert.Equal("000125000047", Campo(r, 17) & Campo(r, 18))
+        Assert.Equal("000203", Campo(r, 27))
+        Assert.Equal("0000000500", Campo(r, 28))
+        Assert.Equal("MAG001MAG002", Campo(r, 31) & Campo(r, 32))
     End Sub
 
 End Class

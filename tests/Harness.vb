@@ -223,6 +223,16 @@ Public Module Harness
         Return record.Substring(inizio, larghezze(n))
     End Function
 
+    ''' <summary>Fields n of the record joined by "|".</summary>
+    Public Function Campi(ByVal record As String, ByVal ParamArray n As Integer()) As String
+        Return String.Join("|", n.Select(Function(i) Campo(record, i)))
+    End Function
+
+    ''' <summary>Clicks a control that has no PerformClick (a picture, a grid, a label).</summary>
+    Public Sub Clicca(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>The open form of the given type, or Nothing.</summary>
     Public Function Aperto(Of T As Form)() As T
         Return System.Windows.Forms.Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)

@@ -40,8 +40,8 @@ Public Class ResiTests
         Dim r = Ricevuti()
         ' Operation T, movement R, causale RE; article, colour and size; quantity; from MAG002 to
         ' MAG001; mandate number 00 + customer.
-        Assert.Equal("T|R|RE|CAPO0001|000002|M   |0000000100|MAG001|MAG002|00950123", CampiTx(r(0), 3, 4, 5, 15, 16, 38, 28, 31, 32, 48))
-        Assert.Equal("CAPO0001|000002|XL  |0000000200", CampiTx(r(1), 15, 16, 38, 28))
+        Assert.Equal("T|R|RE|CAPO0001|000002|M   |0000000100|MAG001|MAG002|00950123", Campi(r(0), 3, 4, 5, 15, 16, 38, 28, 31, 32, 48))
+        Assert.Equal("CAPO0001|000002|XL  |0000000200", Campi(r(1), 15, 16, 38, 28))
         Assert.Equal("CAPO000100000203", CStr(Hub("select chiave from CapiBarcode where barcode = '800000000013'").Rows(0)(0)))
         ' The back key closes this form and shows the movements menu.
         Ui(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Aperto(Of Frm_Resi)(), {New KeyPressEventArgs(ChrW(27))}))

@@ -34,7 +34,7 @@ Public Class RicodificaPezzeTests
                Dim a As New Frm_Anagrafica
                a.Show()
                a.DG.CurrentRowIndex = 0
-               GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(a.DG, {EventArgs.Empty})
+               Clicca(a.DG)
            End Sub)
         Assert.True(Messaggio("Pezza 1001"))
 

@@ -54,9 +54,6 @@ Public Class StartupTests
         Assert.True(Messaggio("Manca il file di configurazione"))
     End Sub
 
-    Private Sub Clicca(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     <Fact>
     Public Sub Uscita_dal_login_chiude_il_programma()

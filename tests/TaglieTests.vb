@@ -49,7 +49,7 @@ Public Class TaglieTests
                Assert.Equal(2, CType(f.dgCapi.DataSource, DataTable).Rows.Count)
                ' The first row (size M, 5 garments): only 2 taken.
                f.dgCapi.CurrentRowIndex = 0
-               GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.dgCapi, {EventArgs.Empty})
+               Clicca(f.dgCapi)
                f.numQta.Value = 2
                f.btnOkCapo.PerformClick()
                f.btnInviaTutti.PerformClick()
