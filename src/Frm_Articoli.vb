@@ -152,7 +152,7 @@ Public Class Frm_Articoli
         TT.MappingName = "A_Articoli"
 
         CC1 = New DataGridTextBoxColumn
-        CC1.MappingName = "Id"
+        CC1.MappingName = "IdArticolo"
         CC1.HeaderText = "Id"
         ' Width 0 hides Id in the grid but keeps it in the bound rows.
         CC1.Width = 0
@@ -165,7 +165,7 @@ Public Class Frm_Articoli
         TT.GridColumnStyles.Add(CC2)
 
         CC3 = New DataGridTextBoxColumn
-        CC3.MappingName = "Descrizione"
+        CC3.MappingName = "DescrizioneArticolo"
         CC3.HeaderText = "Descrizione"
         CC3.Width = 180
         TT.GridColumnStyles.Add(CC3)
