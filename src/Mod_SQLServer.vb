@@ -716,6 +716,7 @@ redo:
                     add_param("@ordine", SqlDbType.NVarChar, 20, 6, "")
                 Case "testconn_"
                 Case "testconnprotex"
+                Case "testconnbradaren"
                 Case "tx2protex"
                     add_param("@specula", SqlDbType.NVarChar, 2, 1, param(0))
                     add_param("@progw2p", SqlDbType.NVarChar, 6, 1, param(1))
