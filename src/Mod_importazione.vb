@@ -647,7 +647,8 @@ Module Mod_importazione
                         End If
 
                     End If
-                    Exit Function
+                    ' A failed direct call goes on to the queueing below, as a failed RDA call does.
+                    If binvio_dati_bradaren Then Exit Function
                 Catch ex As SqlCeException
                     If conta_tentativi = 1 Then
                         invio_riga_bradaren = False
