@@ -26,11 +26,6 @@ Public Class Frm_Anagrafica
         Dim NumRighe As Long
         Dim nMenuItem As MenuItem
 
-        'Creazione menù
-        nMenuItem = addMenu(Me)
-        'imposto la freccia stile per tornare indietro
-        AddHandler nMenuItem.Click, AddressOf indietroClick
-
         'Adatto il Form alle dimensioni del monitor in uso
         ScaleForm(Me)
 
@@ -62,6 +57,13 @@ Public Class Frm_Anagrafica
             ' Exit is required because chiudi_form has already disposed Ds and set it to Nothing.
             Exit Sub
         End If
+
+        ' The menu is set only once the list stays open: under Mono a form closed in its Load
+        ' with a menu already set fails when the menu is attached after Load.
+        'Creazione menù
+        nMenuItem = addMenu(Me)
+        'imposto la freccia stile per tornare indietro
+        AddHandler nMenuItem.Click, AddressOf indietroClick
 
         'Carica i record nella griglia e nel dataset
         Cursor.Current = Cursors.WaitCursor
