@@ -221,6 +221,7 @@ Public Class Frm_Inventario
         If bCampo2 Then
             NewRow.Item(ncol) = txtCampo2.Text
             txtCampo2.Text = ""
+            ncol = ncol + 1
         End If
 
         If idOperazSel = idPezze Then
@@ -351,7 +352,7 @@ Public Class Frm_Inventario
                 txArticolo = table.Rows(i).Item("Articolo").ToString.ToUpper.PadRight(8)
                 txColore = CType(table.Rows(i).Item("Colore"), String)
                 ' For subbi, the beam code is sent in the partita field.
-                txPartita = table.Rows(i).Item("Subbio").ToString
+                txPartita = table.Rows(i).Item("Subbio").ToString.PadLeft(6, "0")
             End If
 
             If bBoxMagazzino_in Then
@@ -530,7 +531,7 @@ Public Class Frm_Inventario
         ElseIf idOperazSel = idScatole Then
             bDatoCorretto = check_value_box(txtOper, True, "S")
         ElseIf idOperazSel = idSubbi Then
-            bDatoCorretto = check_value_box(txtOper, False, "B")
+            bDatoCorretto = check_value_box(txtOper, True, "B")
         End If
 
         If bDatoCorretto Then
