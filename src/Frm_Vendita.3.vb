@@ -35,6 +35,7 @@ Partial Public Class Frm_Vendita
         inizializza_variabili_configurazione_form()
         inizializza_form()
         configura_form(Nothing, boxCau, Nothing, False, False)
+        abilita_form()
         tipo_barcode()
         'Imposta il focus sulla casella della disposizione
         set_quantita(False)

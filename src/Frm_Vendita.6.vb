@@ -98,7 +98,6 @@ L0_:
         Dim sSQL As String
         Dim bFlag2E As Boolean
 
-        Do
             errore = False
             bst_fine = False
             ' With only one piece row, that row both opens and closes the group.
@@ -228,7 +227,7 @@ L0_:
                 End If
             Next
             binvio_dati_bradaren = Not errore
-        Loop Until invio_fine()
+            invio_fine()
 
         'e le cancellio solo al termine della fase di invio
         cancella_tabelle()

@@ -1,0 +1,83 @@
+''' <summary>B2 Vendita, B3 Associazione, B4 Invio in orditura (Frm_Vendita).</summary>
+Public Class VenditaTests
+
+    Private Shared Function Campo(ByVal record As String, ByVal n As Integer) As String
+        Return InventarioTests.Campo(record, n)
+    End Function
+
+    <Fact>
+    Public Sub Vendita_scatole_e_pezze_con_PezzaAlternativa_0_e_1()
+        ' Boxes: a disposition that does not exist, then the pick of one box (twice scanned).
+        AvviaProgramma()
+        ApriMovimento("Scatole", "Vendita")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Vendita)()
+               Assert.Equal("VE", f.boxCau.Text.Substring(0, 2))
+               Scansiona(f.txtDisposizione, "V000199")
+               Scansiona(f.txtDisposizione, "V000102")
+               Scansiona(f.txtOper, "1001")
+               Scansiona(f.txtOper, "1001")
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.True(Messaggio("La disposizione non esiste o non è prelevabile"))
+        Assert.True(Messaggio("Scatola già prelevata"))
+        Dim r = Ricevuti()
+        Assert.Equal(1, r.Count)
+        Assert.Equal("SV", Campo(r(0), 3) & Campo(r(0), 4))
+        Assert.Equal("V00000102", Campo(r(0), 10) & Campo(r(0), 11))
+        Assert.Equal("00001001", Campo(r(0), 21))
+        Assert.Equal("0000002500", Campo(r(0), 28))
+        Assert.Equal("U", Campo(r(0), 35))
+
+        ' Pieces, PezzaAlternativa 0: the piece is taken from the expected list; without the
+        ' network the record is queued once.
+        AvviaProgramma()
+        ApriMovimento("Pezze", "Vendita")
+        Try
+            Ui(Sub()
+                   Dim f = Aperto(Of Frm_Vendita)()
+                   Scansiona(f.txtDisposizione, "V000101")
+                   Scansiona(f.txtOper, "1002")
+                   bConnessione_LAN = False
+                   f.btnInvia.PerformClick()
+               End Sub)
+        Finally
+            bConnessione_LAN = True
+        End Try
+        Assert.Empty(Ricevuti())
+        Assert.Equal(1, Messaggi.Where(Function(m) m.Contains("Manca la connessione alla rete LAN")).Count)
+        Dim coda As New MovPalmDataSetTableAdapters.ConnessioneAssenteBradarenTableAdapter
+        Dim ds As New MovPalmDataSet
+        coda.Fill(ds.ConnessioneAssenteBradaren)
+        Assert.Equal(1, ds.ConnessioneAssenteBradaren.Rows.Count)
+        Dim q = CStr(ds.ConnessioneAssenteBradaren.Rows(0)(1))
+        Assert.Equal("001002", Campo(q, 14))
+        Assert.Equal("0000004500", Campo(q, 28))
+
+        ' Pieces, PezzaAlternativa 1: the forced piece of the list and an alternative piece.
+        AvviaProgramma()
+        Hub("update Sistema set PezzaAlternativa=1")
+        Ui(Sub() rileggi_tabella_sistema())
+        ApriMovimento("Pezze", "Vendita")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Vendita)()
+               Scansiona(f.txtDisposizione, "V000101")
+               Assert.Equal("1", f.labNrPezze.Text)
+               Scansiona(f.txtOper, "1010")
+               Scansiona(f.txtOper, "1012")
+               Scansiona(f.txtOper, "1001")
+               Assert.Equal("3", f.labNrPezze.Text)
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.True(Messaggio("non risulta da prelevare"))
+        r = Ricevuti()
+        Assert.Equal(2, r.Count)
+        Assert.Equal("001010", Campo(r(0), 14))
+        Assert.Equal("S", Campo(r(0), 35))
+        Assert.Equal("001001", Campo(r(1), 14))
+        Assert.Equal("E", Campo(r(1), 35))
+        Assert.Equal("ART00001000001", Campo(r(1), 15) & Campo(r(1), 16))
+        Assert.Equal("0003010001", Campo(r(1), 23) & Campo(r(1), 26))
+    End Sub
+
+End Class
