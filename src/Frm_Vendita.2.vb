@@ -111,7 +111,6 @@ Partial Public Class Frm_Vendita
         Me.Panel_Vendita.Controls.Add(Me.dgPrelievoTeorico)
         Me.Panel_Vendita.Controls.Add(Me.titolo_lista_teorica)
         Me.Panel_Vendita.Controls.Add(Me.titolo_lista_reale)
-        Me.Panel_Vendita.Controls.Add(Me.Panel_Associazione)
         Me.Panel_Vendita.Location = New System.Drawing.Point(1, 86)
         Me.Panel_Vendita.Name = "Panel_Vendita"
         Me.Panel_Vendita.Size = New System.Drawing.Size(236, 181)
@@ -139,9 +138,9 @@ Partial Public Class Frm_Vendita
         Me.Panel_Associazione.Controls.Add(Me.labTolleranza)
         Me.Panel_Associazione.Controls.Add(Me.Label2)
         Me.Panel_Associazione.Controls.Add(Me.Label4)
-        Me.Panel_Associazione.Location = New System.Drawing.Point(1, 161)
+        Me.Panel_Associazione.Location = New System.Drawing.Point(1, 86)
         Me.Panel_Associazione.Name = "Panel_Associazione"
-        Me.Panel_Associazione.Size = New System.Drawing.Size(235, 19)
+        Me.Panel_Associazione.Size = New System.Drawing.Size(236, 181)
         '
         'labMtDispo
         '
@@ -175,7 +174,6 @@ Partial Public Class Frm_Vendita
         'btnInviaAss
         '
         Me.btnInviaAss.BackColor = System.Drawing.Color.RoyalBlue
-        Me.btnInviaAss.Enabled = False
         Me.btnInviaAss.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnInviaAss.ForeColor = System.Drawing.Color.White
         Me.btnInviaAss.Location = New System.Drawing.Point(162, 131)
@@ -195,7 +193,6 @@ Partial Public Class Frm_Vendita
         'btnRimuovi
         '
         Me.btnRimuovi.BackColor = System.Drawing.Color.RoyalBlue
-        Me.btnRimuovi.Enabled = False
         Me.btnRimuovi.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnRimuovi.ForeColor = System.Drawing.Color.White
         Me.btnRimuovi.Location = New System.Drawing.Point(164, 2)
@@ -442,6 +439,7 @@ Partial Public Class Frm_Vendita
         Me.Controls.Add(Me.labQtaReale)
         Me.Controls.Add(Me.labQtaTeorica)
         Me.Controls.Add(Me.Panel_Vendita)
+        Me.Controls.Add(Me.Panel_Associazione)
         Me.Controls.Add(Me.txtOper)
         Me.Controls.Add(Me.txtDisposizione)
         Me.Controls.Add(Me.LabDispo)

@@ -578,11 +578,11 @@ Partial Public Class Frm_Vendita
                 ' New rows go on top, and the button state follows the table's row count.
                 tableReale.Rows.InsertAt(rigaOrd, 0)
                 bTableReale_vuota = False
-                btnParAdd = btnInvia
+                btnParAdd = btnInviaAss
                 btnParRemove = btnRemove
                 abilita_remove_invia(True, btnParAdd, btnParRemove, tableReale.Rows.Count)
                 btnRemove = btnParRemove
-                btnInvia = btnParAdd
+                btnInviaAss = btnParAdd
                 titolo_prelevate(1)
                 'impostazione dei controlli
                 inizializza1()
@@ -594,11 +594,11 @@ Partial Public Class Frm_Vendita
                     aggiorna_qta_reale(Pez.sMetri, labMtPezze.Text, True)
                     tableReale.Rows.InsertAt(rigaOrd, 0)
                     bTableReale_vuota = False
-                    btnParAdd = btnInvia
+                    btnParAdd = btnInviaAss
                     btnParRemove = btnRemove
                     abilita_remove_invia(True, btnParAdd, btnParRemove, tableReale.Rows.Count)
                     btnRemove = btnParRemove
-                    btnInvia = btnParAdd
+                    btnInviaAss = btnParAdd
                     titolo_prelevate(1)
                     'impostazione dei controlli
                     inizializza1()

@@ -290,9 +290,7 @@ Partial Public Class Frm_Vendita : Inherits System.Windows.Forms.Form
                     txQuantita = Mod_InvioBradaren.decodifica_qta(tableReale.Rows(i).Item("Quantita"), 8)
                 End If
             Else
-                ' The offline list reads column "Quantita" and the normal list reads "Quantità";
-                ' both names must stay as they are.
-                txQuantita = Mod_InvioBradaren.decodifica_qta(tableReale.Rows(i).Item("Quantità"), 8)
+                txQuantita = Mod_InvioBradaren.decodifica_qta(tableReale.Rows(i).Item("Quantita"), 8)
             End If
             Call inserisci_sigla_disposizione(Dsp.sSigla, Dsp.sDisposizione)
             ' The disposition line number is padded to three digits, so "7" is sent as "007".

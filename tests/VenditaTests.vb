@@ -80,4 +80,32 @@ Public Class VenditaTests
         Assert.Equal("0003010001", Campo(r(1), 23) & Campo(r(1), 26))
     End Sub
 
+    <Fact>
+    Public Sub Associazione_tolleranza_rifiutata_e_accettata()
+        AvviaProgramma()
+        ApriMovimento("Pezze", "Associazione")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Vendita)()
+               Assert.Equal("5", f.txtTolleranza.Text)
+               Scansiona(f.txtDisposizione, "A000301001")
+               Assert.Equal("100", f.labMtDispo.Text)
+               Scansiona(f.txtOper, "1013")
+               Scansiona(f.txtOper, "1003")
+               Assert.Equal("55", f.labMtPezze.Text)
+               f.txtTolleranza.Text = "20"
+               Scansiona(f.txtOper, "1003")
+               Assert.Equal("115", f.labMtPezze.Text)
+               f.btnInviaAss.PerformClick()
+           End Sub)
+        Assert.True(Messaggio("superano i metri della disposizione"))
+        Dim r = Ricevuti()
+        Assert.Equal(2, r.Count)
+        Assert.Equal("PA", Campo(r(0), 3) & Campo(r(0), 4))
+        Assert.Equal("PA00000301001", Campo(r(0), 9) & Campo(r(0), 10) & Campo(r(0), 11) & Campo(r(0), 12))
+        Assert.Equal("001013", Campo(r(0), 14))
+        Assert.Equal("0000005500", Campo(r(0), 28))
+        Assert.Equal("001003", Campo(r(1), 14))
+        Assert.Equal("0000006000", Campo(r(1), 28))
+    End Sub
+
 End Class
