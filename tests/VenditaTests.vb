@@ -108,4 +108,47 @@ Public Class VenditaTests
         Assert.Equal("0000006000", Campo(r(1), 28))
     End Sub
 
+    <Fact>
+    Public Sub Invio_in_orditura_pezze_scatole_filato()
+        AvviaProgramma()
+        ApriMovimento("Pezze", "Invio in orditura")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Vendita)()
+               Scansiona(f.txtDisposizione, "D000202")
+               Scansiona(f.txtOper, "1007")
+               Scansiona(f.txtOper, "1008")
+               f.btnInvia.PerformClick()
+           End Sub)
+        Dim r = Ricevuti()
+        Assert.Equal(2, r.Count)
+        Assert.Equal("PD", Campo(r(0), 3) & Campo(r(0), 4))
+        Assert.Equal("D00000202", Campo(r(0), 10) & Campo(r(0), 11))
+        Assert.Equal({"001007", "001008"}, r.Select(Function(x) Campo(x, 14)).OrderBy(Function(x) x).ToArray)
+
+        AvviaProgramma()
+        ApriMovimento("Scatole", "Invio in orditura")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Vendita)()
+               Scansiona(f.txtDisposizione, "D000203")
+               Scansiona(f.txtOper, "1011")
+               f.btnInvia.PerformClick()
+           End Sub)
+        r = Ricevuti()
+        Assert.Equal(1, r.Count)
+        Assert.Equal("SD", Campo(r(0), 3) & Campo(r(0), 4))
+        Assert.Equal("00001011", Campo(r(0), 21))
+
+        ' Yarn: the code goes as far as accepting the disposition (DispoFilati).
+        AvviaProgramma()
+        ApriMovimento("Filato", "Invio in orditura")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Vendita)()
+               Scansiona(f.txtDisposizione, "D000202")
+               Assert.True(Messaggio("La disposizione non esiste o non è prelevabile"))
+               Assert.False(f.txtOper.Enabled)
+               Scansiona(f.txtDisposizione, "D000201")
+               Assert.True(f.txtOper.Enabled)
+           End Sub)
+    End Sub
+
 End Class
