@@ -215,19 +215,19 @@ Public Class Frm_Etichetta
         End If
         check_value_numerico(txtPrinter, 2, True)
     End Sub
-    Private Sub txtPrinter_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPrinter_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrinter.LostFocus
         If bMsgAttivo Then
             Exit Sub
         End If
         check_value_numerico(txtPrinter, 2, True)
     End Sub
-    Private Sub txtCopie_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCopie_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCopie.LostFocus
         If bMsgAttivo Then
             Exit Sub
         End If
         check_value_numerico(txtCopie, 2, True)
     End Sub
-    Private Sub txtCopie_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCopie_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCopie.KeyPress
         If Asc(e.KeyChar) <> 13 Then
             Exit Sub
         End If
