@@ -786,9 +786,8 @@ Public Class Frm_Assegnazione
         errDBSql = False
         TableRicerca = Nothing
         bBollaInserita = False
-        ' The loop repeats the whole pass only when invio_fine fails. Rows sent successfully were
-        ' already deleted, so a retry resends only the rows still in the list. An exception leaves
-        ' the loop for good.
+        ' The pass runs once: rows that could not be sent stay in the list (queued by
+        ' invio_riga_bradaren when there is no network) for the next Invia.
         Do
 
             bBollaDaChiudere = False
@@ -907,7 +906,6 @@ Public Class Frm_Assegnazione
                 Else
                     ' Bottoni insert update delete not visible
                     abilita_remove_invia(True, btnInvia, btnRemove, iNrPezze)
-                    Continue Do
                 End If
             Catch ex1 As Exception
                 System.Windows.Forms.Cursor.Current = Cursors.Default

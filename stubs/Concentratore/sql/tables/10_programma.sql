@@ -110,7 +110,10 @@ INSERT INTO GestioneCampi VALUES
 (4,12,1,'abilitato','n','n','n','n',NULL,NULL),
 (1,12,1,'abilitato','n','n','n','n',NULL,NULL),
 (2,17,1,'abilitato','n','n','n','n',NULL,NULL),
-(2,13,1,'magazzino_in','s','s','n','s','MAG001',NULL),
+-- N with S (Frm_Assegnazione): warehouses and causale fixed (Flag_Set), as the form keeps its boxes hidden
+(2,13,1,'magazzino_in','n','n','s','n','MAG001',NULL),
+(2,13,1,'magazzino_out','n','n','s','n','MAG001',NULL),
+(2,13,1,'causale','n','n','s','n','VE',NULL),
 (1,13,1,'magazzino_in','s','s','n','s','MAG001',NULL),
 -- 0/1 Carico/Scarico: campionario A (Frm_ArtCol: warehouse), beams B (Frm_CaricoScarico); 2 Lavorazioni; R Resi
 (8,14,1,'magazzino_in','s','s','n','s','MAG001',NULL),

@@ -1,0 +1,48 @@
+''' <summary>B14 Assegnazione scatole (Frm_Assegnazione), B15 Assegnazione pezze (Frm_AssegnDorneren).</summary>
+Public Class AssegnazioneTests
+
+    Private Shared Function Campo(ByVal record As String, ByVal n As Integer) As String
+        Return InventarioTests.Campo(record, n)
+    End Function
+
+    <Fact>
+    Public Sub Assegnazione_scatole_a_rigo_ordine()
+        AvviaProgramma()
+        ApriMovimento("Scatole", "Assegnazione")
+        Try
+            Ui(Sub()
+                   Dim f = Aperto(Of Frm_Assegnazione)()
+                   Scansiona(f.txtOrd, "0003990001")
+                   Scansiona(f.txtOrd, "0003020001")
+                   Assert.Equal("ART00002", f.txtArtCons.Text)
+                   Scansiona(f.txtOper, "1006")
+                   Scansiona(f.txtOper, "1005")
+                   Scansiona(f.txtOper, "1003")
+                   Scansiona(f.txtOper, "1004")
+                   bConnessione_LAN = False
+                   f.btnInvia.PerformClick()
+               End Sub)
+        Finally
+            bConnessione_LAN = True
+        End Try
+        Assert.True(Messaggio("Ordine 000399 Rigo 0001 non trovato"))
+        Assert.True(Messaggio("La scatola appartiene al magazzino MAG002"))
+        Assert.True(Messaggio("Scatola non esiste o non è assegnabile"))
+        ' Without the network each box is queued once and stays in the list.
+        Dim coda As New MovPalmDataSetTableAdapters.ConnessioneAssenteBradarenTableAdapter
+        Assert.Equal(2, coda.NumRigheTab)
+        Assert.Empty(Ricevuti())
+        Ui(Sub() Aperto(Of Frm_Assegnazione)().btnInvia.PerformClick())
+        Dim r = Ricevuti()
+        Assert.Equal(2, r.Count)
+        Assert.Equal("SNVE", Campo(r(0), 3) & Campo(r(0), 4) & Campo(r(0), 5))
+        Assert.Equal("00001003", Campo(r(0), 21))
+        Assert.Equal("000302", Campo(r(0), 23))
+        Assert.Equal("0001", Campo(r(0), 26))
+        Assert.Equal("0000001200", Campo(r(0), 28))
+        Assert.Equal("MAG001MAG001", Campo(r(0), 31) & Campo(r(0), 32))
+        Assert.Equal("SE", Campo(r(0), 35) & Campo(r(1), 35))
+        Assert.Equal("00001004", Campo(r(1), 21))
+    End Sub
+
+End Class
