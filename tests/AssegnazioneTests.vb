@@ -45,4 +45,46 @@ Public Class AssegnazioneTests
         Assert.Equal("00001004", Campo(r(1), 21))
     End Sub
 
+    <Fact>
+    Public Sub Assegnazione_pezze_intera_parziale_e_lista()
+        AvviaProgramma()
+        ApriMovimento("Pezze", "Assegnazione")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_AssegnDorneren)()
+               Scansiona(f.txtOrd, "0003990001")
+               Scansiona(f.txtOrd, "0003010001")
+               Assert.Equal("ART00001", f.txtArt.Text)
+               Scansiona(f.txtPezza, "1011")
+               Scansiona(f.txtPezza, "1007")
+               Assert.Equal("55", f.txtQtaPez.Text)
+               f.btnOkPez.PerformClick()
+               ' "?": the pieces of the order's article and colour; one is taken in part.
+               f.btnPnl.PerformClick()
+               Assert.True(f.dgPezzeDa.Visible)
+               f.dgPezzeDa.CurrentRowIndex = 3
+               GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.dgPezzeDa, {EventArgs.Empty})
+               Assert.Equal("001008", f.lblPez.Text)
+               Scansiona(f.txtQtaPez, "60")
+               Assert.Equal("52", f.txtQtaPez.Text)
+               f.txtQtaPez.Text = "30"
+               f.btnOkPez.PerformClick()
+               Assert.Equal("85", f.txtQta.Text)
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.True(Messaggio("Ordine 000399 Rigo 0001 non trovato"))
+        Assert.True(Messaggio("Pezza non esiste o non è assegnabile"))
+        Assert.True(Messaggio("Metri pezza errati"))
+        Dim r = Ricevuti()
+        Assert.Equal(2, r.Count)
+        Assert.Equal("PNVE", Campo(r(0), 3) & Campo(r(0), 4) & Campo(r(0), 5))
+        Assert.Equal("001007", Campo(r(0), 14))
+        Assert.Equal("0000005500", Campo(r(0), 28))
+        Assert.Equal("AS", Campo(r(0), 34) & Campo(r(0), 35))
+        Assert.Equal("0003010001", Campo(r(0), 23) & Campo(r(0), 26))
+        Assert.Equal("MAG001", Campo(r(0), 31))
+        Assert.Equal("001008", Campo(r(1), 14))
+        Assert.Equal("0000003000", Campo(r(1), 28))
+        Assert.Equal("A ", Campo(r(1), 34) & Campo(r(1), 35))
+    End Sub
+
 End Class

@@ -115,6 +115,7 @@ INSERT INTO GestioneCampi VALUES
 (2,13,1,'magazzino_out','n','n','s','n','MAG001',NULL),
 (2,13,1,'causale','n','n','s','n','VE',NULL),
 (1,13,1,'magazzino_in','s','s','n','s','MAG001',NULL),
+(1,13,1,'causale','n','n','s','n','VE',NULL),
 -- 0/1 Carico/Scarico: campionario A (Frm_ArtCol: warehouse), beams B (Frm_CaricoScarico); 2 Lavorazioni; R Resi
 (8,14,1,'magazzino_in','s','s','n','s','MAG001',NULL),
 (8,15,1,'magazzino_in','s','s','n','s','MAG001',NULL),
