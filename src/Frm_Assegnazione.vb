@@ -70,6 +70,7 @@ Public Class Frm_Assegnazione
             crea_table_Ordini()
         End If
         ' Configura la form
+        inizializza_variabili_configurazione_form()
         configura_form(boxMagIn, boxCau, boxMagOut, True, True)
 
         ' Passaggio merce tra magazzini puo' non prevedere il magazzino in ingresso
