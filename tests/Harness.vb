@@ -72,13 +72,13 @@ Public Module Harness
         For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList
             If Not f.GetType.Name.Contains("MessageBox") OrElse Not f.Visible Then Continue For
             Dim testo As String = f.Text
-            For Each campo In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
-                If campo.FieldType Is GetType(String) Then testo &= "|" & CStr(campo.GetValue(f))
+            For Each membro In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+                If membro.FieldType Is GetType(String) Then testo &= "|" & CStr(membro.GetValue(f))
             Next
             Messaggi.Add(testo)
-            Dim voluta = If(Risposte.Count > 0, Risposte.Dequeue(), DialogResult.Yes)
             Dim bottoni = TuttiControlli(f).OfType(Of Button).ToList
-            Dim scelto = If(bottoni.FirstOrDefault(Function(b) b.DialogResult = voluta), bottoni.FirstOrDefault())
+            Dim voluta = If(Risposte.Count > 0 AndAlso bottoni.Count > 1, Risposte.Dequeue(), DialogResult.Yes)
+            Dim scelto = If(bottoni.FirstOrDefault(Function(b) b.DialogResult = voluta OrElse b.Text = voluta.ToString), bottoni.FirstOrDefault())
             If scelto IsNot Nothing Then scelto.PerformClick() Else f.Close()
         Next
     End Sub
@@ -213,6 +213,24 @@ Public Module Harness
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {tasto})
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {New KeyPressEventArgs(ChrW(13))})
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {tasto})
+    End Sub
+
+    ''' <summary>Field n of a record of crea_dati_bradaren (widths of inizializza_dati_bradaren).</summary>
+    Public Function Campo(ByVal record As String, ByVal n As Integer) As String
+        Dim larghezze() As Integer = {3, 3, 3, 1, 1, 2, 1, 8, 6, 1, 1, 8, 3, 3, 6, 8, 6, 6, 6, 2, 6, 8, 6, 6, 6, 1, 4, 6,
+            10, 5, 6, 6, 6, 1, 1, 1, 1, 8, 4, 10, 12, 8, 6, 8, 6, 2, 4, 7, 8, 6}
+        Dim inizio = larghezze.Take(n).Sum()
+        Return record.Substring(inizio, larghezze(n))
+    End Function
+
+    ''' <summary>Fields n of the record joined by "|".</summary>
+    Public Function Campi(ByVal record As String, ByVal ParamArray n As Integer()) As String
+        Return String.Join("|", n.Select(Function(i) Campo(record, i)))
+    End Function
+
+    ''' <summary>Clicks a control that has no PerformClick (a picture, a grid, a label).</summary>
+    Public Sub Clicca(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ''' <summary>The open form of the given type, or Nothing.</summary>

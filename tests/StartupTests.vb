@@ -13,8 +13,57 @@ Public Class StartupTests
                Assert.True(bOpImporta)
            End Sub)
         Assert.True(File.Exists("/configurazione/MovMag.sdf"))
+        Dim ds As New MovPalmDataSet
+        Call New MovPalmDataSetTableAdapters.UtentiTableAdapter().Fill(ds.Utenti)
+        Assert.Equal(2, ds.Utenti.Rows.Count)
         Assert.True(max_num_operazioni >= 9)
         Assert.Equal("001", Sys.sDitta)
+    End Sub
+
+    <Fact>
+    Public Sub Avvio_con_db_pieno_non_reimporta_e_download_dati_utente_si()
+        AvviaProgramma()
+        Hub("update Utenti set Password = '7' where CodiceUtente = 'UNO'")
+        AvviaProgramma(nuovoDb:=False)
+        Hub("update Utenti set Password = '7' where CodiceUtente = 'UNO'")
+        Risposte.Enqueue(DialogResult.No)
+        Login("UNO", "7")
+        Assert.True(Messaggio("Utente non trovato"))
+        Ui(Sub() Global.MovMag.My.MyProject.Forms.Frm_Utente.Sincronizza.PerformClick())
+        Assert.True(Messaggio("Aggiornamento completato"))
+        Login("UNO", "7")
+        Ui(Sub() Assert.NotNull(Aperto(Of Frm_Inventario)()))
+    End Sub
+
+    <Fact>
+    Public Sub Configurazione_errata_o_mancante_da_errore()
+        AvviaHub()
+        ScriviConfig()
+        File.WriteAllText("/configurazione/MovMag.txt", File.ReadAllText("/configurazione/MovMag.txt").Replace("URL:", "INDIRIZZO:"))
+        Ui(Sub()
+               Messaggi.Clear()
+               Fr_attesa = New Frm_attesa
+               Fr_attesa.ShowDialog()
+           End Sub)
+        Assert.True(Messaggio("Errore fatale 2"))
+        File.Delete("/configurazione/MovMag.txt")
+        Ui(Sub()
+               Fr_attesa = New Frm_attesa
+               Fr_attesa.ShowDialog()
+           End Sub)
+        Assert.True(Messaggio("Manca il file di configurazione"))
+    End Sub
+
+
+    <Fact>
+    Public Sub Uscita_dal_login_chiude_il_programma()
+        AvviaProgramma()
+        Risposte.Enqueue(DialogResult.No)
+        Ui(Sub() Clicca(Global.MovMag.My.MyProject.Forms.Frm_Utente.picShutdown))
+        Ui(Sub() Assert.NotNull(Aperto(Of Frm_Utente)()))
+        Ui(Sub() Clicca(Global.MovMag.My.MyProject.Forms.Frm_Utente.picShutdown))
+        Assert.True(Messaggio("Confermi la chiusura del programma"))
+        Ui(Sub() Assert.Null(Aperto(Of Frm_Utente)()))
     End Sub
 
     <Fact>

@@ -150,7 +150,8 @@ INSERT INTO GestioneCampi VALUES
 (6,6,1,'magazzino_in','s','s','n','s','MAG001',NULL),
 (6,6,1,'ubicazione','s','s','n','n',NULL,NULL),
 (6,6,1,'quantita','s','s','n','n',NULL,NULL),
-(6,2,1,'magazzino_in','s','s','n','s','MAG001',NULL),
+-- V with T opens Frm_VenditaMali, whose warehouse box is hidden: a set value (Flag_set)
+(6,2,1,'magazzino_in','n','n','s','n','MAG001',NULL),
 (6,2,1,'ubicazione','s','s','n','n',NULL,NULL),
 (6,2,1,'quantita','s','s','n','n',NULL,NULL),
 -- user 2 (UNO): only Pezze / Inventario
@@ -267,3 +268,6 @@ INSERT INTO A_Velocizza VALUES
 CREATE TABLE Ricevuti (id integer primary key autoincrement, procedura nvarchar(20), specula nvarchar(2),
     progw2p nvarchar(6), record nvarchar(250), com1 nvarchar(60), com2 nvarchar(60),
     utente nvarchar(8), ora nvarchar(30));
+
+-- R Resi (Frm_Resi): the warehouse the garments come back from (its choice opens the customer).
+INSERT INTO GestioneCampi VALUES (6,16,1,'magazzino_out','s','s','n','s',NULL,NULL);

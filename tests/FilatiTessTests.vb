@@ -1,0 +1,71 @@
+Imports System.Reflection
+
+''' <summary>The fields of the record crea_dati_bradaren builds (Mod_InvioBradaren.vb), for the tests.</summary>
+''' <summary>B10 Filati in tessitura, invio and rientro (Frm_FilatiTess).</summary>
+Public Class FilatiTessTests
+
+
+    <Fact>
+    Public Sub Invio_per_lotto_e_rientro_dal_tessitore()
+        AvviaProgramma()
+        ' Bit 1 of Sistema.InvioFilatiTess: the list is kept by lot (partita and bagno).
+        Sys.iInvioFilatiTess = 1
+        ApriMovimento("Filato", "Invio in tessitura")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_FilatiTess)()
+               Scansiona(f.txtOper, "000299")
+               Assert.True(Messaggio("Dispo 000299 non esiste"))
+               Scansiona(f.txtOper, "000201")
+               Dim lista = CType(f.dgArtCol.DataSource, DataTable)
+               Assert.Equal(3, lista.Rows.Count)
+               Assert.Equal("000124", lista.Rows(2)("Partita"))
+               Assert.Equal("10", lista.Rows(0)("Prel"))
+               ' The list row of lot 000124 shows where that lot lies.
+               f.dgArtCol.CurrentRowIndex = 2
+               Clicca(f.dgArtCol)
+               Assert.True(f.dgUbicaz.Visible)
+               Dim posti = CType(f.dgUbicaz.DataSource, DataTable)
+               Assert.Equal(1, posti.Rows.Count)
+               Assert.Equal("C03001", posti.Rows(0)("Ubicazione"))
+               f.btnNoUbicaz.PerformClick()
+               Scansiona(f.txtFilato, "000000100002")
+               f.txtQta.Text = "30"
+               f.btnOk.PerformClick()
+               Assert.Equal("30", lista.Rows(2)("Prel"))
+               Assert.Equal("10", lista.Rows(0)("Prel"))
+               f.btnInvia.PerformClick()
+           End Sub)
+        Dim r = Ricevuti().Single()
+        Assert.Equal("FT", Campo(r, 3) & Campo(r, 4))
+        Assert.Equal("TR", Campo(r, 5))
+        Assert.Equal("FIL00001", Campo(r, 15))
+        Assert.Equal("000124000046", Campo(r, 17) & Campo(r, 18))
+        Assert.Equal("000201", Campo(r, 27))
+        Assert.Equal("0000003000", Campo(r, 28))
+        Assert.Equal("MAG002MAG001", Campo(r, 31) & Campo(r, 32))
+
+        AvviaProgramma()
+        ApriMovimento("Filato", "Rientro da tessitura")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_FilatiTess)()
+               Scansiona(f.txtOper, "000203")
+               Dim lista = CType(f.dgArtCol.DataSource, DataTable)
+               Assert.Equal(2, lista.Rows.Count)
+               f.dgArtCol.CurrentRowIndex = 1
+               Clicca(f.dgArtCol)
+               f.txtQta.Text = "5"
+               f.btnOk.PerformClick()
+               Assert.Equal("5", lista.Rows(1)("Prel"))
+               f.btnInvia.PerformClick()
+           End Sub)
+        r = Ricevuti().Single()
+        Assert.Equal("FE", Campo(r, 3) & Campo(r, 4))
+        Assert.Equal("RI", Campo(r, 5))
+        Assert.Equal("FIL00002", Campo(r, 15))
+        Assert.Equal("000125000047", Campo(r, 17) & Campo(r, 18))
+        Assert.Equal("000203", Campo(r, 27))
+        Assert.Equal("0000000500", Campo(r, 28))
+        Assert.Equal("MAG001MAG002", Campo(r, 31) & Campo(r, 32))
+    End Sub
+
+End Class
