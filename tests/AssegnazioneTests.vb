@@ -1,10 +1,6 @@
 ''' <summary>B14 Assegnazione scatole (Frm_Assegnazione), B15 Assegnazione pezze (Frm_AssegnDorneren).</summary>
 Public Class AssegnazioneTests
 
-    Private Shared Function Campo(ByVal record As String, ByVal n As Integer) As String
-        Return InventarioTests.Campo(record, n)
-    End Function
-
     <Fact>
     Public Sub Assegnazione_scatole_a_rigo_ordine()
         AvviaProgramma()
@@ -62,7 +58,7 @@ Public Class AssegnazioneTests
                f.btnPnl.PerformClick()
                Assert.True(f.dgPezzeDa.Visible)
                f.dgPezzeDa.CurrentRowIndex = 3
-               GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.dgPezzeDa, {EventArgs.Empty})
+               Clicca(f.dgPezzeDa)
                Assert.Equal("001008", f.lblPez.Text)
                Scansiona(f.txtQtaPez, "60")
                Assert.Equal("52", f.txtQtaPez.Text)

@@ -21,9 +21,9 @@ Public Class EtichettaTests
         Assert.True(Messaggio("Scatola 1003 già definita"))
         Dim r = Ricevuti()
         Assert.Equal(1, r.Count)
-        Assert.Equal("SL", InventarioTests.Campo(r(0), 3) & InventarioTests.Campo(r(0), 4))
-        Assert.Equal("00001003", InventarioTests.Campo(r(0), 21))
-        Assert.Equal("010003", InventarioTests.Campo(r(0), 45) & InventarioTests.Campo(r(0), 46))
+        Assert.Equal("SL", Campo(r(0), 3) & Campo(r(0), 4))
+        Assert.Equal("00001003", Campo(r(0), 21))
+        Assert.Equal("010003", Campo(r(0), 45) & Campo(r(0), 46))
     End Sub
 
 End Class

@@ -79,12 +79,4 @@ Public Class InventarioTests
         Assert.Equal("0150000", Campo(r(0), 47))
     End Sub
 
-    ''' <summary>Field n of a record of crea_dati_bradaren (widths of inizializza_dati_bradaren).</summary>
-    Friend Shared Function Campo(ByVal record As String, ByVal n As Integer) As String
-        Dim larghezze() As Integer = {3, 3, 3, 1, 1, 2, 1, 8, 6, 1, 1, 8, 3, 3, 6, 8, 6, 6, 6, 2, 6, 8, 6, 6, 6, 1, 4, 6,
-            10, 5, 6, 6, 6, 1, 1, 1, 1, 8, 4, 10, 12, 8, 6, 8, 6, 2, 4, 7, 8, 6}
-        Dim inizio = larghezze.Take(n).Sum()
-        Return record.Substring(inizio, larghezze(n))
-    End Function
-
 End Class

@@ -1,10 +1,6 @@
 ''' <summary>B2 Vendita, B3 Associazione, B4 Invio in orditura (Frm_Vendita).</summary>
 Public Class VenditaTests
 
-    Private Shared Function Campo(ByVal record As String, ByVal n As Integer) As String
-        Return InventarioTests.Campo(record, n)
-    End Function
-
     <Fact>
     Public Sub Vendita_scatole_e_pezze_con_PezzaAlternativa_0_e_1()
         ' Boxes: a disposition that does not exist, then the pick of one box (twice scanned).
