@@ -787,8 +787,8 @@ Public Class Frm_Assegnazione
         errDBSql = False
         TableRicerca = Nothing
         bBollaInserita = False
-        ' The pass runs once: rows that could not be sent stay in the list (queued by
-        ' invio_riga_bradaren when there is no network) for the next Invia.
+        ' The pass runs once: rows that could not be sent (queued by invio_riga_bradaren) stay in
+        ' the list.
         Do
 
             bBollaDaChiudere = False
