@@ -70,6 +70,7 @@ Public Class Frm_Assegnazione
             crea_table_Ordini()
         End If
         ' Configura la form
+        inizializza_variabili_configurazione_form()
         configura_form(boxMagIn, boxCau, boxMagOut, True, True)
 
         ' Passaggio merce tra magazzini puo' non prevedere il magazzino in ingresso
@@ -786,9 +787,8 @@ Public Class Frm_Assegnazione
         errDBSql = False
         TableRicerca = Nothing
         bBollaInserita = False
-        ' The loop repeats the whole pass only when invio_fine fails. Rows sent successfully were
-        ' already deleted, so a retry resends only the rows still in the list. An exception leaves
-        ' the loop for good.
+        ' The pass runs once: rows that could not be sent (queued by invio_riga_bradaren) stay in
+        ' the list.
         Do
 
             bBollaDaChiudere = False
@@ -907,7 +907,6 @@ Public Class Frm_Assegnazione
                 Else
                     ' Bottoni insert update delete not visible
                     abilita_remove_invia(True, btnInvia, btnRemove, iNrPezze)
-                    Continue Do
                 End If
             Catch ex1 As Exception
                 System.Windows.Forms.Cursor.Current = Cursors.Default
