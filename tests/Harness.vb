@@ -174,6 +174,7 @@ Public Module Harness
                Messaggi.Clear()
                Risposte.Clear()
                Fr_attesa = New Frm_attesa
+               If MenuSet.IsDisposed Then MenuSet = New Frm_SetUp
                Global.MovMag.My.MyProject.Forms.Frm_Utente.Show()
            End Sub)
     End Sub
@@ -231,6 +232,11 @@ Public Module Harness
     ''' <summary>Clicks a control that has no PerformClick (a picture, a grid, a label).</summary>
     Public Sub Clicca(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The "Indietro" item of the form's menu, as the user presses it.</summary>
+    Public Sub Indietro(ByVal f As Form)
+        f.Menu.MenuItems(0).PerformClick()
     End Sub
 
     ''' <summary>The open form of the given type, or Nothing.</summary>

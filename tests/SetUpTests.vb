@@ -3,12 +3,10 @@ Public Class SetUpTests
 
     ''' <summary>
     ''' Starts the program and logs in; ADMIN (several operations) goes back from the operations
-    ''' menu, which shows the set-up menu. MenuSet is made anew when AvviaProgramma closed the
-    ''' one of an earlier test (the program itself starts once and never closes it).
+    ''' menu, which shows the set-up menu.
     ''' </summary>
     Private Function ApriSetUp(Optional ByVal nuovoDb As Boolean = True) As Frm_SetUp
         AvviaProgramma(nuovoDb)
-        Ui(Sub() If MenuSet.IsDisposed Then MenuSet = New Frm_SetUp)
         Login("ADMIN", "1")
         Ui(Sub() Indietro(Aperto(Of Frm_Menu_operazioni)()))
         Dim f As Frm_SetUp = Nothing
@@ -16,11 +14,6 @@ Public Class SetUpTests
         Assert.NotNull(f)
         Return f
     End Function
-
-    ''' <summary>The "Indietro" item of the form's menu, as the user presses it.</summary>
-    Private Sub Indietro(ByVal f As Form)
-        f.Menu.MenuItems(0).PerformClick()
-    End Sub
 
     ''' <summary>Queues a piece record the way a send does when the hub cannot be reached.</summary>
     Private Function AccodaPezza(ByVal pezza As String) As String
@@ -52,7 +45,6 @@ Public Class SetUpTests
         Ui(Sub() Assert.Same(MenuSet, Aperto(Of Frm_SetUp)()))
         ' One operation and one movement: back from the movement, then back to work reopens it.
         AvviaProgramma()
-        Ui(Sub() If MenuSet.IsDisposed Then MenuSet = New Frm_SetUp)
         Login("UNO", "2")
         Ui(Sub() Indietro(Aperto(Of Frm_Inventario)()))
         Ui(Sub()

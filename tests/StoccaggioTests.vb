@@ -24,10 +24,10 @@ Public Class StoccaggioTests
         Assert.Equal("MAG001", Campo(r(0), 31))
 
         ' Boxes: back through the menus (Indietro), then two boxes at one location.
-        Ui(Sub() Aperto(Of Frm_Stoccaggio)().Menu.MenuItems(0).PerformClick())
+        Ui(Sub() Indietro(Aperto(Of Frm_Stoccaggio)()))
         Ui(Sub()
                Assert.Null(Aperto(Of Frm_Stoccaggio)())
-               Aperto(Of Frm_Menu_Movimenti)().Menu.MenuItems(0).PerformClick()
+               Indietro(Aperto(Of Frm_Menu_Movimenti)())
            End Sub)
         Ui(Sub() Premi(Aperto(Of Frm_Menu_operazioni)(), "Scatole"))
         Ui(Sub() Premi(Aperto(Of Frm_Menu_Movimenti)(), "Stoccaggio"))

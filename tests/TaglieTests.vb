@@ -53,7 +53,7 @@ Public Class TaglieTests
                f.numQta.Value = 2
                f.btnOkCapo.PerformClick()
                f.btnInviaTutti.PerformClick()
-               f.Menu.MenuItems(0).PerformClick()
+               Indietro(f)
                Assert.Null(Aperto(Of Frm_VenditaMali)())
                Assert.NotNull(Aperto(Of Frm_Menu_Movimenti)())
            End Sub)
