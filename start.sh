@@ -11,4 +11,4 @@ hub=$!
 trap 'kill $hub' EXIT
 sleep 2
 export MONO_IOMAP=all
-if [ -n "${DISPLAY:-}" ]; then mono src/bin/Debug/net48/MovMag.exe; else xvfb-run -a mono src/bin/Debug/net48/MovMag.exe; fi
+if [ -n "${DISPLAY:-}" ]; then mono src/bin/Debug/net48/MovMag.exe; else xvfb-run -a -s "-screen 0 240x320x24" mono src/bin/Debug/net48/MovMag.exe; fi
