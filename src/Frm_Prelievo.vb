@@ -63,8 +63,9 @@ Public Class Frm_Prelievo
         inizializza_variabili_configurazione_form()
         configura_form(boxMagIn, boxCau, boxMagOut, True, True)
 
-        If idOperazSel = idFilato Then
+        If idOperazSel = idFilato Or idOperazSel = idPezze Then
             'in caso di filato per il momento si devono digitare i codici ubicazione
+            ' For pieces it is the layout of the disposition code read with "Scelta Dispo".
             tipo_barcode()
         End If
         crea_table()  'non si può prima chè si devono ancora caricare i dati
@@ -203,8 +204,14 @@ Public Class Frm_Prelievo
         Dim tableStyle As New DataGridTableStyle()
         tableStyle.MappingName = "table"
 
-        If idOperazSel = idPezze Then
+        ' Mag.I and Ubicaz. exist only under the same flags that aggiungi_valori_riga and
+        ' btnInvia_Click test, so the three places must change together.
+        If idOperazSel <> idFilato Then
             crea_colonna_table(table, tableStyle, LabOper.Text, 50)
+            If bUbic_visualizza Then crea_colonna_table(table, tableStyle, "Ubicaz.", 45)
+            If bBoxMagazzino_in Or idMovSel = idInvio Then crea_colonna_table(table, tableStyle, "Mag.I", 45)
+        End If
+        If idOperazSel = idPezze Then
             crea_colonna_table(table, tableStyle, "Articolo", 70)
             crea_colonna_table(table, tableStyle, "Colore", 45)
             crea_colonna_table(table, tableStyle, "Metri", 45)
@@ -222,8 +229,6 @@ Public Class Frm_Prelievo
             crea_colonna_table(table, tableStyle, "Colore", 45)
             crea_colonna_table(table, tableStyle, "Bagno", 45)
             crea_colonna_table(table, tableStyle, "Partita", 45)
-            ' Mag.I and Ubicaz. exist only under the same flags that aggiungi_valori_riga and
-            ' btnInvia_Click test, so the three places must change together.
             If bBoxMagazzino_in Or idMovSel = idInvio Then crea_colonna_table(table, tableStyle, "Mag.I", 45)
             crea_colonna_table(table, tableStyle, "Mag.O", 45)
             If bUbic_visualizza Then crea_colonna_table(table, tableStyle, "Ubicaz.", 45)
@@ -233,7 +238,6 @@ Public Class Frm_Prelievo
             crea_colonna_table(table, tableStyle, "Confezione", 0)
 
         ElseIf idOperazSel = idSubbi Then
-            crea_colonna_table(table, tableStyle, LabOper.Text, 50)
             crea_colonna_table(table, tableStyle, "Articolo", 45)
             crea_colonna_table(table, tableStyle, "Colore", 45)
             crea_colonna_table(table, tableStyle, "Bagno", 0)
@@ -968,7 +972,7 @@ Public Class Frm_Prelievo
             Else
                 Trovato = False
                 For ii = 0 To boxMagOut.Items.Count - 1
-                    If Pez.sMagazzino.ToString = boxMagOut.Items.Item(ii).ToString.Substring(0, 6) Then
+                    If sMag = boxMagOut.Items.Item(ii).ToString.Substring(0, 6) Then
                         Trovato = True
                         Exit For
                     End If
