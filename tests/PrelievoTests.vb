@@ -125,4 +125,30 @@ Public Class PrelievoTests
         Assert.Equal("B02001MAG002MAG001", CampoRecord(r(0), "Ubicazione") & CampoRecord(r(0), "MagIn") & CampoRecord(r(0), "MagOut"))
     End Sub
 
+    <Fact>
+    Public Sub Invio_pezze_in_lavorazione_con_velocizza()
+        AvviaProgramma()
+        ApriMovimento("Pezze", "Invio")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Prelievo)()
+               f.boxVel.SelectedIndex = 1
+               f.chkStampa.Checked = True
+               f.txtCopie.Text = "2"
+               Scansiona(f.txtOper, "1005")
+               Scansiona(f.txtOper, "1001")
+               Scansiona(f.txtOper, "1002")
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.True(Messaggio("Pezza non proviene dal magazzino MAG001"))
+        Dim r = Ricevuti()
+        Assert.Equal({"001001", "001002"}, r.Select(Function(x) CampoRecord(x, "Pezza")))
+        Assert.Equal("TR", CampoRecord(r(0), "Causale"))
+        Assert.Equal("MAG002", CampoRecord(r(0), "MagIn"))
+        Assert.Equal("I ", CampoRecord(r(0), "Flag1") & CampoRecord(r(0), "Flag2"))
+        Assert.Equal("IE", CampoRecord(r(1), "Flag1") & CampoRecord(r(1), "Flag2"))
+        Assert.Equal("010002", CampoRecord(r(1), "Printer") & CampoRecord(r(1), "NrCopie"))
+        Assert.Equal(Format(Now, "ddMMyy"), CampoRecord(r(1), "DataMand"))
+        Assert.Equal(CampoRecord(r(0), "NrMand"), CampoRecord(r(1), "NrMand"))
+    End Sub
+
 End Class
