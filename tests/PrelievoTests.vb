@@ -1,24 +1,3 @@
-''' <summary>Fields of the fixed-width record crea_dati_bradaren builds (Mod_InvioBradaren.vb).</summary>
-Friend Module TracciatoBradaren
-
-    Private ReadOnly campi As String() = {"Record", "Ditta", "Divisione", "Operazione", "Movimento", "Causale",
-        "SiglaMandato", "Data", "Ora", "TipoDispo", "SiglaDispo", "NumeroDispo", "RigoDispo", "RigoImpegno",
-        "Pezza", "Articolo", "Colore", "Partita", "Bagno", "Confezione", "Ordine", "Scatola", "ProgrScatola",
-        "OrdineCliente", "Cliente", "TipoOrdine", "ProgrOrdine", "Telata", "Quantita", "Colli", "Ubicazione",
-        "MagIn", "MagOut", "FlagOffline", "Flag1", "Flag2", "Flag3", "Utente", "Taglia", "Carrello", "Libero",
-        "UtenteBradaren", "OrdineST", "ScatolaST", "ProgrScatolaST", "Printer", "NrCopie", "Metri", "NrMand", "DataMand"}
-    Private ReadOnly larghezze As Integer() = {3, 3, 3, 1, 1, 2, 1, 8, 6, 1, 1, 8, 3, 3, 6, 8, 6, 6, 6, 2, 6, 8, 6,
-        6, 6, 1, 4, 6, 10, 5, 6, 6, 6, 1, 1, 1, 1, 8, 4, 10, 12, 8, 6, 8, 6, 2, 4, 7, 8, 6}
-
-    ''' <summary>The named field of a record (sample Sistema: ditta "001", sigla "ABC").</summary>
-    Public Function CampoRecord(ByVal record As String, ByVal nome As String) As String
-        Dim i = Array.IndexOf(campi, nome)
-        Dim inizio = larghezze.Take(i).Sum()
-        Return record.Substring(inizio, larghezze(i))
-    End Function
-
-End Module
-
 ''' <summary>B5 Prelievo and B6 Invio pezze in lavorazione (Frm_Prelievo).</summary>
 Public Class PrelievoTests
 
@@ -39,14 +18,14 @@ Public Class PrelievoTests
         Assert.True(Messaggio("La pezza non esiste"))
         Dim r = Ricevuti()
         Assert.Equal(3, r.Count)
-        Assert.Equal({"001001", "001003", "001004"}, r.Select(Function(x) CampoRecord(x, "Pezza")))
-        Assert.Equal("ART00001", CampoRecord(r(0), "Articolo"))
-        Assert.Equal("0000005000", CampoRecord(r(0), "Quantita"))
-        Assert.Equal("PR", CampoRecord(r(0), "Causale"))
-        Assert.Equal("MAG002", CampoRecord(r(0), "MagIn"))
-        Assert.Equal("A01001", CampoRecord(r(0), "Ubicazione"))
-        Assert.Equal("ubic  ", CampoRecord(r(1), "Ubicazione"))
-        Assert.Equal("A01001", CampoRecord(r(2), "Ubicazione"))
+        Assert.Equal({"001001", "001003", "001004"}, r.Select(Function(x) Campo(x, 14)))
+        Assert.Equal("ART00001", Campo(r(0), 15))
+        Assert.Equal("0000005000", Campo(r(0), 28))
+        Assert.Equal("PR", Campo(r(0), 5))
+        Assert.Equal("MAG002", Campo(r(0), 31))
+        Assert.Equal("A01001", Campo(r(0), 30))
+        Assert.Equal("ubic  ", Campo(r(1), 30))
+        Assert.Equal("A01001", Campo(r(2), 30))
     End Sub
 
     <Fact>
@@ -64,12 +43,12 @@ Public Class PrelievoTests
            End Sub)
         Assert.True(Messaggio("Scatola 1003 già definita"))
         Dim r = Ricevuti()
-        Assert.Equal({"00001003", "00001004"}, r.Select(Function(x) CampoRecord(x, "Scatola")))
-        Assert.Equal("C03001", CampoRecord(r(0), "Ubicazione"))
-        Assert.Equal("MAG002", CampoRecord(r(0), "MagIn"))
-        Assert.Equal(CampoRecord(r(0), "NrMand"), CampoRecord(r(1), "NrMand"))
-        Assert.Equal("000000", CampoRecord(r(0), "Printer") & CampoRecord(r(0), "NrCopie"))
-        Assert.Equal("030002E", CampoRecord(r(1), "Printer") & CampoRecord(r(1), "NrCopie") & CampoRecord(r(1), "Flag2"))
+        Assert.Equal({"00001003", "00001004"}, r.Select(Function(x) Campo(x, 21)))
+        Assert.Equal("C03001", Campo(r(0), 30))
+        Assert.Equal("MAG002", Campo(r(0), 31))
+        Assert.Equal(Campo(r(0), 48), Campo(r(1), 48))
+        Assert.Equal("00|0000", Campi(r(0), 45, 46))
+        Assert.Equal("03|0002|E", Campi(r(1), 45, 46, 35))
     End Sub
 
     <Fact>
@@ -86,7 +65,7 @@ Public Class PrelievoTests
                Assert.True(f.dgF.Visible)
                f.dgF.Focus()
                f.dgF.CurrentRowIndex = 1
-               GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.dgF, {EventArgs.Empty})
+               Clicca(f.dgF)
                Scansiona(f.txtKg, "5")
                f.btnAdd.PerformClick()
                Scansiona(f.txtBagno, "999")
@@ -98,11 +77,11 @@ Public Class PrelievoTests
         Assert.True(Messaggio("Nessun filato trovato"))
         Dim r = Ricevuti()
         Assert.Equal(3, r.Count)
-        Assert.Equal({"C03001", "C03002", "C03002"}, r.Select(Function(x) CampoRecord(x, "Ubicazione")))
-        Assert.Equal({"000123", "000123", "000125"}, r.Select(Function(x) CampoRecord(x, "Partita")))
-        Assert.Equal({"0000003000", "0000000500", "0000000600"}, r.Select(Function(x) CampoRecord(x, "Quantita")))
-        Assert.Equal("FIL00002", CampoRecord(r(2), "Articolo"))
-        Assert.Equal("00003MAG002MAG001", CampoRecord(r(0), "Colli") & CampoRecord(r(0), "MagIn") & CampoRecord(r(0), "MagOut"))
+        Assert.Equal({"C03001", "C03002", "C03002"}, r.Select(Function(x) Campo(x, 30)))
+        Assert.Equal({"000123", "000123", "000125"}, r.Select(Function(x) Campo(x, 17)))
+        Assert.Equal({"0000003000", "0000000500", "0000000600"}, r.Select(Function(x) Campo(x, 28)))
+        Assert.Equal("FIL00002", Campo(r(2), 15))
+        Assert.Equal("00003|MAG002|MAG001", Campi(r(0), 29, 31, 32))
     End Sub
 
     <Fact>
@@ -119,10 +98,10 @@ Public Class PrelievoTests
         Assert.True(Messaggio("Codice Subbio 000299 non definito"))
         Dim r = Ricevuti()
         Assert.Equal(1, r.Count)
-        Assert.Equal("000201ART00001", CampoRecord(r(0), "Partita") & CampoRecord(r(0), "Articolo"))
-        Assert.Equal("0000012000", CampoRecord(r(0), "Quantita"))
-        Assert.Equal("0150000", CampoRecord(r(0), "Metri"))
-        Assert.Equal("B02001MAG002MAG001", CampoRecord(r(0), "Ubicazione") & CampoRecord(r(0), "MagIn") & CampoRecord(r(0), "MagOut"))
+        Assert.Equal("000201|ART00001", Campi(r(0), 17, 15))
+        Assert.Equal("0000012000", Campo(r(0), 28))
+        Assert.Equal("0150000", Campo(r(0), 47))
+        Assert.Equal("B02001|MAG002|MAG001", Campi(r(0), 30, 31, 32))
     End Sub
 
     <Fact>
@@ -141,14 +120,17 @@ Public Class PrelievoTests
            End Sub)
         Assert.True(Messaggio("Pezza non proviene dal magazzino MAG001"))
         Dim r = Ricevuti()
-        Assert.Equal({"001001", "001002"}, r.Select(Function(x) CampoRecord(x, "Pezza")))
-        Assert.Equal("TR", CampoRecord(r(0), "Causale"))
-        Assert.Equal("MAG002", CampoRecord(r(0), "MagIn"))
-        Assert.Equal("I ", CampoRecord(r(0), "Flag1") & CampoRecord(r(0), "Flag2"))
-        Assert.Equal("IE", CampoRecord(r(1), "Flag1") & CampoRecord(r(1), "Flag2"))
-        Assert.Equal("010002", CampoRecord(r(1), "Printer") & CampoRecord(r(1), "NrCopie"))
-        Assert.Equal(Format(Now, "ddMMyy"), CampoRecord(r(1), "DataMand"))
-        Assert.Equal(CampoRecord(r(0), "NrMand"), CampoRecord(r(1), "NrMand"))
+        Assert.Equal({"001001", "001002"}, r.Select(Function(x) Campo(x, 14)))
+        Assert.Equal("TR", Campo(r(0), 5))
+        Assert.Equal("MAG002", Campo(r(0), 31))
+        Assert.Equal("I| ", Campi(r(0), 34, 35))
+        Assert.Equal("I|E", Campi(r(1), 34, 35))
+        Assert.Equal("01|0002", Campi(r(1), 45, 46))
+        Assert.Equal(Format(Now, "ddMMyy"), Campo(r(1), 49))
+        Assert.Equal(Campo(r(0), 48), Campo(r(1), 48))
+        ' Mono's text box of the 15-pixel velocizza combo can loop for ever when the next test
+        ' closes the form (TextBoxBase.CaretMoved); a drop-down list has no text box.
+        Ui(Sub() Aperto(Of Frm_Prelievo)().boxVel.DropDownStyle = ComboBoxStyle.DropDownList)
     End Sub
 
 End Class
