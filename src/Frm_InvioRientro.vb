@@ -583,6 +583,7 @@ Public Class Frm_InvioRientro
         Dim sOra As String
         Dim txNumBolla As String
         Dim bBolla As Boolean
+        Dim iNrPezze As Integer
 
         If MessageBox.Show("Confermi invio dati a Bradaren?", "Invio dati a Bradaren", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.No Then
             Exit Sub
@@ -600,9 +601,9 @@ Public Class Frm_InvioRientro
 
         bBolla = False
 
-        Do
-
+        ' One pass: a row that cannot be sent is queued once by invio_riga_bradaren.
             bErrore = False
+            iNrPezze = table.Rows.Count
 
             For seq = table.Rows.Count - 1 To 0 Step -1
 
@@ -678,8 +679,7 @@ Public Class Frm_InvioRientro
 
                 If invio_riga_bradaren(txRecord, True, "tx2protex") Then
                     ' The row was added and never accepted, so Delete removes it from the table at
-                    ' once. If invio_fine asks for another pass, only the failed rows are sent
-                    ' again.
+                    ' once.
                     table.Rows(seq).Delete()
                 Else
 
@@ -696,8 +696,9 @@ Public Class Frm_InvioRientro
 
             Next
 
-            If idOperazSel = idPezze And table.Rows.Count > 0 Then
-                bol.iNrPezze = table.Rows.Count
+            ' The note covers every piece of this send, the queued ones too.
+            If idOperazSel = idPezze And iNrPezze > 0 Then
+                bol.iNrPezze = iNrPezze
                 bol.sNrFalso = txNrMand
                 bol.sData = txDataMand
                 bol.sNrVero = ""
@@ -708,9 +709,7 @@ Public Class Frm_InvioRientro
 
             bes = invio_fine()
 
-        Loop Until bes
-
-        ' Whatever was not sent when invio_fine accepts is thrown away here.
+        ' Whatever was not sent is in the queue, so the list is emptied.
         Do While table.Rows.Count <> 0
             table.Rows.Remove(table.Rows(0))
         Loop

@@ -1,0 +1,43 @@
+Imports MovMag.MovPalmDataSetTableAdapters
+
+''' <summary>B7 Rientro pezze and B8 Subbi invio/rientro (Frm_InvioRientro).</summary>
+Public Class InvioRientroTests
+
+    Private Function Coda() As List(Of String)
+        Dim ds As New MovPalmDataSet
+        Dim ta As New ConnessioneAssenteBradarenTableAdapter
+        ta.Fill(ds.ConnessioneAssenteBradaren)
+        Return ds.ConnessioneAssenteBradaren.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(1))).ToList
+    End Function
+
+    <Fact>
+    Public Sub Rientro_pezze_con_bolla_e_pezza_accodata_una_volta()
+        AvviaProgramma()
+        ApriMovimento("Pezze", "Rientro in magazzino")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_InvioRientro)()
+               Scansiona(f.txtOper, "9999")
+               Scansiona(f.txtOper, "1005")
+               Scansiona(f.txtOper, "1006")
+               f.btnInvia.PerformClick()
+               f.btnBolla.PerformClick()
+               f.btnBolla.PerformClick()
+           End Sub)
+        Assert.True(Messaggio("Pezza non esiste"))
+        Dim r = Ricevuti()
+        Assert.Equal({"001005", "001006"}, r.Select(Function(x) Campo(x, 14)))
+        Assert.Equal("RI|R|MAG001|MAG002|0003000|0000001100", Campi(r(0), 5, 6, 31, 32, 47, 28))
+        Assert.Equal({"S", "E"}, r.Select(Function(x) Campo(x, 35)))
+        Assert.Equal(Campo(r(0), 48) & Format(Now, "ddMMyy"), Campo(r(1), 48) & Campo(r(1), 49))
+        Dim bolla = Hub("select id from Ricevuti order by id").Rows(0)(0) + 900000
+        Assert.True(Messaggio("Ultimo nr. bolla (2 pezze, data " & Format(Now, "ddMMyy") & ") : " & bolla))
+
+        Ui(Sub() Scansiona(Aperto(Of Frm_InvioRientro)().txtOper, "1006"))
+        FermaHub()
+        Ui(Sub() Aperto(Of Frm_InvioRientro)().btnInvia.PerformClick())
+        Dim q = Coda()
+        Assert.Equal(1, q.Count)
+        Assert.Equal("001006", Campo(q(0), 14))
+    End Sub
+
+End Class
