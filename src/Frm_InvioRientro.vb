@@ -490,7 +490,7 @@ Public Class Frm_InvioRientro
 
                         If Me.txtNrMand.Visible Then
                             Me.txtNrMand.Text = ""
-                            Me.dpData.Text = Now
+                            Me.dpData.Value = Now
                         End If
 
                         ' Reset before carica_telai refills the list.

@@ -40,4 +40,34 @@ Public Class InvioRientroTests
         Assert.Equal("001006", Campo(q(0), 14))
     End Sub
 
+    <Fact>
+    Public Sub Subbi_invio_in_tessitura_e_rientro_da_orditura()
+        AvviaProgramma()
+        ApriMovimento("Subbi", "Invio in tessitura")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_InvioRientro)()
+               Scansiona(f.txtOper, "203")
+               Scansiona(f.txtOper, "201")
+               f.txtNrMand.Text = "123"
+               f.boxTel.SelectedIndex = 1
+               f.btnAdd.PerformClick()
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.True(Messaggio("Disposizione non esiste"))
+        Dim r = Ricevuti()
+        Assert.Equal(1, r.Count)
+        Assert.Equal("000201|TR|T|MAG002|MAG001|T002", Campi(r(0), 27, 5, 6, 31, 32, 26))
+        Assert.Equal("00000123|" & Format(Now, "ddMMyy"), Campi(r(0), 48, 49))
+
+        AvviaProgramma()
+        ApriMovimento("Subbi", "Rientro da orditura")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_InvioRientro)()
+               Scansiona(f.txtOper, "203")
+               f.btnInvia.PerformClick()
+           End Sub)
+        r = Ricevuti()
+        Assert.Equal("000203|RI|O|MAG001|MAG002|0120000|0000010000", Campi(r(0), 27, 5, 6, 31, 32, 47, 28))
+    End Sub
+
 End Class
