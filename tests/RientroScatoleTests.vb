@@ -1,0 +1,39 @@
+''' <summary>B9 Rientro scatole by order and by disposition (Frm_RientroScatole).</summary>
+Public Class RientroScatoleTests
+
+    Private Sub Scatole(ByVal ordine As String, ByVal da As String, ByVal a As String)
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_RientroScatole)()
+               If ordine = "" Then f.chkDispo.Checked = True Else Scansiona(f.txtOrdDsp, ordine)
+               Scansiona(f.txtBolla, "4521")
+               Scansiona(f.txtDataBolla, Format(Now, "ddMMyy"))
+               Scansiona(f.txtUbic, "D01001")
+               Scansiona(f.txtScatolaDa, da)
+               Scansiona(f.txtScatolaA, a)
+               f.btnInvia.PerformClick()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Rientro_scatole_per_ordine_e_per_disposizione()
+        AvviaProgramma()
+        ApriMovimento("Scatole", "Rientro in magazzino")
+        Ui(Sub() Scansiona(Aperto(Of Frm_RientroScatole)().txtOrdDsp, "499"))
+        Assert.True(Messaggio("Ordine 000499 non trovato"))
+        Scatole("401", "2001", "2003")
+        Dim r = Ricevuti()
+        Assert.Equal({"00002001", "00002002", "00002003"}, r.Select(Function(x) Campo(x, 21)))
+        Assert.Equal({"0001", "0001", "0002"}, r.Select(Function(x) Campo(x, 26)))
+        Assert.Equal({"S", " ", "E"}, r.Select(Function(x) Campo(x, 35)))
+        Assert.Equal("CAPO0001|000002|0000001200|D01001|MAG001|000401", Campi(r(0), 15, 16, 28, 30, 31, 23))
+        Assert.Equal("00004521|" & Format(Now, "ddMMyy"), Campi(r(0), 48, 49))
+
+        AvviaProgramma()
+        ApriMovimento("Scatole", "Rientro in magazzino")
+        Scatole("", "2011", "2012")
+        r = Ricevuti()
+        Assert.Equal({"00002011", "00002012"}, r.Select(Function(x) Campo(x, 21)))
+        Assert.Equal("R|00000501|000000|0000000900", Campi(r(0), 10, 11, 23, 28))
+    End Sub
+
+End Class
