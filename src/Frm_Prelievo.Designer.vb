@@ -70,6 +70,9 @@ Partial Class Frm_Prelievo
         'boxVel
         '
         Me.boxVel.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        ' A list, as on the handheld: Mono's text box of an editable 15-pixel combo loops for ever
+        ' when the form closes.
+        Me.boxVel.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.boxVel.Location = New System.Drawing.Point(59, 14)
         Me.boxVel.Name = "boxVel"
         Me.boxVel.Size = New System.Drawing.Size(15, 20)

@@ -128,9 +128,8 @@ Public Class PrelievoTests
         Assert.Equal("01|0002", Campi(r(1), 45, 46))
         Assert.Equal(Format(Now, "ddMMyy"), Campo(r(1), 49))
         Assert.Equal(Campo(r(0), 48), Campo(r(1), 48))
-        ' Mono's text box of the 15-pixel velocizza combo can loop for ever when the next test
-        ' closes the form (TextBoxBase.CaretMoved); a drop-down list has no text box.
-        Ui(Sub() Aperto(Of Frm_Prelievo)().boxVel.DropDownStyle = ComboBoxStyle.DropDownList)
+        Ui(Sub() Indietro(Aperto(Of Frm_Prelievo)()))
+        Ui(Sub() Assert.NotNull(Aperto(Of Frm_Menu_Movimenti)()))
     End Sub
 
 End Class
