@@ -216,6 +216,13 @@ Public Module Harness
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {tasto})
     End Sub
 
+    ''' <summary>The local queue of records for Bradaren, as "idInvio:record".</summary>
+    Public Function Coda() As List(Of String)
+        Dim ds As New MovPalmDataSet
+        Call New MovPalmDataSetTableAdapters.ConnessioneAssenteBradarenTableAdapter().Fill(ds.ConnessioneAssenteBradaren)
+        Return ds.ConnessioneAssenteBradaren.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & ":" & r(1))).ToList
+    End Function
+
     ''' <summary>Field n of a record of crea_dati_bradaren (widths of inizializza_dati_bradaren).</summary>
     Public Function Campo(ByVal record As String, ByVal n As Integer) As String
         Dim larghezze() As Integer = {3, 3, 3, 1, 1, 2, 1, 8, 6, 1, 1, 8, 3, 3, 6, 8, 6, 6, 6, 2, 6, 8, 6, 6, 6, 1, 4, 6,

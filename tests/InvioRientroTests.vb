@@ -3,13 +3,6 @@ Imports MovMag.MovPalmDataSetTableAdapters
 ''' <summary>B7 Rientro pezze and B8 Subbi invio/rientro (Frm_InvioRientro).</summary>
 Public Class InvioRientroTests
 
-    Private Function Coda() As List(Of String)
-        Dim ds As New MovPalmDataSet
-        Dim ta As New ConnessioneAssenteBradarenTableAdapter
-        ta.Fill(ds.ConnessioneAssenteBradaren)
-        Return ds.ConnessioneAssenteBradaren.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(1))).ToList
-    End Function
-
     <Fact>
     Public Sub Rientro_pezze_con_bolla_e_pezza_accodata_una_volta()
         AvviaProgramma()
@@ -37,7 +30,7 @@ Public Class InvioRientroTests
         Ui(Sub() Aperto(Of Frm_InvioRientro)().btnInvia.PerformClick())
         Dim q = Coda()
         Assert.Equal(1, q.Count)
-        Assert.Equal("001006", Campo(q(0), 14))
+        Assert.Equal("001006", Campo(q(0).Substring(2), 14))
     End Sub
 
     <Fact>

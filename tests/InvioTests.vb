@@ -4,13 +4,6 @@ Imports MovMag.MovPalmDataSetTableAdapters
 ''' <summary>Sending records to Bradaren (tx2protex), the local queue, and the RDA path.</summary>
 Public Class InvioTests
 
-    Private Function Coda() As List(Of String)
-        Dim ds As New MovPalmDataSet
-        Dim ta As New ConnessioneAssenteBradarenTableAdapter
-        ta.Fill(ds.ConnessioneAssenteBradaren)
-        Return ds.ConnessioneAssenteBradaren.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & ":" & r(1))).ToList
-    End Function
-
     <Fact>
     Public Sub Record_inviato_o_accodato_e_poi_inviato_dalla_coda()
         AvviaProgramma()
