@@ -106,15 +106,15 @@ Namespace MovPalmDataSetTableAdapters
         End Function
     End Class
 
-    <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
-    Partial Public Class A_ArticoliTableAdapter
+    ''' <summary>
+    ''' What every adapter has, as in the generated ones: a component with a Connection on the
+    ''' local database and ClearBeforeFill for its Fill methods.
+    ''' </summary>
+    Public MustInherit Class LocalTableAdapter
         Inherits Global.System.ComponentModel.Component
 
         Private _connection As SqlCeConnection
         Private _clearBeforeFill As Boolean = True
-
-        Private Const SelectA_Articoli As String = "SELECT idArticolo AS IdArticolo, CodiceArticolo AS Articolo, " & _
-            "DescrizioneArticolo AS DescrizioneArticolo, idFamiglia AS IdFamiglia FROM A_Articoli"
 
         Friend Property Connection() As SqlCeConnection
             Get
@@ -134,6 +134,14 @@ Namespace MovPalmDataSetTableAdapters
                 Me._clearBeforeFill = value
             End Set
         End Property
+    End Class
+
+    <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Partial Public Class A_ArticoliTableAdapter
+        Inherits LocalTableAdapter
+
+        Private Const SelectA_Articoli As String = "SELECT idArticolo AS IdArticolo, CodiceArticolo AS Articolo, " & _
+            "DescrizioneArticolo AS DescrizioneArticolo, idFamiglia AS IdFamiglia FROM A_Articoli"
 
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.A_ArticoliDataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, SelectA_Articoli & " ORDER BY CodiceArticolo")
@@ -163,32 +171,10 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class A_ColoriTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
+        Inherits LocalTableAdapter
 
         Private Const SelectA_Colori As String = "SELECT idColore AS Id, CodiceColore AS Colore, " & _
             "DescrizioneColore AS Descrizione, idArticolo AS idArticolo FROM A_Colori"
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
 
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.A_ColoriDataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, SelectA_Colori & " ORDER BY CodiceColore")
@@ -218,29 +204,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class A_CausaliTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.A_CausaliDataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, _
@@ -254,29 +218,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class A_FamiglieTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.A_FamiglieDataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, _
@@ -290,29 +232,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class A_MagazziniTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.A_MagazziniDataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, _
@@ -326,29 +246,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class A_VelocizzaTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.A_VelocizzaDataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, _
@@ -362,29 +260,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class A_TelaiTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.A_TelaiDataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, "SELECT telaio, fornitore FROM A_Telai")
@@ -407,29 +283,7 @@ Namespace MovPalmDataSetTableAdapters
     ''' <summary>The local queue of records that could not be sent to Bradaren.</summary>
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class ConnessioneAssenteBradarenTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         ''' <summary>In idInvio order, the order the records were queued in.</summary>
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.ConnessioneAssenteBradarenDataTable) As Integer
@@ -463,29 +317,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class SistemaTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.SistemaDataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, _
@@ -498,29 +330,7 @@ Namespace MovPalmDataSetTableAdapters
     ''' <summary>Read by column index in trova_utente: 0 idUtente, 1 CodiceUtente, 2 Password, 4 idUtenteBradaren, 5 stampante.</summary>
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class UtentiTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Fill(ByVal dataTable As MovPalmDataSet.UtentiDataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, _
@@ -530,19 +340,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class TipoOperazioneTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         ''' <summary>The highest operation id: the upper bound of the arrays indexed by operation id.</summary>
         Public Overridable Overloads Function numero_operazioni() As Global.System.Nullable(Of Integer)
@@ -552,19 +350,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class TipoMovimentoTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         ''' <summary>The highest movement id: the upper bound of the arrays indexed by movement id.</summary>
         Public Overridable Overloads Function numero_movimenti() As Global.System.Nullable(Of Integer)
@@ -574,19 +360,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class TipoOperazioneBarcodeTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         ''' <summary>The barcode layout of an operation and movement; Nothing when none is set.</summary>
         Public Overridable Overloads Function IdBarcode(ByVal idTipoOperazione As Integer, ByVal idTipoMovimento As Integer) As Global.System.Nullable(Of Integer)
@@ -598,29 +372,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class TipoBarcodeTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         ''' <summary>
         ''' The layout row of one barcode. tipo_barcode reads it by position: 1 to 7 the field
@@ -635,29 +387,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class GestioneCampiTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         ''' <summary>The field settings of one operation, movement and user (configura_form).</summary>
         Public Overridable Overloads Function Configura(ByVal dataTable As MovPalmDataSet.GestioneCampiDataTable, ByVal idTipoOperazione As Integer, ByVal idTipoMovimento As Integer, ByVal idUtente As Integer) As Integer
@@ -671,33 +401,11 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class InvioRientroTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
+        Inherits LocalTableAdapter
 
         Private Const SelectInvioRientro As String = "SELECT idTipoOperazione, idTipoMovimento, descrizione, data_mandato, " & _
             "sigla_mandato, causale, nome_stored, magazzino_in, idUtente, telaio, modifica FROM InvioRientro " & _
             "WHERE idTipoOperazione = @idTipoOperazione AND idTipoMovimento = @idTipoMovimento AND idUtente = @idUtente"
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
 
         Public Overridable Overloads Function Fill_OperazioneMovimentoUtente(ByVal dataTable As MovPalmDataSet.InvioRientroDataTable, ByVal idTipoOperazione As Integer, ByVal idTipoMovimento As Integer, ByVal idUtente As Integer) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, SelectInvioRientro, _
@@ -719,29 +427,7 @@ Namespace MovPalmDataSetTableAdapters
     ''' </summary>
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class Operazioni_AbilitateTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Cerca_Operazioni_Abilitate(ByVal dataTable As MovPalmDataSet.Operazioni_AbilitateDataTable, ByVal idUtente As Integer) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, _
@@ -759,29 +445,7 @@ Namespace MovPalmDataSetTableAdapters
     ''' </summary>
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class Movimenti_AbilitatiTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Cerca_movimenti_abilitati(ByVal dataTable As MovPalmDataSet.Movimenti_AbilitatiDataTable, ByVal idTipoOperazione As Integer, ByVal idUtente As Integer) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, _
@@ -795,29 +459,7 @@ Namespace MovPalmDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class SiglaMandatoTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         ''' <summary>The mandate letter of an operation and movement (column 0).</summary>
         Public Overridable Overloads Function Find_Mandato(ByVal dataTable As MovPalmDataSet.SiglaMandatoDataTable, ByVal idTipoOperazione As Integer, ByVal idTipoMovimento As Integer) As Integer
@@ -834,29 +476,7 @@ Namespace MovPalmDataSetTableAdapters
     ''' </summary>
     <Global.System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class Tab_AppoggioTableAdapter
-        Inherits Global.System.ComponentModel.Component
-
-        Private _connection As SqlCeConnection
-        Private _clearBeforeFill As Boolean = True
-
-        Friend Property Connection() As SqlCeConnection
-            Get
-                If (Me._connection Is Nothing) Then Me._connection = LocalDb.NewConnection()
-                Return Me._connection
-            End Get
-            Set(ByVal value As SqlCeConnection)
-                Me._connection = value
-            End Set
-        End Property
-
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set(ByVal value As Boolean)
-                Me._clearBeforeFill = value
-            End Set
-        End Property
+        Inherits LocalTableAdapter
 
         Public Overridable Overloads Function Fill(ByVal dataTable As Global.System.Data.DataTable) As Integer
             Return LocalDb.Fill(Me.Connection, dataTable, Me.ClearBeforeFill, "SELECT * FROM Tab_Appoggio")
