@@ -281,7 +281,7 @@ Public Class Frm_Prelievo
         ' aggiunto controllo perchè in caso di errore faveva inserire una riga vuota.
         ' in caso che errore in trova_dati e la funzione ritorni false; la funzione aggiungi_riga già escrichiamata
         ' uno dei tasti nel menu a tendina; anche il testo nella textbox è già svanito
-        If Not ricerca_riga(table, sOper, LabOper.Text, Fr_prelievo.txtOper) Then
+        If Not ricerca_riga(table, sOper, table.Columns(0).ColumnName, Fr_prelievo.txtOper) Then
             NewRow = table.NewRow
 
             aggiungi_valori_riga(sOper)

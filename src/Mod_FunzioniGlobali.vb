@@ -796,6 +796,9 @@ L0:
             .MappingName = sNome
             .HeaderText = sNome
             .Width = iLen * Screen.PrimaryScreen.Bounds.Width / 240
+            ' The handheld's grid has no cell editing: the cell's edit box never takes the focus
+            ' from the field being scanned.
+            .TextBox.Enabled = False
         End With
 
         dgts.GridColumnStyles.Add(Campo)

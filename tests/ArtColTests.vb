@@ -7,9 +7,6 @@ Public Class ArtColTests
         ApriMovimento("ArtCol", "Carico")
         Ui(Sub()
                Dim f = Aperto(Of Frm_ArtCol)()
-               ' Mono's DataGrid takes the focus when a row is added (the device's does not), and
-               ' the quantity field's LostFocus would add the row again: the grid stays hidden.
-               f.dgArtCol.Visible = False
                Scansiona(f.txtCod, "ART0000100000")
                Assert.True(Messaggio("Lunghezza barcode 'ART0000100000'"))
                ' A code typed and left (no Enter) is looked up when the field loses the focus.

@@ -10,10 +10,6 @@ Public Class DettaglioFilatoTests
         Ui(Sub()
                Dim f = Aperto(Of Frm_dettaglioFilato)()
                Dim righe = CType(f.dgF.DataSource, DataTable)
-               ' Mono's DataGrid starts editing the current cell when a row is added and takes the
-               ' focus, so the scanned field's LostFocus would search again in the middle of the
-               ' search; the device's grid does not. The grid is hidden while scanning.
-               f.dgF.Visible = False
                Scansiona(f.txtUbicazione, "Z99999")
                Assert.True(Messaggio("Codice ubicazione Z99999 errato"))
                ' A yarn barcode lists every place its lot lies.
