@@ -90,8 +90,8 @@ Public Class Frm_RientroScatole
 #End Region
 
     ''' <summary>
-    ''' This does not empty TableArtCol, the date or the location. In order mode TableArtCol is
-    ''' replaced at the next order lookup.
+    ''' This does not empty the date or the location. TableArtCol is replaced at the next order
+    ''' lookup, and emptied when a disposition begins.
     ''' </summary>
     Private Sub init_ord()
         pnl.Visible = False
@@ -115,6 +115,7 @@ Public Class Frm_RientroScatole
             txtOrdDsp.Focus()
         Else
             labOrd.Text = "Disp."
+            TableArtCol.Rows.Clear()
             ' In disposition mode no code is typed. The disposition comes from each scanned box,
             ' so the field is locked.
             txtOrdDsp.Enabled = False
@@ -228,7 +229,7 @@ Public Class Frm_RientroScatole
             Return True
         Else
             Cursor.Current = Cursors.Default
-            MsgBox(IIf(chkDispo.Checked = False, "Ordine", "Disposizione") & " " & txtOrdDsp.Text & " non trovato", MsgBoxStyle.Critical)
+            messaggio(IIf(chkDispo.Checked = False, "Ordine", "Disposizione") & " " & txtOrdDsp.Text & " non trovato", IIf(chkDispo.Checked = False, "Ordine", "Disposizione"))
             If Not chkDispo.Checked Then
                 txtOrdDsp.Text = ""
                 txtOrdDsp.Focus()
@@ -563,13 +564,17 @@ Public Class Frm_RientroScatole
         ' example, 40 already taken plus a box of 12 gives 52 against 50 ordered, which asks for
         ' confirmation.
         If CInt(TableArtCol.Rows(iRigo).Item("Qta").ToString) + CInt(TableRicerca.Rows(0).Item("Qta").ToString) > CInt(TableArtCol.Rows(iRigo).Item("QtaDa").ToString) Then
+            ' While the question is open the box fields' LostFocus must not look up the range again.
+            bMsgAttivo = True
             If MessageBox.Show("ATTENZIONE" & vbCrLf & _
                                "Qta teorica   = " & TableArtCol.Rows(iRigo).Item("QtaDa").ToString & vbCrLf & _
                                 "Qta effettiva = " & CInt(TableArtCol.Rows(iRigo).Item("Qta").ToString) + CInt(TableRicerca.Rows(0).Item("Qta").ToString) & vbCrLf & _
                                 "Confermi ?", "Modifica qta scatola", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
+                bMsgAttivo = False
                 init_scatola()
                 Exit Sub
             End If
+            bMsgAttivo = False
         End If
 
 
