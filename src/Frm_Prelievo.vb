@@ -1180,7 +1180,7 @@ Public Class Frm_Prelievo
 
     End Sub
 
-    Private Sub chkStampa_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkStampa.CheckStateChanged
+    Private Sub chkStampa_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkStampa.CheckedChanged
         labPrinter.Visible = chkStampa.Checked
         txtPrinter.Visible = chkStampa.Checked
         labCopie.Visible = chkStampa.Checked

@@ -109,7 +109,7 @@ Public Class Frm_RientroScatole
     End Sub
 
 #Region "Controllo Ordine-Dispo"
-    Private Sub chkDispo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDispo.CheckStateChanged
+    Private Sub chkDispo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDispo.CheckedChanged
         If chkDispo.Checked = False Then
             labOrd.Text = "Ordine"
             txtOrdDsp.Focus()

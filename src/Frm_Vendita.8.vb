@@ -143,13 +143,13 @@ Partial Public Class Frm_Vendita
 
     End Sub
 
-    Private Sub chk1collo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk1collo.CheckStateChanged
+    Private Sub chk1collo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk1collo.CheckedChanged
         ' Change of box is offered only when single box is unchecked.
         chkCambioCollo.Visible = Not (chk1collo.Checked)
         txtOper.Focus()
     End Sub
 
-    Private Sub chkCambioCollo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCambioCollo.CheckStateChanged
+    Private Sub chkCambioCollo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCambioCollo.CheckedChanged
         txtOper.Focus()
     End Sub
 

@@ -40,6 +40,8 @@ Public Class PrelievoTests
         ApriMovimento("Scatole", "Prelievo")
         Ui(Sub()
                Dim f = Aperto(Of Frm_Prelievo)()
+               ' "Stampa bolla" starts ticked, with its printer and copies.
+               Assert.True(f.txtPrinter.Visible And f.txtCopie.Visible)
                Scansiona(f.txtUbicazione, "C03001")
                Scansiona(f.txtOper, "1003")
                Scansiona(f.txtOper, "1003")
