@@ -11,7 +11,8 @@ Public Class Frm_attesa
         Me.Show()
         Application.DoEvents()
         abilita_attesa(True)
-        inizializza()
+        ' The loading starts once the form is on the screen, so its progress bar is seen.
+        BeginInvoke(New MethodInvoker(AddressOf inizializza))
 
     End Sub
 
