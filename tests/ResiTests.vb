@@ -10,7 +10,6 @@ Public Class ResiTests
                ' Mono's DataGrid takes the focus when a row is added (the device's does not), and
                ' the garment field's LostFocus would add the row again: the grid stays hidden.
                f.dgCapi.Visible = False
-               f.boxCau.SelectedIndex = f.boxCau.Items.Cast(Of Object).ToList.FindIndex(Function(x) CStr(x).StartsWith("RE"))
                f.boxMagOut.SelectedIndex = f.boxMagOut.Items.Cast(Of Object).ToList.FindIndex(Function(x) CStr(x).StartsWith("MAG002"))
                Scansiona(f.txtCliente, "999")
                Assert.True(Messaggio("Codice cliente errato"))

@@ -116,14 +116,15 @@ INSERT INTO GestioneCampi VALUES
 (2,13,1,'causale','n','n','s','n','VE',NULL),
 (1,13,1,'magazzino_in','s','s','n','s','MAG001',NULL),
 (1,13,1,'causale','n','n','s','n','VE',NULL),
--- 0/1 Carico/Scarico: campionario A (Frm_ArtCol: warehouse), beams B (Frm_CaricoScarico); 2 Lavorazioni; R Resi
+-- 0/1 Carico/Scarico: campionario A (Frm_ArtCol: warehouse), beams B (Frm_CaricoScarico); 2 Lavorazioni;
+-- R Resi: causale and incoming warehouse fixed (Frm_Resi keeps their boxes hidden)
 (8,14,1,'magazzino_in','s','s','n','s','MAG001',NULL),
 (8,15,1,'magazzino_in','s','s','n','s','MAG001',NULL),
 (7,14,1,'abilitato','n','n','n','n',NULL,NULL),
 (7,15,1,'abilitato','n','n','n','n',NULL,NULL),
 (9,18,1,'abilitato','n','n','n','n',NULL,NULL),
-(6,16,1,'causale','s','s','n','s','RE',NULL),
-(6,16,1,'magazzino_in','s','s','n','s','MAG001',NULL),
+(6,16,1,'causale','n','n','s','n','RE',NULL),
+(6,16,1,'magazzino_in','n','n','s','n','MAG001',NULL),
 -- S Stoccaggio (Frm_Stoccaggio) for P/S/F/B/C; operation T (Frm_Taglie) with I/P/S/X/Y/V
 (1,4,1,'magazzino_in','s','s','n','s','MAG001',NULL),
 (1,4,1,'ubicazione','s','s','n','n',NULL,NULL),
