@@ -489,6 +489,7 @@ L0_:
                                         End If
                                         sNumOrd = tableRigOrd.Rows(j).Item("NumOrdine").ToString
                                         sPrgOrd = tableRigOrd.Rows(j).Item("PrgOrdine").ToString
+                                        i = j
                                         Scrivi.WriteLine(Now & " VenditaPezze: Pezza " & sPezza & " esiste Ordine " & sNumOrd & "/" & sPrgOrd & " per disp. " & txtDisposizione.Text)
                                         Exit For
                                     End If

@@ -2,7 +2,7 @@
 Public Class VenditaTests
 
     <Fact>
-    Public Sub Vendita_scatole_e_pezze_con_PezzaAlternativa_0_e_1()
+    Public Sub Vendita_scatole_e_pezze_con_PezzaAlternativa_0_1_e_2()
         ' Boxes: a disposition that does not exist, then the pick of one box (twice scanned).
         AvviaProgramma()
         ApriMovimento("Scatole", "Vendita")
@@ -70,10 +70,29 @@ Public Class VenditaTests
         Assert.Equal(2, r.Count)
         Assert.Equal("001010", Campo(r(0), 14))
         Assert.Equal("S", Campo(r(0), 35))
+        ' The forced piece has no order: order and line go out as zeros, at their width.
+        Assert.Equal(247, r(0).Length)
+        Assert.Equal("0000000000", Campo(r(0), 23) & Campo(r(0), 26))
         Assert.Equal("001001", Campo(r(1), 14))
         Assert.Equal("E", Campo(r(1), 35))
         Assert.Equal("ART00001000001", Campo(r(1), 15) & Campo(r(1), 16))
-        Assert.Equal("0003010001", Campo(r(1), 23) & Campo(r(1), 26))
+        ' Its own order line (0001), not the first open one (0003 of piece 001002): Colli with it.
+        Assert.Equal("0003010001|00001", Campo(r(1), 23) & Campo(r(1), 26) & "|" & Campo(r(1), 29))
+
+        ' Pieces, PezzaAlternativa 2: a piece of the list without an order.
+        AvviaProgramma()
+        Hub("update Sistema set PezzaAlternativa=2")
+        Ui(Sub() rileggi_tabella_sistema())
+        ApriMovimento("Pezze", "Vendita")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Vendita)()
+               Scansiona(f.txtDisposizione, "V000101")
+               Scansiona(f.txtOper, "1010")
+               f.btnInvia.PerformClick()
+           End Sub)
+        r = Ricevuti()
+        Assert.Equal(247, r(0).Length)
+        Assert.Equal("001010|000000|0000", Campi(r(0), 14, 23, 26))
     End Sub
 
     <Fact>

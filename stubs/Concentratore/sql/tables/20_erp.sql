@@ -81,11 +81,12 @@ CREATE TABLE Pezze (ditta TEXT NOT NULL, pezza TEXT NOT NULL, articolo TEXT NOT 
 INSERT INTO Pezze (ditta, pezza, articolo, colore, bagno, quantita, kg, magazzino, ubicazione,
     stagionema, ordinecliente, cliente, prezzo, pezzatipo, qualitafinito, qualitagreggio, abbuoni,
     venduta, forzata, sigla_dispo, dispo, prgcdi, collo, reparto, numordine, prgordine, pezzavecchia) VALUES
--- on sale disposition V000101 (two to pick, one sold already, one forced)
+-- on sale disposition V000101 (two to pick, on two lines of order 000301; one sold already; one
+-- forced, with no order)
 ('001','001001','ART00001','000001','B00001',50,18,'MAG001','A01001','PE24','000301','000201','12','N','','','0','N','N','V','000101','001','00001','R1','000301','0001','10001001'),
-('001','001002','ART00001','000001','B00001',45,16,'MAG001','A01001','PE24','000301','000201','12','N','','','0','N','N','V','000101','001','00002','R1','000301','0001','10001002'),
+('001','001002','ART00001','000001','B00001',45,16,'MAG001','A01001','PE24','000301','000201','12','N','','','0','N','N','V','000101','002','00002','R1','000301','0003','10001002'),
 ('001','001009','ART00001','000001','B00001',48,17,'MAG001','A01001','PE24','000301','000201','12','N','','','0','S','N','V','000101','001','00003','R1','000301','0001',''),
-('001','001010','ART00001','000001','B00001',40,14,'MAG001','A01001','PE24','000301','000201','12','N','','','0','N','S','V','000101','001','00004','R1','000301','0001',''),
+('001','001010','ART00001','000001','B00001',40,14,'MAG001','A01001','PE24','','000201','12','N','','','0','N','S','V','000101','001','00004','R1','','',''),
 -- on disposition P000401 to move (Prelievo "Scelta Dispo"); 001003 has finished quality A
 ('001','001003','ART00001','000002','B00002',60,21,'MAG001','A01002','PE24','','','14','N','A','','0','N','N','P','000401','','','','','',''),
 ('001','001004','ART00002','000003','B00003',40,14,'MAG001','B02001','AI24','','','9','N','','','0','N','N','P','000401','','','','','',''),
@@ -152,6 +153,7 @@ CREATE TABLE OrdiniRighe (ditta TEXT NOT NULL, ordine TEXT NOT NULL, rigo TEXT N
 INSERT INTO OrdiniRighe VALUES
 ('001','000301','0001','ART00001','000001',100,2,'S',''),
 ('001','000301','0002','ART00002','000003',40,1,'S',''),
+('001','000301','0003','ART00001','000001',45,1,'S',''),
 ('001','000302','0001','ART00002','000003',24,2,'S',''),
 ('001','000302','0002','ART00002','000003',10,1,'S',''),
 ('001','000401','0001','CAPO0001','000002',20,0,'S',''),
