@@ -644,6 +644,8 @@ Public Class Frm_FilatiTess
             Fil.sColore = dgArtCol.Item(dgArtCol.CurrentRowIndex, 3).ToString
             Fil.sPartita = dgArtCol.Item(dgArtCol.CurrentRowIndex, 5).ToString
             Fil.sBagno = dgArtCol.Item(dgArtCol.CurrentRowIndex, 6).ToString
+            Fil.sConfezione = dgArtCol.Item(dgArtCol.CurrentRowIndex, 7).ToString
+            Fil.sOrdine = dgArtCol.Item(dgArtCol.CurrentRowIndex, 8).ToString
             Call set_filato(True)
         End If
 
@@ -721,7 +723,8 @@ Public Class Frm_FilatiTess
         ' Rows are walked from last to first because a row is deleted once it has been sent. These
         ' rows were added in this session, so Delete removes them from the collection at once.
         ' Going backwards keeps the indices of the rows not yet visited valid.
-        For iNr = Me.tableFilati.Rows.Count - 1 To 0 Step -1
+        Dim iPrima As Integer = Me.tableFilati.Rows.Count - 1
+        For iNr = iPrima To 0 Step -1
             ' Rows with an empty Qta are not sent and stay in the table.
             If Me.tableFilati.Rows(iNr).Item("Qta") <> "" Then
 
@@ -741,10 +744,8 @@ Public Class Frm_FilatiTess
                 txPartita = Me.tableFilati.Rows(iNr).Item("Partita")
                 txBagno = Me.tableFilati.Rows(iNr).Item("Bagno")
 
-                If idMovSel = idInvioTess Then
-                    txConfezione = Me.tableFilati.Rows(iNr).Item("Confezione")
-                    txOrdine = Me.tableFilati.Rows(iNr).Item("Ordine")
-                End If
+                txConfezione = Me.tableFilati.Rows(iNr).Item("Confezione")
+                txOrdine = Me.tableFilati.Rows(iNr).Item("Ordine")
 
                 txMagOut = Me.tableFilati.Rows(iNr).Item("MagOut")
                 txMagIn = Me.tableFilati.Rows(iNr).Item("MagIn")
@@ -756,7 +757,7 @@ Public Class Frm_FilatiTess
                 ' The first row sent is the last index, and it carries flag "S". The last row sent
                 ' is index 0, and it carries "E", but only if no earlier row failed. A list of one
                 ' row sets "S" and then "E", so it goes out as "E".
-                If iNr = Me.tableFilati.Rows.Count - 1 Then
+                If iNr = iPrima Then
                     txFlag2 = "S"
                 End If
                 If iNr = 0 And Not bErr Then
@@ -915,6 +916,8 @@ Public Class Frm_FilatiTess
                     End If
                     riga.Item("Partita") = ds.Tables("Tab_Appoggio").Rows(iNr).Item("Partita")
                     riga.Item("Bagno") = ds.Tables("Tab_Appoggio").Rows(iNr).Item("Bagno")
+                    riga.Item("Confezione") = ds.Tables("Tab_Appoggio").Rows(iNr).Item("Confezione")
+                    riga.Item("Ordine") = ds.Tables("Tab_Appoggio").Rows(iNr).Item("Ordine")
                     tableArtCol.Rows.Add(riga)
                 End If
             Next

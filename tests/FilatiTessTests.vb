@@ -51,21 +51,28 @@ Public Class FilatiTessTests
                Scansiona(f.txtOper, "000203")
                Dim lista = CType(f.dgArtCol.DataSource, DataTable)
                Assert.Equal(2, lista.Rows.Count)
-               f.dgArtCol.CurrentRowIndex = 1
-               Clicca(f.dgArtCol)
-               f.txtQta.Text = "5"
-               f.btnOk.PerformClick()
+               For Each riga In {1, 0, 0}
+                   f.dgArtCol.CurrentRowIndex = riga
+                   Clicca(f.dgArtCol)
+                   f.txtQta.Text = "5"
+                   f.btnOk.PerformClick()
+               Next
                Assert.Equal("5", lista.Rows(1)("Prel"))
                f.btnInvia.PerformClick()
            End Sub)
-        r = Ricevuti().Single()
+        Dim tutti = Ricevuti()
+        r = tutti(2)
         Assert.Equal("FE", Campo(r, 3) & Campo(r, 4))
         Assert.Equal("RI", Campo(r, 5))
         Assert.Equal("FIL00002", Campo(r, 15))
         Assert.Equal("000125000047", Campo(r, 17) & Campo(r, 18))
+        ' Packing and order of the yarn as the hub gave them.
+        Assert.Equal("RO|000603", Campi(r, 19, 20))
         Assert.Equal("000203", Campo(r, 27))
         Assert.Equal("0000000500", Campo(r, 28))
         Assert.Equal("MAG001MAG002", Campo(r, 31) & Campo(r, 32))
+        ' Three rows: the first opens the group, the last closes it.
+        Assert.Equal({"S", " ", "E"}, tutti.Select(Function(x) Campo(x, 35)))
     End Sub
 
 End Class
