@@ -278,7 +278,7 @@ Public Class Frm_AssegnDorneren
         ' Se pezza già caricata
         If test_esistenza_pezza(txtPezza.Text) = True Then
             Mod_FunzioniGlobali.messaggio("Pezza già prelevata", "Pezza")
-            init_pezza(True)
+            init_pezza(False)
             Exit Sub
         End If
 
@@ -286,8 +286,9 @@ Public Class Frm_AssegnDorneren
         Application.DoEvents()
 
         ' Ricerca della pezza in bradaren 
+        ' A refused piece closes the piece panel, so no earlier piece is left there to confirm.
+        Dim bOk As Boolean
         If ricerca_pezza() = True Then
-            Dim bOk As Boolean
             ' Controllo articolo colore
             bOk = True
             ' A wrong article is always rejected. A wrong colour can be accepted by the operator,
@@ -311,7 +312,7 @@ Public Class Frm_AssegnDorneren
 
         End If
 
-        init_pezza(True)
+        init_pezza(bOk)
     End Sub
 
     Private Sub visualizza_pezza(ByVal sPezza As String, _
@@ -338,9 +339,9 @@ Public Class Frm_AssegnDorneren
 
         For j = 0 To table.Rows.Count - 1
             cod = table.Rows(j).Item(0)
-            ' The duplicate check is an exact string match on the Pezza column, with no padding or
-            ' case normalisation.
-            If (cod.Equals(scodice)) Then
+            ' Leading zeros are left out of the match: a scanned piece is kept without them
+            ' ("5001"), one from the "?" list with them ("005001").
+            If (cod.TrimStart("0"c).Equals(scodice.TrimStart("0"c))) Then
                 Return True
             End If
         Next

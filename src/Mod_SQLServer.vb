@@ -572,6 +572,8 @@ redo:
                     add_param("@ditta", SqlDbType.NVarChar, 3, 1, param(0))
                     add_param("@articolo", SqlDbType.NVarChar, 8, 1, param(1))
                     add_param("@colore", SqlDbType.NVarChar, 6, 1, param(2))
+                    ' The warehouse is optional (Frm_Assegnazione gives none): absent, it is not sent.
+                    If param.Length > 3 Then add_param("@magazzino", SqlDbType.NVarChar, 6, 1, param(3))
                     'caricamenti
                     add_param("@pezza", SqlDbType.NVarChar, 20, 6, "")
                     add_param("@articolo", SqlDbType.NVarChar, 20, 6, "")

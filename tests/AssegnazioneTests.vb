@@ -51,12 +51,22 @@ Public Class AssegnazioneTests
                Scansiona(f.txtOrd, "0003010001")
                Assert.Equal("ART00001", f.txtArt.Text)
                Scansiona(f.txtPezza, "1011")
+               Assert.False(f.pnlPez.Visible)
                Scansiona(f.txtPezza, "1007")
                Assert.Equal("55", f.txtQtaPez.Text)
                f.btnOkPez.PerformClick()
-               ' "?": the pieces of the order's article and colour; one is taken in part.
+               ' "?": the pieces of the order's article and colour in the incoming warehouse (none
+               ' in MAG002); the one scanned above is refused, one is taken in part.
+               Dim magazzini = f.boxMagIn.Items.Cast(Of Object).ToList
+               f.boxMagIn.SelectedIndex = magazzini.FindIndex(Function(x) CStr(x).StartsWith("MAG002"))
+               f.btnPnl.PerformClick()
+               Assert.True(Messaggio("Non esistono pezze da assegnare"))
+               f.boxMagIn.SelectedIndex = magazzini.FindIndex(Function(x) CStr(x).StartsWith("MAG001"))
                f.btnPnl.PerformClick()
                Assert.True(f.dgPezzeDa.Visible)
+               f.dgPezzeDa.CurrentRowIndex = 2
+               Clicca(f.dgPezzeDa)
+               Assert.True(Messaggio("Pezza 001007 già prelevata"))
                f.dgPezzeDa.CurrentRowIndex = 3
                Clicca(f.dgPezzeDa)
                Assert.Equal("001008", f.lblPez.Text)
@@ -64,6 +74,9 @@ Public Class AssegnazioneTests
                Assert.Equal("52", f.txtQtaPez.Text)
                f.txtQtaPez.Text = "30"
                f.btnOkPez.PerformClick()
+               Scansiona(f.txtPezza, "1008")
+               Assert.True(Messaggio("Pezza già prelevata"))
+               Assert.False(f.pnlPez.Visible)
                Assert.Equal("85", f.txtQta.Text)
                f.btnInvia.PerformClick()
            End Sub)
