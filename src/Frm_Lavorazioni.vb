@@ -333,8 +333,8 @@ Public Class Frm_Lavorazioni
                                             ' from being chosen.
                                             bSaldo = True
                                         Else
-                                            If IsDBNull(ds.Tab_Appoggio.Rows(0).Item("metriLav")) = False Then
-                                                If ds.Tab_Appoggio.Rows(0).Item("metri") <= ds.Tab_Appoggio.Rows(0).Item("metriLav") Then
+                                            If IsDBNull(ds.Tab_Appoggio.Rows(i).Item("metriLav")) = False Then
+                                                If ds.Tab_Appoggio.Rows(i).Item("metri") <= ds.Tab_Appoggio.Rows(i).Item("metriLav") Then
                                                     bSaldoMetri = True
                                                 End If
                                             End If

@@ -15,6 +15,11 @@ Public Class LavorazioniTests
                Assert.True(Messaggio("Disp.A999 non esiste"))
                Scansiona(f.txtDsp, "A100")
                Assert.True(Messaggio("Confermi inizio lav. A100 ?"))
+               ' The first step, of another group, was worked in full: this group's open step is
+               ' offered (and declined).
+               Risposte.Enqueue(DialogResult.No)
+               Scansiona(f.txtDsp, "A105")
+               Assert.True(Messaggio("Confermi inizio lav. A105 ?"))
                Assert.Equal("A100", lista.Rows(0)("Disp."))
                Scansiona(f.txtDsp, "A200")
                Assert.True(Messaggio("Confermi fine lav. A200 ?"))

@@ -5,7 +5,8 @@
 -- progressivo of that step and of the next go to LavInizio.
 -- Gives rows: '001','A','100','1' (step 10 group 5003 open, step 20 group 6001), '001','A','100','2',
 -- '001','A','101','1' (step closed), '001','A','102','1' (disposition closed), '001','A','103','1'
--- (no step for group 5003), '001','A','104','1' (closed by metres). None: '001','A','999','1'.
+-- (no step for group 5003), '001','A','104','1' (closed by metres), '001','A','105','1' (step 20 group
+-- 6001 worked in full, step 10 group 5003 open). None: '001','A','999','1'.
 SELECT f.lavorazione AS lavorazione, f.progressivo AS progressivo, f.gruppo AS gruppo,
        f.saldata AS saldata, f.metri AS metri, f.metriLav AS metriLav, f.chili AS chili,
        d.dt_fine AS dt_fine
