@@ -63,7 +63,7 @@ Public Class Frm_InvioRientro
     End Sub
     Private Sub aggiungi_riga(ByVal bMsg As Boolean)
 
-        If Me.txtOper.Text = "" Or boxMagIn.Text = "" Or sCausale = "" Or boxMagOut.Text = "" Or (txtNrMand.Visible And (txtNrMand.Text = "" Or dpData.Text = "")) Or (bTel And boxTel.Text = "") Then
+        If Me.txtOper.Text = "" Or boxMagIn.Text = "" Or sCausale = "" Or boxMagOut.Text = "" Or (txtNrMand.Visible And (txtNrMand.Text = "" Or dpData.Text = "")) Or (bTel And boxTel.Text.Trim = "") Then
 
             If bMsg Then
                 MsgBox("Dati incompleti", 48, "Errore inserimento dati")

@@ -42,6 +42,9 @@ Public Class InvioRientroTests
                Scansiona(f.txtOper, "203")
                Scansiona(f.txtOper, "201")
                f.txtNrMand.Text = "123"
+               ' No loom yet: the beam is refused.
+               f.btnAdd.PerformClick()
+               Assert.True(Messaggio("Dati incompleti"))
                f.boxTel.SelectedIndex = 1
                f.btnAdd.PerformClick()
                f.btnInvia.PerformClick()
