@@ -1038,13 +1038,14 @@ L0:
                 With Cap
                     .sArticolo = Ds.Tab_Appoggio.Rows(0)("ARTICOLO")
                     .sColore = Ds.Tab_Appoggio.Rows(0)("COLORE")
-                    ' POSIZIONALE counts from 0. Adding 1 picks the size column TAGLIATT1 to
-                    ' TAGLIATT8, and a higher position is rejected with a warning.
-                    .sPosTaglia = CInt(Ds.Tab_Appoggio.Rows(0)("POSIZIONALE") + 1)
-                    If .sPosTaglia > 8 Then
+                    ' POSIZIONALE counts from 0 and is kept in two digits, as test_capo_inserito1
+                    ' keeps it. Adding 1 picks the size column TAGLIATT1 to TAGLIATT8, and a higher
+                    ' position is rejected with a warning.
+                    .sPosTaglia = Format(CInt(Ds.Tab_Appoggio.Rows(0)("POSIZIONALE")), "00")
+                    If CInt(.sPosTaglia) + 1 > 8 Then
                         messaggio("Attenzione: posizionale taglia > 8" & vbCrLf & "Chiamare l'assistenza", "")
                     Else
-                        .sTaglia = Ds.Tab_Appoggio.Rows(0)("TAGLIATT" & .sPosTaglia)
+                        .sTaglia = Ds.Tab_Appoggio.Rows(0)("TAGLIATT" & CInt(.sPosTaglia) + 1)
                         test2 = True
                     End If
                 End With

@@ -37,10 +37,10 @@ Public Class ResiTests
            End Sub)
         Assert.Equal({"tx2Server", "tx2Server"}, Hub("select procedura from Ricevuti").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))))
         Dim r = Ricevuti()
-        ' Operation T, movement R, causale RE; article, colour and size; quantity; from MAG002 to
-        ' MAG001; mandate number 00 + customer.
-        Assert.Equal("T|R|RE|CAPO0001|000002|M   |0000000100|MAG001|MAG002|00950123", Campi(r(0), 3, 4, 5, 15, 16, 38, 28, 31, 32, 48))
-        Assert.Equal("CAPO0001|000002|XL  |0000000200", Campi(r(1), 15, 16, 38, 28))
+        ' Operation T, movement R, causale RE; article, colour, size and its position from 0 (scanned
+        ' or from the panel alike); quantity; from MAG002 to MAG001; mandate number 00 + customer.
+        Assert.Equal("T|R|RE|CAPO0001|000002|M   |1|0000000100|MAG001|MAG002|00950123", Campi(r(0), 3, 4, 5, 15, 16, 38, 36, 28, 31, 32, 48))
+        Assert.Equal("CAPO0001|000002|XL  |3|0000000200", Campi(r(1), 15, 16, 38, 36, 28))
         Assert.Equal("CAPO000100000203", CStr(Hub("select chiave from CapiBarcode where barcode = '800000000013'").Rows(0)(0)))
         ' The back key closes this form and shows the movements menu.
         Ui(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Aperto(Of Frm_Resi)(), {New KeyPressEventArgs(ChrW(27))}))

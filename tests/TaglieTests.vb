@@ -24,12 +24,12 @@ Public Class TaglieTests
         Assert.True(Messaggio("Codice Capo 800000000099 non definito"))
         Assert.Equal(New String() {"tx2Server", "tx2Server"}, Hub("select procedura from Ricevuti order by id").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray)
         Dim r = Ricevuti()
-        ' The oldest row first: CAPO0001 colour 000002 size M (position 2) twice.
+        ' The oldest row first: CAPO0001 colour 000002 size M (position 1, from 0) twice.
         Assert.Equal("TS", r(0).Substring(pOper, 1) & r(0).Substring(pMov, 1))
         Assert.Equal("CAPO0001000002", r(0).Substring(pArt, 8) & r(0).Substring(pCol, 6))
         Assert.Equal("0000000200", r(0).Substring(pQta, 10))
         Assert.Equal("D01002MAG001", r(0).Substring(pUbic, 6) & r(0).Substring(pMagIn, 6))
-        Assert.Equal("2", r(0).Substring(pFlag3, 1))
+        Assert.Equal("1", r(0).Substring(pFlag3, 1))
         Assert.Equal("M   ", r(0).Substring(pTaglia, 4))
         Assert.Equal("CAPO0002000001", r(1).Substring(pArt, 8) & r(1).Substring(pCol, 6))
         Assert.Equal("0000000100", r(1).Substring(pQta, 10))
