@@ -71,6 +71,7 @@ Module Mod_Leggi_files
         If IO.File.Exists(file_cfg) = False Then
             MsgBox("Manca il file di configurazione " & file_cfg & vbCrLf & _
                     "Chiamare l'assistenza", MsgBoxStyle.Critical)
+            iTipoErrore = 2
             Return bRit
         End If
         iTipoErrore = -1

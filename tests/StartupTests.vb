@@ -48,10 +48,13 @@ Public Class StartupTests
         Assert.True(Messaggio("Errore fatale 2"))
         File.Delete("/configurazione/MovMag.txt")
         Ui(Sub()
+               Messaggi.Clear()
                Fr_attesa = New Frm_attesa
                Fr_attesa.ShowDialog()
            End Sub)
+        ' A missing file ends the start-up as a wrong one does.
         Assert.True(Messaggio("Manca il file di configurazione"))
+        Assert.True(Messaggio("Errore fatale 2"))
     End Sub
 
 
