@@ -6,8 +6,8 @@
 '   sql/procs/<Name>.sql  one file per procedure: first line "-- inputs: @a, @b, ..." (the inputs in
 '     call order), then the SQLite statement(s) run with those @names bound; the result set
 '     returned is that of the last statement that returns columns.
-' Usage: mono Concentratore.exe <port> [dbfile]   (port 0 picks a free port; the line printed
-' when listening names it). With CONCENTRATORE_TRACE set, each request is echoed on stderr.
+' Usage: mono Concentratore.exe <port>   (port 0 picks a free port; the line printed when
+' listening names it).
 Imports System.Globalization
 Imports System.IO
 Imports System.Net
@@ -42,12 +42,11 @@ Public Module Program
     Public ReadOnly Procs As New Dictionary(Of String, ProcDef)(StringComparer.OrdinalIgnoreCase)
     Private Db As SqliteConnection
     Private ReadOnly DbLock As New Object
-    Public ReadOnly TraceOn As Boolean = Environment.GetEnvironmentVariable("CONCENTRATORE_TRACE") <> ""
 
     Function Main(args As String()) As Integer
         Dim port As Integer
         If args.Length < 1 OrElse Not Integer.TryParse(args(0), port) Then
-            Console.Error.WriteLine("usage: mono Concentratore.exe <port> [dbfile]")
+            Console.Error.WriteLine("usage: mono Concentratore.exe <port>")
             Return 2
         End If
         Dim listener As New TcpListener(IPAddress.Loopback, port)
@@ -55,8 +54,7 @@ Public Module Program
         Try
             listener.Start()
             port = CType(listener.LocalEndpoint, IPEndPoint).Port
-            dbFile = If(args.Length > 1, Path.GetFullPath(args(1)),
-                        Path.Combine(Path.GetTempPath(), "Concentratore_" & port & ".sqlite"))
+            dbFile = Path.Combine(Path.GetTempPath(), "Concentratore_" & port & ".sqlite")
             Dim sqlDir = FindSqlDir()
             BuildDatabase(dbFile, Path.Combine(sqlDir, "tables"))
             LoadProcs(Path.Combine(sqlDir, "procs"))
@@ -186,8 +184,8 @@ Public Module Program
         Return Convert.ToString(v, CultureInfo.InvariantCulture)
     End Function
 
-    ' Runs a procedure: header inputs bound from named values (matched case-insensitively) or
-    ' else by position; inputs not given are NULL; anything else given is ignored.
+    ' Runs a procedure: header inputs bound from named values (an RPC's, matched case-insensitively)
+    ' or by position (a batch's); inputs not given are NULL; anything else given is ignored.
     Public Function CallProc(name As String, named As Dictionary(Of String, String), positional As List(Of String)) As SqlResult
         Dim p As ProcDef = Nothing
         If Not Procs.TryGetValue(name, p) Then Throw New HubError(2812, "Could not find stored procedure '" & name & "'.")
@@ -208,29 +206,24 @@ Public Module Program
     End Function
 
     ' A SQL batch: "[exec] <proc> arg1,arg2,..." calls a procedure (args: 'quoted' with '' for a
-    ' quote, N'quoted', bare tokens kept as text, NULL, or @name='value'); anything else runs on
-    ' SQLite as is.
+    ' quote, N'quoted', bare tokens kept as text, or NULL); anything else runs on SQLite as is.
     Public Function RunBatch(text As String) As SqlResult
         Dim t = text.Trim().TrimEnd(";"c).Trim()
         Dim m = Regex.Match(t, "^(exec(?:ute)?\s+)?([\w\.\[\]]+)(?:\s+(.*))?$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         If m.Success AndAlso Procs.ContainsKey(BareName(m.Groups(2).Value)) Then
-            Dim named As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
             Dim positional As New List(Of String)
-            ParseArgs(m.Groups(3).Value, named, positional)
-            Return CallProc(BareName(m.Groups(2).Value), named, positional)
+            ParseArgs(m.Groups(3).Value, positional)
+            Return CallProc(BareName(m.Groups(2).Value), Nothing, positional)
         ElseIf m.Success AndAlso m.Groups(1).Success Then
             Throw New HubError(2812, "Could not find stored procedure '" & BareName(m.Groups(2).Value) & "'.")
         End If
         Return RunSql(text, Nothing)
     End Function
 
-    Private Sub ParseArgs(s As String, named As Dictionary(Of String, String), positional As List(Of String))
+    Private Sub ParseArgs(s As String, positional As List(Of String))
         Dim pos = 0
         Do While pos < s.Length
             While pos < s.Length AndAlso Char.IsWhiteSpace(s(pos)) : pos += 1 : End While
-            Dim name As String = Nothing
-            Dim nm = Regex.Match(s.Substring(pos), "^(@\w+)\s*=\s*")
-            If nm.Success Then name = nm.Groups(1).Value : pos += nm.Length
             If pos + 1 < s.Length AndAlso (s(pos) = "N"c OrElse s(pos) = "n"c) AndAlso s(pos + 1) = "'"c Then pos += 1
             Dim value As String
             If pos < s.Length AndAlso s(pos) = "'"c Then
@@ -252,7 +245,7 @@ Public Module Program
                 pos = c
                 If value.Equals("NULL", StringComparison.OrdinalIgnoreCase) Then value = Nothing
             End If
-            If name IsNot Nothing Then named(name) = value Else positional.Add(value)
+            positional.Add(value)
             pos += 1 ' the comma
         Loop
     End Sub

@@ -162,7 +162,6 @@ Public Class TdsSession
                 r = RunRpc(msg, pos)
             Else
                 Dim text = Encoding.Unicode.GetString(msg, pos, msg.Length - pos)
-                If TraceOn Then Console.Error.WriteLine("batch: " & text)
                 r = RunBatch(text)
             End If
             ResultSet(r)
@@ -189,100 +188,36 @@ Public Class TdsSession
         Return If(total >= 4 AndAlso total <= msg.Length, total, 0)
     End Function
 
-    ' RPC: proc name (or 0xFFFF + proc id), option flags, then parameters: name, status, TYPE_INFO, value.
+    ' RPC: proc name, option flags, then parameters: name, status, TYPE_INFO, value.
     Private Function RunRpc(m As Byte(), pos As Integer) As SqlResult
         Dim nameLen = BitConverter.ToUInt16(m, pos) : pos += 2
-        Dim procName As String = Nothing, procId As Integer = 0
-        If nameLen = &HFFFF Then
-            procId = BitConverter.ToUInt16(m, pos) : pos += 2
-        Else
-            procName = Encoding.Unicode.GetString(m, pos, nameLen * 2) : pos += nameLen * 2
-        End If
+        Dim procName = Encoding.Unicode.GetString(m, pos, nameLen * 2) : pos += nameLen * 2
         pos += 2                                                     ' option flags
-        Dim pars As New List(Of KeyValuePair(Of String, String))
+        Dim named As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         While pos < m.Length AndAlso m(pos) <> &H80 AndAlso m(pos) <> &HFF
             Dim n = m(pos) : pos += 1
             Dim pname = Encoding.Unicode.GetString(m, pos, n * 2) : pos += n * 2
             pos += 1                                                 ' status flags
-            pars.Add(New KeyValuePair(Of String, String)(pname, ReadValue(m, pos)))
+            named(pname) = ReadValue(m, pos)
         End While
-        If procName Is Nothing Then
-            ' sp_executesql (id 10): statement, parameter declarations, then the parameters.
-            If procId <> 10 OrElse pars.Count = 0 Then Throw New HubError(50000, "Concentratore: unsupported system procedure id " & procId)
-            Return RunSql(pars(0).Value, pars.Skip(2).ToList())
-        End If
-        If TraceOn Then Console.Error.WriteLine("rpc: " & procName & " " & String.Join(", ", pars.Select(Function(p) p.Key & "=" & If(p.Value, "NULL"))))
-        Dim named As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-        For Each p In pars
-            named(p.Key) = p.Value
-        Next
         Return CallProc(BareName(procName), named, Nothing)
     End Function
 
-    ' One parameter value as text (Nothing for NULL), for the types SqlClient sends for common SqlDbTypes.
+    ' One parameter value as text (Nothing for NULL): the program sends Int (as intn) and NVarChar.
     Private Shared Function ReadValue(m As Byte(), ByRef pos As Integer) As String
         Dim t = m(pos) : pos += 1
-        Dim inv = CultureInfo.InvariantCulture
         Select Case t
-            Case &H30 : pos += 1 : Return m(pos - 1).ToString(inv)                                   ' tinyint
-            Case &H32 : pos += 1 : Return m(pos - 1).ToString(inv)                                   ' bit
-            Case &H34 : pos += 2 : Return BitConverter.ToInt16(m, pos - 2).ToString(inv)            ' smallint
-            Case &H38 : pos += 4 : Return BitConverter.ToInt32(m, pos - 4).ToString(inv)            ' int
-            Case &H7F : pos += 8 : Return BitConverter.ToInt64(m, pos - 8).ToString(inv)            ' bigint
-            Case &H3B : pos += 4 : Return BitConverter.ToSingle(m, pos - 4).ToString("R", inv)      ' real
-            Case &H3E : pos += 8 : Return BitConverter.ToDouble(m, pos - 8).ToString("R", inv)      ' float
-            Case &H26, &H68, &H6D, &H6F, &H6A, &H6C                  ' intn, bitn, floatn, datetimen, decimal, numeric
+            Case &H26                                                ' intn
                 pos += 1                                             ' max length
-                Dim scale = 0
-                If t = &H6A OrElse t = &H6C Then scale = m(pos + 1) : pos += 2
-                Dim len = m(pos) : pos += 1
-                Dim st = pos : pos += len
+                Dim len = m(pos) : pos += 1 + len
                 If len = 0 Then Return Nothing
-                Select Case t
-                    Case &H26
-                        Select Case len
-                            Case 1 : Return m(st).ToString(inv)
-                            Case 2 : Return BitConverter.ToInt16(m, st).ToString(inv)
-                            Case 4 : Return BitConverter.ToInt32(m, st).ToString(inv)
-                            Case Else : Return BitConverter.ToInt64(m, st).ToString(inv)
-                        End Select
-                    Case &H68 : Return If(m(st) <> 0, "1", "0")
-                    Case &H6D : Return If(len = 4, BitConverter.ToSingle(m, st).ToString("R", inv), BitConverter.ToDouble(m, st).ToString("R", inv))
-                    Case &H6F
-                        Dim d As New DateTime(1900, 1, 1)
-                        If len = 4 Then Return d.AddDays(BitConverter.ToUInt16(m, st)).AddMinutes(BitConverter.ToUInt16(m, st + 2)).ToString("yyyy-MM-dd HH:mm:ss", inv)
-                        Return d.AddDays(BitConverter.ToInt32(m, st)).AddMilliseconds(BitConverter.ToInt32(m, st + 4) * 10.0 / 3).ToString("yyyy-MM-dd HH:mm:ss.fff", inv)
-                    Case Else
-                        Dim mag(len - 2) As Byte
-                        Array.Copy(m, st + 1, mag, 0, len - 1)
-                        Dim v As New System.Numerics.BigInteger(mag.Concat({CByte(0)}).ToArray())
-                        Dim s = v.ToString(inv).PadLeft(scale + 1, "0"c)
-                        If scale > 0 Then s = s.Insert(s.Length - scale, ".")
-                        Return If(m(st) = 0, "-", "") & s
-                End Select
-            Case &HE7, &HEF, &HA7, &HAF, &HA5, &HAD                  ' nvarchar, nchar, varchar, char, varbinary, binary
-                Dim maxLen = BitConverter.ToUInt16(m, pos) : pos += 2
-                If t <> &HA5 AndAlso t <> &HAD Then pos += 5           ' collation
-                Dim data As Byte()
-                If maxLen = &HFFFF Then                                ' (max): PLP chunks
-                    Dim total = BitConverter.ToUInt64(m, pos) : pos += 8
-                    If total = UInt64.MaxValue Then Return Nothing
-                    Dim ms As New MemoryStream()
-                    Do
-                        Dim c = BitConverter.ToInt32(m, pos) : pos += 4
-                        If c = 0 Then Exit Do
-                        ms.Write(m, pos, c) : pos += c
-                    Loop
-                    data = ms.ToArray()
-                Else
-                    Dim len = BitConverter.ToUInt16(m, pos) : pos += 2
-                    If len = &HFFFF Then Return Nothing
-                    data = New Byte(len - 1) {}
-                    Array.Copy(m, pos, data, 0, len) : pos += len
-                End If
-                If t = &HE7 OrElse t = &HEF Then Return Encoding.Unicode.GetString(data)
-                If t = &HA7 OrElse t = &HAF Then Return Encoding.GetEncoding(1252).GetString(data)
-                Return BitConverter.ToString(data).Replace("-", "")
+                Return BitConverter.ToInt32(m, pos - 4).ToString(CultureInfo.InvariantCulture)
+            Case &HE7                                                ' nvarchar
+                pos += 7                                             ' max length, collation
+                Dim len = BitConverter.ToUInt16(m, pos) : pos += 2
+                If len = &HFFFF Then Return Nothing
+                pos += len
+                Return Encoding.Unicode.GetString(m, pos - len, len)
             Case Else
                 Throw New HubError(50000, "Concentratore: unsupported parameter type 0x" & t.ToString("X2"))
         End Select

@@ -16,13 +16,6 @@ Namespace System.Data.SqlServerCe
         Private _transaction As DbTransaction
         Private ReadOnly _parameters As New SqlCeParameterCollection()
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(commandText As String)
-            Me.CommandText = commandText
-        End Sub
-
         Public Sub New(commandText As String, connection As SqlCeConnection)
             Me.CommandText = commandText
             _connection = connection
@@ -144,29 +137,12 @@ Namespace System.Data.SqlServerCe
     Public Class SqlCeParameter
         Inherits DbParameter
 
-        Private _sqlDbType As SqlDbType = SqlDbType.NVarChar
-
         Public Sub New()
         End Sub
 
         Public Sub New(parameterName As String, value As Object)
             Me.ParameterName = parameterName
             Me.Value = value
-        End Sub
-
-        Public Sub New(parameterName As String, dbType As SqlDbType)
-            Me.ParameterName = parameterName
-            SqlDbType = dbType
-        End Sub
-
-        Public Sub New(parameterName As String, dbType As SqlDbType, size As Integer)
-            Me.New(parameterName, dbType)
-            Me.Size = size
-        End Sub
-
-        Public Sub New(parameterName As String, dbType As SqlDbType, size As Integer, sourceColumn As String)
-            Me.New(parameterName, dbType, size)
-            Me.SourceColumn = sourceColumn
         End Sub
 
         Public Overrides Property ParameterName As String = ""
@@ -179,32 +155,8 @@ Namespace System.Data.SqlServerCe
         Public Overrides Property SourceColumnNullMapping As Boolean
         Public Overrides Property SourceVersion As DataRowVersion = DataRowVersion.Current
 
-        ''' <summary>The SQL Server type; setting it also sets DbType. The value is what is sent.</summary>
-        Public Property SqlDbType As SqlDbType
-            Get
-                Return _sqlDbType
-            End Get
-            Set(value As SqlDbType)
-                _sqlDbType = value
-                Select Case value
-                    Case SqlDbType.Bit : DbType = DbType.Boolean
-                    Case SqlDbType.TinyInt : DbType = DbType.Byte
-                    Case SqlDbType.SmallInt : DbType = DbType.Int16
-                    Case SqlDbType.Int : DbType = DbType.Int32
-                    Case SqlDbType.BigInt : DbType = DbType.Int64
-                    Case SqlDbType.Real : DbType = DbType.Single
-                    Case SqlDbType.Float : DbType = DbType.Double
-                    Case SqlDbType.Decimal, SqlDbType.Money : DbType = DbType.Decimal
-                    Case SqlDbType.DateTime : DbType = DbType.DateTime
-                    Case SqlDbType.UniqueIdentifier : DbType = DbType.Guid
-                    Case SqlDbType.Binary, SqlDbType.VarBinary, SqlDbType.Image : DbType = DbType.Binary
-                    Case Else : DbType = DbType.String
-                End Select
-            End Set
-        End Property
-
         Public Overrides Sub ResetDbType()
-            SqlDbType = SqlDbType.NVarChar
+            DbType = DbType.String
         End Sub
     End Class
 
@@ -220,10 +172,6 @@ Namespace System.Data.SqlServerCe
         Public Overloads Function Add(parameter As SqlCeParameter) As SqlCeParameter
             _items.Add(parameter)
             Return parameter
-        End Function
-
-        Public Overloads Function Add(parameterName As String, dbType As SqlDbType) As SqlCeParameter
-            Return Add(New SqlCeParameter(parameterName, dbType))
         End Function
 
         Public Overloads Overrides Function Add(value As Object) As Integer

@@ -10,59 +10,15 @@ Namespace System.Data.SqlServerCe
 
     ''' <summary>
     ''' Fills DataTables itself from a SQLite reader: a result column goes into the table's column
-    ''' of the same name (after the "Table" mapping's column mappings, if any), which is added with
-    ''' the declared column type when missing (MissingSchemaAction Add); each value is converted to
-    ''' the DataColumn's type (see SqliteValues). Update is the base class's, through the commands.
+    ''' of the same name, which is added with the declared column type when missing; each value is
+    ''' converted to the DataColumn's type (see SqliteValues).
     ''' </summary>
     Public Class SqlCeDataAdapter
         Inherits DbDataAdapter
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(selectCommand As SqlCeCommand)
             Me.SelectCommand = selectCommand
         End Sub
-
-        Public Sub New(selectCommandText As String, selectConnection As SqlCeConnection)
-            Me.New(New SqlCeCommand(selectCommandText, selectConnection))
-        End Sub
-
-        Public Shadows Property SelectCommand As SqlCeCommand
-            Get
-                Return DirectCast(MyBase.SelectCommand, SqlCeCommand)
-            End Get
-            Set(value As SqlCeCommand)
-                MyBase.SelectCommand = value
-            End Set
-        End Property
-
-        Public Shadows Property InsertCommand As SqlCeCommand
-            Get
-                Return DirectCast(MyBase.InsertCommand, SqlCeCommand)
-            End Get
-            Set(value As SqlCeCommand)
-                MyBase.InsertCommand = value
-            End Set
-        End Property
-
-        Public Shadows Property UpdateCommand As SqlCeCommand
-            Get
-                Return DirectCast(MyBase.UpdateCommand, SqlCeCommand)
-            End Get
-            Set(value As SqlCeCommand)
-                MyBase.UpdateCommand = value
-            End Set
-        End Property
-
-        Public Shadows Property DeleteCommand As SqlCeCommand
-            Get
-                Return DirectCast(MyBase.DeleteCommand, SqlCeCommand)
-            End Get
-            Set(value As SqlCeCommand)
-                MyBase.DeleteCommand = value
-            End Set
-        End Property
 
         ' The base class's Fill(DataTable) overloads end here: each table gets the rows of command.
         Protected Overrides Function Fill(dataTables() As DataTable, startRecord As Integer, maxRecords As Integer, command As IDbCommand, behavior As CommandBehavior) As Integer
@@ -80,19 +36,10 @@ Namespace System.Data.SqlServerCe
             If opened Then connection.Open()
             Try
                 Using cmd = command.ToSqlite(), r = cmd.ExecuteReader()
-                    Dim mapping = If(TableMappings.Contains("Table"), TableMappings("Table"), Nothing)
                     Dim columns(r.FieldCount - 1) As DataColumn
                     For i = 0 To r.FieldCount - 1
-                        Dim name = r.GetName(i)
-                        If mapping IsNot Nothing AndAlso mapping.ColumnMappings.Contains(name) Then name = mapping.ColumnMappings(name).DataSetColumn
-                        columns(i) = table.Columns(name)
-                        If columns(i) Is Nothing Then
-                            Select Case MissingSchemaAction
-                                Case MissingSchemaAction.Ignore
-                                Case MissingSchemaAction.Error : Throw New InvalidOperationException("The table " & table.TableName & " has no column " & name & ".")
-                                Case Else : columns(i) = table.Columns.Add(name, SqliteValues.ColumnType(r, i))
-                            End Select
-                        End If
+                        columns(i) = table.Columns(r.GetName(i))
+                        If columns(i) Is Nothing Then columns(i) = table.Columns.Add(r.GetName(i), SqliteValues.ColumnType(r, i))
                     Next
                     Dim count = 0
                     table.BeginLoadData()
@@ -101,7 +48,7 @@ Namespace System.Data.SqlServerCe
                             ' Nothing leaves a column the result does not give at its default.
                             Dim values(table.Columns.Count - 1) As Object
                             For i = 0 To columns.Length - 1
-                                If columns(i) IsNot Nothing Then values(columns(i).Ordinal) = SqliteValues.ConvertTo(SqliteValues.Raw(r, i), columns(i).DataType)
+                                values(columns(i).Ordinal) = SqliteValues.ConvertTo(SqliteValues.Raw(r, i), columns(i).DataType)
                             Next
                             table.LoadDataRow(values, AcceptChangesDuringFill)
                             count += 1

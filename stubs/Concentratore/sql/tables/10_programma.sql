@@ -6,7 +6,7 @@
 -- Values are as the program reads them: bits 0/1, GestioneCampi flags lower-case 's'/'n'
 -- (configura_form compares with "s", Option Compare Binary), causale codes 2 characters, warehouse
 -- codes 6, velocizza codes 8 (the combos cut items to those lengths).
--- Users: 1 ADMIN / password 1: every operation and every movement of ../shared/jobs.md section B;
+-- Users: 1 ADMIN / password 1: every operation and every movement the program offers;
 --        2 UNO / password 2: only operation P (Pezze) and movement I (Inventario).
 
 CREATE TABLE Sistema (Ditta nvarchar(10), Sigla nvarchar(10), TipoPezza nvarchar(1),

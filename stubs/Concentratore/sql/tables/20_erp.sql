@@ -1,6 +1,6 @@
 -- Concentratore (a plain stand-in for the hub SQL Server, not the real one): the ERP's own tables
--- that the procedures in ../procs read and change, with sample data for every job of
--- ../shared/jobs.md section B. Company (ditta) '001'. Codes are text with their leading zeros
+-- that the procedures in ../procs read and change, with sample data for every movement job of
+-- the operations menu. Company (ditta) '001'. Codes are text with their leading zeros
 -- (pieces 6 digits, boxes 8, yarn barcodes 12, beams 6, GAS beams 10, orders 6, order lines 4,
 -- dispositions sigla 1 + number 6, locations 6, warehouses MAG001/MAG002, articles 8 characters,
 -- colours 6); quantities are whole numbers, so the program reads them alike in any culture.
@@ -8,7 +8,7 @@
 -- .dt_fine and LavFasi.metriLav are NULL on purpose (Frm_Lavorazioni tests them with IsDBNull).
 -- The cheat-sheet of codes that give a row and codes that give none is in each procedure's file.
 
--- Suppliers and customers (FornitoreTest, ClienteBloccato, names in order look-ups).
+-- Suppliers and customers (FornitoreTest, names in order look-ups).
 -- tipo F supplier, C customer; 95xxxx / 96xxxx are the codes Frm_Resi builds from a typed customer.
 CREATE TABLE Conti (ditta TEXT NOT NULL, conto TEXT NOT NULL, anrag TEXT NOT NULL DEFAULT '',
     tipo TEXT NOT NULL DEFAULT '', bloccato TEXT NOT NULL DEFAULT 'N');
