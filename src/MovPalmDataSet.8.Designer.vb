@@ -10,60 +10,9 @@ Partial Public Class MovPalmDataSet
     Partial Public Class A_FamiglieRow
         Inherits Global.System.Data.DataRow
         
-        Private tableA_Famiglie As A_FamiglieDataTable
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
-            Me.tableA_Famiglie = CType(Me.Table,A_FamiglieDataTable)
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property Famiglia() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableA_Famiglie.FamigliaColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'Famiglia' in table 'A_Famiglie' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableA_Famiglie.FamigliaColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property Descrizione() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableA_Famiglie.DescrizioneColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'Descrizione' in table 'A_Famiglie' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableA_Famiglie.DescrizioneColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsFamigliaNull() As Boolean
-            Return Me.IsNull(Me.tableA_Famiglie.FamigliaColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetFamigliaNull()
-            Me(Me.tableA_Famiglie.FamigliaColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsDescrizioneNull() As Boolean
-            Return Me.IsNull(Me.tableA_Famiglie.DescrizioneColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetDescrizioneNull()
-            Me(Me.tableA_Famiglie.DescrizioneColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -73,70 +22,9 @@ Partial Public Class MovPalmDataSet
     Partial Public Class A_MagazziniRow
         Inherits Global.System.Data.DataRow
         
-        Private tableA_Magazzini As A_MagazziniDataTable
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
-            Me.tableA_Magazzini = CType(Me.Table,A_MagazziniDataTable)
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property idMagazzino() As Integer
-            Get
-                Return CType(Me(Me.tableA_Magazzini.idMagazzinoColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableA_Magazzini.idMagazzinoColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property CodiceMagazzino() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableA_Magazzini.CodiceMagazzinoColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'CodiceMagazzino' in table 'A_Magazzini' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableA_Magazzini.CodiceMagazzinoColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property DescrizioneMagazzino() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableA_Magazzini.DescrizioneMagazzinoColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'DescrizioneMagazzino' in table 'A_Magazzini' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableA_Magazzini.DescrizioneMagazzinoColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsCodiceMagazzinoNull() As Boolean
-            Return Me.IsNull(Me.tableA_Magazzini.CodiceMagazzinoColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetCodiceMagazzinoNull()
-            Me(Me.tableA_Magazzini.CodiceMagazzinoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsDescrizioneMagazzinoNull() As Boolean
-            Return Me.IsNull(Me.tableA_Magazzini.DescrizioneMagazzinoColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetDescrizioneMagazzinoNull()
-            Me(Me.tableA_Magazzini.DescrizioneMagazzinoColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -146,66 +34,9 @@ Partial Public Class MovPalmDataSet
     Partial Public Class LogTxRow
         Inherits Global.System.Data.DataRow
         
-        Private tableLogTx As LogTxDataTable
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
-            Me.tableLogTx = CType(Me.Table,LogTxDataTable)
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property idLogTx() As Integer
-            Get
-                Return CType(Me(Me.tableLogTx.idLogTxColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableLogTx.idLogTxColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property idUtente() As Integer
-            Get
-                Return CType(Me(Me.tableLogTx.idUtenteColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableLogTx.idUtenteColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property Record() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableLogTx.RecordColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'Record' in table 'LogTx' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableLogTx.RecordColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property Data() As Date
-            Get
-                Return CType(Me(Me.tableLogTx.DataColumn),Date)
-            End Get
-            Set
-                Me(Me.tableLogTx.DataColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsRecordNull() As Boolean
-            Return Me.IsNull(Me.tableLogTx.RecordColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetRecordNull()
-            Me(Me.tableLogTx.RecordColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -215,56 +46,9 @@ Partial Public Class MovPalmDataSet
     Partial Public Class TipoMovimentoRow
         Inherits Global.System.Data.DataRow
         
-        Private tableTipoMovimento As TipoMovimentoDataTable
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
-            Me.tableTipoMovimento = CType(Me.Table,TipoMovimentoDataTable)
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property idTipoMovimento() As Integer
-            Get
-                Return CType(Me(Me.tableTipoMovimento.idTipoMovimentoColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoMovimento.idTipoMovimentoColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property CodiceTipoMovimento() As String
-            Get
-                Return CType(Me(Me.tableTipoMovimento.CodiceTipoMovimentoColumn),String)
-            End Get
-            Set
-                Me(Me.tableTipoMovimento.CodiceTipoMovimentoColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property DescrizioneTipoMovimento() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableTipoMovimento.DescrizioneTipoMovimentoColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'DescrizioneTipoMovimento' in table 'TipoMovimento' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableTipoMovimento.DescrizioneTipoMovimentoColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsDescrizioneTipoMovimentoNull() As Boolean
-            Return Me.IsNull(Me.tableTipoMovimento.DescrizioneTipoMovimentoColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetDescrizioneTipoMovimentoNull()
-            Me(Me.tableTipoMovimento.DescrizioneTipoMovimentoColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -274,56 +58,9 @@ Partial Public Class MovPalmDataSet
     Partial Public Class TipoOperazioneRow
         Inherits Global.System.Data.DataRow
         
-        Private tableTipoOperazione As TipoOperazioneDataTable
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
-            Me.tableTipoOperazione = CType(Me.Table,TipoOperazioneDataTable)
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property idTipoOperazione() As Integer
-            Get
-                Return CType(Me(Me.tableTipoOperazione.idTipoOperazioneColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoOperazione.idTipoOperazioneColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property CodiceTipoOperazione() As String
-            Get
-                Return CType(Me(Me.tableTipoOperazione.CodiceTipoOperazioneColumn),String)
-            End Get
-            Set
-                Me(Me.tableTipoOperazione.CodiceTipoOperazioneColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property DescrizioneTipoOperazione() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableTipoOperazione.DescrizioneTipoOperazioneColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'DescrizioneTipoOperazione' in table 'TipoOperazione' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableTipoOperazione.DescrizioneTipoOperazioneColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsDescrizioneTipoOperazioneNull() As Boolean
-            Return Me.IsNull(Me.tableTipoOperazione.DescrizioneTipoOperazioneColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetDescrizioneTipoOperazioneNull()
-            Me(Me.tableTipoOperazione.DescrizioneTipoOperazioneColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -333,116 +70,9 @@ Partial Public Class MovPalmDataSet
     Partial Public Class TipoBarcodeRow
         Inherits Global.System.Data.DataRow
         
-        Private tableTipoBarcode As TipoBarcodeDataTable
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
-            Me.tableTipoBarcode = CType(Me.Table,TipoBarcodeDataTable)
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property idBarcode() As Integer
-            Get
-                Return CType(Me(Me.tableTipoBarcode.idBarcodeColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoBarcode.idBarcodeColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property lun_campo1() As Integer
-            Get
-                Return CType(Me(Me.tableTipoBarcode.lun_campo1Column),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoBarcode.lun_campo1Column) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property lun_campo2() As Integer
-            Get
-                Return CType(Me(Me.tableTipoBarcode.lun_campo2Column),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoBarcode.lun_campo2Column) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property lun_campo3() As Integer
-            Get
-                Return CType(Me(Me.tableTipoBarcode.lun_campo3Column),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoBarcode.lun_campo3Column) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property lun_campo4() As Integer
-            Get
-                Return CType(Me(Me.tableTipoBarcode.lun_campo4Column),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoBarcode.lun_campo4Column) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property lun_campo5() As Integer
-            Get
-                Return CType(Me(Me.tableTipoBarcode.lun_campo5Column),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoBarcode.lun_campo5Column) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property lun_campo6() As Integer
-            Get
-                Return CType(Me(Me.tableTipoBarcode.lun_campo6Column),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoBarcode.lun_campo6Column) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property lun_campo7() As Integer
-            Get
-                Return CType(Me(Me.tableTipoBarcode.lun_campo7Column),Integer)
-            End Get
-            Set
-                Me(Me.tableTipoBarcode.lun_campo7Column) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property num_campo() As Integer
-            Get
-                Try 
-                    Return CType(Me(Me.tableTipoBarcode.num_campoColumn),Integer)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'num_campo' in table 'TipoBarcode' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableTipoBarcode.num_campoColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function Isnum_campoNull() As Boolean
-            Return Me.IsNull(Me.tableTipoBarcode.num_campoColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub Setnum_campoNull()
-            Me(Me.tableTipoBarcode.num_campoColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -452,70 +82,9 @@ Partial Public Class MovPalmDataSet
     Partial Public Class ConnessioneAssenteBradarenRow
         Inherits Global.System.Data.DataRow
         
-        Private tableConnessioneAssenteBradaren As ConnessioneAssenteBradarenDataTable
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
-            Me.tableConnessioneAssenteBradaren = CType(Me.Table,ConnessioneAssenteBradarenDataTable)
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property idInvio() As Integer
-            Get
-                Return CType(Me(Me.tableConnessioneAssenteBradaren.idInvioColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableConnessioneAssenteBradaren.idInvioColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property record() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableConnessioneAssenteBradaren.recordColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'record' in table 'ConnessioneAssenteBradaren' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableConnessioneAssenteBradaren.recordColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property data() As Date
-            Get
-                Try 
-                    Return CType(Me(Me.tableConnessioneAssenteBradaren.dataColumn),Date)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'data' in table 'ConnessioneAssenteBradaren' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableConnessioneAssenteBradaren.dataColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsrecordNull() As Boolean
-            Return Me.IsNull(Me.tableConnessioneAssenteBradaren.recordColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetrecordNull()
-            Me(Me.tableConnessioneAssenteBradaren.recordColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsdataNull() As Boolean
-            Return Me.IsNull(Me.tableConnessioneAssenteBradaren.dataColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetdataNull()
-            Me(Me.tableConnessioneAssenteBradaren.dataColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -525,94 +94,9 @@ Partial Public Class MovPalmDataSet
     Partial Public Class A_ArticoliRow
         Inherits Global.System.Data.DataRow
         
-        Private tableA_Articoli As A_ArticoliDataTable
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
             MyBase.New(rb)
-            Me.tableA_Articoli = CType(Me.Table,A_ArticoliDataTable)
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property IdArticolo() As Integer
-            Get
-                Return CType(Me(Me.tableA_Articoli.IdArticoloColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableA_Articoli.IdArticoloColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property Articolo() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableA_Articoli.ArticoloColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'Articolo' in table 'A_Articoli' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableA_Articoli.ArticoloColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property DescrizioneArticolo() As String
-            Get
-                Try 
-                    Return CType(Me(Me.tableA_Articoli.DescrizioneArticoloColumn),String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'DescrizioneArticolo' in table 'A_Articoli' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableA_Articoli.DescrizioneArticoloColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property IdFamiglia() As Integer
-            Get
-                Try 
-                    Return CType(Me(Me.tableA_Articoli.IdFamigliaColumn),Integer)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'IdFamiglia' in table 'A_Articoli' is DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableA_Articoli.IdFamigliaColumn) = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsArticoloNull() As Boolean
-            Return Me.IsNull(Me.tableA_Articoli.ArticoloColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetArticoloNull()
-            Me(Me.tableA_Articoli.ArticoloColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsDescrizioneArticoloNull() As Boolean
-            Return Me.IsNull(Me.tableA_Articoli.DescrizioneArticoloColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetDescrizioneArticoloNull()
-            Me(Me.tableA_Articoli.DescrizioneArticoloColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function IsIdFamigliaNull() As Boolean
-            Return Me.IsNull(Me.tableA_Articoli.IdFamigliaColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub SetIdFamigliaNull()
-            Me(Me.tableA_Articoli.IdFamigliaColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
     
@@ -626,16 +110,6 @@ Partial Public Class MovPalmDataSet
             MyBase.New(rb)
             Me.tableA_Colori = CType(Me.Table,A_ColoriDataTable)
         End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property Id() As Integer
-            Get
-                Return CType(Me(Me.tableA_Colori.IdColumn),Integer)
-            End Get
-            Set
-                Me(Me.tableA_Colori.IdColumn) = value
-            End Set
-        End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Property Colore() As String
