@@ -20,24 +20,11 @@
     Friend WithEvents pnlCapo As System.Windows.Forms.Panel
     Friend WithEvents labCapo As System.Windows.Forms.Label
     Friend WithEvents txtCapo As System.Windows.Forms.TextBox
-    Friend WithEvents btnPnlCapo1 As System.Windows.Forms.Button
     Friend WithEvents labQta As System.Windows.Forms.Label
     Friend WithEvents txtQta As System.Windows.Forms.TextBox
     Friend WithEvents btnInvia As System.Windows.Forms.Button
     Friend WithEvents btnRemove As System.Windows.Forms.Button
     Friend WithEvents dgCapi As System.Windows.Forms.DataGrid
-    Friend WithEvents pnlCapo1 As System.Windows.Forms.Panel
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtArt As System.Windows.Forms.TextBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents txtCol As System.Windows.Forms.TextBox
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents txtTag As System.Windows.Forms.TextBox
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents numQta As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkBarcode As System.Windows.Forms.CheckBox
-    Friend WithEvents btnOkCapo As System.Windows.Forms.Button
-    Friend WithEvents btnAnnullaCapo As System.Windows.Forms.Button
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -49,26 +36,12 @@
         Me.pnlCapo = New System.Windows.Forms.Panel
         Me.labCapo = New System.Windows.Forms.Label
         Me.txtCapo = New System.Windows.Forms.TextBox
-        Me.btnPnlCapo1 = New System.Windows.Forms.Button
         Me.labQta = New System.Windows.Forms.Label
         Me.txtQta = New System.Windows.Forms.TextBox
         Me.btnInvia = New System.Windows.Forms.Button
         Me.btnRemove = New System.Windows.Forms.Button
         Me.dgCapi = New System.Windows.Forms.DataGrid
-        Me.pnlCapo1 = New System.Windows.Forms.Panel
-        Me.Label1 = New System.Windows.Forms.Label
-        Me.txtArt = New System.Windows.Forms.TextBox
-        Me.Label2 = New System.Windows.Forms.Label
-        Me.txtCol = New System.Windows.Forms.TextBox
-        Me.Label3 = New System.Windows.Forms.Label
-        Me.txtTag = New System.Windows.Forms.TextBox
-        Me.Label4 = New System.Windows.Forms.Label
-        Me.numQta = New System.Windows.Forms.NumericUpDown
-        Me.chkBarcode = New System.Windows.Forms.CheckBox
-        Me.btnOkCapo = New System.Windows.Forms.Button
-        Me.btnAnnullaCapo = New System.Windows.Forms.Button
         Me.pnlCapo.SuspendLayout()
-        Me.pnlCapo1.SuspendLayout()
         Me.SuspendLayout()
         '
         'lblMag
@@ -116,7 +89,6 @@
         'pnlCapo
         '
         Me.pnlCapo.BackColor = System.Drawing.Color.LightGray
-        Me.pnlCapo.Controls.Add(Me.btnPnlCapo1)
         Me.pnlCapo.Controls.Add(Me.txtQta)
         Me.pnlCapo.Controls.Add(Me.labQta)
         Me.pnlCapo.Controls.Add(Me.labCapo)
@@ -141,17 +113,6 @@
         Me.txtCapo.Name = "txtCapo"
         Me.txtCapo.Size = New System.Drawing.Size(101, 19)
         Me.txtCapo.TabIndex = 4
-        '
-        'btnPnlCapo1
-        '
-        Me.btnPnlCapo1.BackColor = System.Drawing.Color.SkyBlue
-        Me.btnPnlCapo1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.btnPnlCapo1.ForeColor = System.Drawing.Color.White
-        Me.btnPnlCapo1.Location = New System.Drawing.Point(145, 1)
-        Me.btnPnlCapo1.Name = "btnPnlCapo1"
-        Me.btnPnlCapo1.Size = New System.Drawing.Size(30, 20)
-        Me.btnPnlCapo1.TabIndex = 6
-        Me.btnPnlCapo1.Text = "?"
         '
         'labQta
         '
@@ -202,127 +163,6 @@
         Me.dgCapi.Size = New System.Drawing.Size(238, 156)
         Me.dgCapi.TabIndex = 9
         '
-        'pnlCapo1
-        '
-        Me.pnlCapo1.BackColor = System.Drawing.Color.LightGray
-        Me.pnlCapo1.Controls.Add(Me.chkBarcode)
-        Me.pnlCapo1.Controls.Add(Me.numQta)
-        Me.pnlCapo1.Controls.Add(Me.btnAnnullaCapo)
-        Me.pnlCapo1.Controls.Add(Me.btnOkCapo)
-        Me.pnlCapo1.Controls.Add(Me.Label4)
-        Me.pnlCapo1.Controls.Add(Me.Label3)
-        Me.pnlCapo1.Controls.Add(Me.txtTag)
-        Me.pnlCapo1.Controls.Add(Me.Label2)
-        Me.pnlCapo1.Controls.Add(Me.txtCol)
-        Me.pnlCapo1.Controls.Add(Me.Label1)
-        Me.pnlCapo1.Controls.Add(Me.txtArt)
-        Me.pnlCapo1.Location = New System.Drawing.Point(1, 80)
-        Me.pnlCapo1.Name = "pnlCapo1"
-        Me.pnlCapo1.Size = New System.Drawing.Size(237, 108)
-        Me.pnlCapo1.Visible = False
-        '
-        'Label1
-        '
-        Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Label1.ForeColor = System.Drawing.Color.Blue
-        Me.Label1.Location = New System.Drawing.Point(3, 2)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(45, 19)
-        Me.Label1.Text = "Articolo"
-        '
-        'txtArt
-        '
-        Me.txtArt.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.txtArt.Location = New System.Drawing.Point(51, 2)
-        Me.txtArt.MaxLength = 8
-        Me.txtArt.Name = "txtArt"
-        Me.txtArt.Size = New System.Drawing.Size(87, 19)
-        Me.txtArt.TabIndex = 10
-        '
-        'Label2
-        '
-        Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Label2.ForeColor = System.Drawing.Color.Blue
-        Me.Label2.Location = New System.Drawing.Point(3, 25)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(46, 19)
-        Me.Label2.Text = "Colore"
-        '
-        'txtCol
-        '
-        Me.txtCol.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.txtCol.Location = New System.Drawing.Point(51, 25)
-        Me.txtCol.MaxLength = 6
-        Me.txtCol.Name = "txtCol"
-        Me.txtCol.Size = New System.Drawing.Size(58, 19)
-        Me.txtCol.TabIndex = 11
-        '
-        'Label3
-        '
-        Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Label3.ForeColor = System.Drawing.Color.Blue
-        Me.Label3.Location = New System.Drawing.Point(3, 49)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(46, 19)
-        Me.Label3.Text = "Taglia"
-        '
-        'txtTag
-        '
-        Me.txtTag.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.txtTag.Location = New System.Drawing.Point(51, 49)
-        Me.txtTag.Name = "txtTag"
-        Me.txtTag.Size = New System.Drawing.Size(36, 19)
-        Me.txtTag.TabIndex = 12
-        '
-        'Label4
-        '
-        Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Label4.ForeColor = System.Drawing.Color.Blue
-        Me.Label4.Location = New System.Drawing.Point(93, 52)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(29, 15)
-        Me.Label4.Text = "Qta"
-        '
-        'numQta
-        '
-        Me.numQta.Location = New System.Drawing.Point(122, 49)
-        Me.numQta.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
-        Me.numQta.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.numQta.Name = "numQta"
-        Me.numQta.Size = New System.Drawing.Size(58, 22)
-        Me.numQta.TabIndex = 13
-        Me.numQta.Value = New Decimal(New Integer() {1, 0, 0, 0})
-        '
-        'chkBarcode
-        '
-        Me.chkBarcode.Location = New System.Drawing.Point(3, 77)
-        Me.chkBarcode.Name = "chkBarcode"
-        Me.chkBarcode.Size = New System.Drawing.Size(166, 22)
-        Me.chkBarcode.TabIndex = 14
-        Me.chkBarcode.Text = "Code"
-        '
-        'btnOkCapo
-        '
-        Me.btnOkCapo.BackColor = System.Drawing.Color.RoyalBlue
-        Me.btnOkCapo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Bold)
-        Me.btnOkCapo.ForeColor = System.Drawing.Color.Black
-        Me.btnOkCapo.Location = New System.Drawing.Point(174, 5)
-        Me.btnOkCapo.Name = "btnOkCapo"
-        Me.btnOkCapo.Size = New System.Drawing.Size(60, 28)
-        Me.btnOkCapo.TabIndex = 15
-        Me.btnOkCapo.Text = "OK"
-        '
-        'btnAnnullaCapo
-        '
-        Me.btnAnnullaCapo.BackColor = System.Drawing.Color.Red
-        Me.btnAnnullaCapo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Bold)
-        Me.btnAnnullaCapo.ForeColor = System.Drawing.Color.Black
-        Me.btnAnnullaCapo.Location = New System.Drawing.Point(174, 77)
-        Me.btnAnnullaCapo.Name = "btnAnnullaCapo"
-        Me.btnAnnullaCapo.Size = New System.Drawing.Size(60, 28)
-        Me.btnAnnullaCapo.TabIndex = 16
-        Me.btnAnnullaCapo.Text = "Annulla"
-        '
         'Frm_Taglie
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
@@ -331,7 +171,6 @@
         Me.BackColor = System.Drawing.Color.LightGray
         Me.ClientSize = New System.Drawing.Size(240, 268)
         Me.ControlBox = False
-        Me.Controls.Add(Me.pnlCapo1)
         Me.Controls.Add(Me.pnlCapo)
         Me.Controls.Add(Me.btnDelUbic)
         Me.Controls.Add(Me.txtUbic)
@@ -345,7 +184,6 @@
         Me.Name = "Frm_Taglie"
         Me.Text = "FrmTaglie"
         Me.pnlCapo.ResumeLayout(False)
-        Me.pnlCapo1.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub

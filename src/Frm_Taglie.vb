@@ -8,7 +8,6 @@ Public Class Frm_Taglie
 
     Dim table As DataTable
     Dim NewRow As DataRow
-    Dim myCod As String
 
     Private Sub Frm_Taglie_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' 27 is ESC; it goes back to the previous menu.
@@ -136,6 +135,8 @@ Public Class Frm_Taglie
 
     Private Sub txtUbic_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUbic.KeyPress
         If Asc(e.KeyChar) <> 13 Then Exit Sub
+        ' Location codes are kept upper case.
+        txtUbic.Text = txtUbic.Text.ToUpper
         If check_value_ubicazione(txtUbic) Then test_spostamento()
     End Sub
     Private Sub btnDelUbic_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelUbic.Click
@@ -144,8 +145,6 @@ Public Class Frm_Taglie
     End Sub
     Private Sub txtCapo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCapo.KeyPress
         If Asc(e.KeyChar) <> 13 Then Exit Sub
-        ' The scanned code is kept so the lookup panel can link it to an item as a barcode.
-        myCod = txtCapo.Text
         If check_value_box(txtCapo, True, "T") Then test_spostamento()
     End Sub
     Private Sub txtQta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQta.KeyPress
@@ -218,64 +217,5 @@ Public Class Frm_Taglie
             abilita_remove_invia(True, btnInvia, btnRemove, table.Rows.Count)
         End If
         inizializza()
-    End Sub
-
-    Private Sub btnPnlCapo1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPnlCapo1.Click
-        txtArt.Text = ""
-        txtCol.Text = ""
-        txtTag.Text = ""
-        numQta.Value = 1
-        pnlCapo1.Visible = True
-        txtArt.Focus()
-        chkBarcode.Checked = False
-        ' Shows which scanned code will be linked if the box is checked.
-        chkBarcode.Text = "Barcode " & myCod
-    End Sub
-
-    Private Sub btnAnnullaCapo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnullaCapo.Click
-        pnlCapo1.Visible = False
-    End Sub
-
-    Private Sub btnOkCapo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOkCapo.Click
-        Try
-            If Not IsNumeric(txtCol.Text) Then
-                messaggio("Colore non numerico", "")
-                txtCol.Focus()
-                Exit Sub
-            End If
-            Cap.sArticolo = txtArt.Text.ToUpper.PadRight(8)
-            Cap.sColore = txtCol.Text.PadLeft(6, "0")
-            Cap.sTaglia = txtTag.Text.ToUpper
-
-            If Not test_capo_inserito1(Cap.sTaglia) Then
-                messaggio("Taglia " & txtTag.Text & " non trovata per articolo " & txtArt.Text, "")
-                Exit Sub
-            End If
-            txtQta.Text = numQta.Value
-            ' The scanned code goes back into txtCapo because test_spostamento stops while txtCapo
-            ' is empty.
-            txtCapo.Text = myCod
-
-            ' Attiva la scrittura codice a barre
-            If chkBarcode.Checked And Not myCod = "" Then
-                Dim dataAppoggio As New MovPalmDataSet
-                ' The barcode key is the 8-character article, the 6-digit colour and PosTaglia.
-                Dim codiceBarre As String = Cap.sArticolo & Cap.sColore & Cap.sPosTaglia
-                Dim cmd As String = "CapoAddBarcode '" & Sys.sDitta & "','" & codiceBarre.Replace("'", "''") & "','" & myCod.Replace("'", "''") & "'"
-                If esegui_Pull(cmd, dataAppoggio.Tab_Appoggio) Then
-                    Windows.Forms.Cursor.Current = Cursors.Default
-                    MsgBox("Barcode " & myCod & " inserito con successo", MsgBoxStyle.Information)
-                Else
-                    MsgBox("Errore inserimento Barcode " & myCod, MsgBoxStyle.Critical)
-                End If
-            End If
-
-            pnlCapo1.Visible = False
-            test_spostamento()
-            ' azzera cod a barre
-            myCod = ""
-        Catch ex As Exception
-            messaggio(ex.ToString, "Errore")
-        End Try
     End Sub
 End Class

@@ -13,7 +13,7 @@ Public Class TaglieTests
         Ui(Sub()
                Dim f = Aperto(Of Frm_Taglie)()
                Assert.Equal("MAG001", f.boxMagIn.Text.Substring(0, 6))
-               Scansiona(f.txtUbic, "D01002")
+               Scansiona(f.txtUbic, "d01002")
                Scansiona(f.txtCapo, "800000000099")
                Scansiona(f.txtCapo, "800000000011")
                Scansiona(f.txtCapo, "800000000011")
