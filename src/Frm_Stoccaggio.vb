@@ -425,6 +425,8 @@ Public Class Frm_Stoccaggio
         ElseIf idOperazSel = idSubbi Then
             bDatoCorretto = check_value_box(txtOper, True, "B")
         ElseIf idOperazSel = idCarrelli Then
+            ' Cart codes are kept upper case.
+            txtOper.Text = txtOper.Text.ToUpper
             bDatoCorretto = check_value_box(txtOper, True, "C")
         End If
 
