@@ -37,7 +37,11 @@ Public Class Frm_SetUp
     End Sub
 
     Private Sub Downloadb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Downloadb.Click
+        Dim nForm As Integer = Application.OpenForms.Count
         prova_sincronizza()
+        ' A download that finds the user opens the user's menu anew: the set-up is hidden then, as
+        ' Torna al lavoro does, so that going back shows it again.
+        If Application.OpenForms.Count > nForm Then Me.Hide()
     End Sub
 
     Private Sub TestServerb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TestServerb.Click

@@ -107,6 +107,27 @@ Public Class SetUpTests
     End Sub
 
     <Fact>
+    Public Sub C4_download_dati_utente_e_ritorno_al_set_up()
+        Dim f = ApriSetUp()
+        ' Done: the user's operations menu opens anew, and going back from it shows the set-up.
+        Ui(Sub() Premi(f, "Download dati utente"))
+        Assert.True(Messaggio("Aggiornamento completato"))
+        Ui(Sub()
+               Assert.Null(Aperto(Of Frm_SetUp)())
+               Indietro(operazione)
+           End Sub)
+        Ui(Sub() Assert.Same(f, Aperto(Of Frm_SetUp)()))
+        ' Declined, then failed with the hub stopped: the set-up menu stays.
+        Risposte.Enqueue(DialogResult.No)
+        Ui(Sub() Premi(f, "Download dati utente"))
+        Ui(Sub() Assert.Same(f, Aperto(Of Frm_SetUp)()))
+        FermaHub()
+        Ui(Sub() Premi(f, "Download dati utente"))
+        Assert.True(Messaggio("Aggiornamento non riuscito"))
+        Ui(Sub() Assert.Same(f, Aperto(Of Frm_SetUp)()))
+    End Sub
+
+    <Fact>
     Public Sub C5_invio_dati_a_Bradaren_svuota_la_coda()
         Dim f = ApriSetUp()
         FermaHub()
