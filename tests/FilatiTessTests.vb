@@ -1,6 +1,3 @@
-Imports System.Reflection
-
-''' <summary>The fields of the record crea_dati_bradaren builds (Mod_InvioBradaren.vb), for the tests.</summary>
 ''' <summary>B10 Filati in tessitura, invio and rientro (Frm_FilatiTess).</summary>
 Public Class FilatiTessTests
 
@@ -9,7 +6,8 @@ Public Class FilatiTessTests
     Public Sub Invio_per_lotto_e_rientro_dal_tessitore()
         AvviaProgramma()
         ' Bit 1 of Sistema.InvioFilatiTess: the list is kept by lot (partita and bagno).
-        Sys.iInvioFilatiTess = 1
+        Hub("update Sistema set InvioFilatiTess = 1")
+        Ui(Sub() rileggi_tabella_sistema())
         ApriMovimento("Filato", "Invio in tessitura")
         Ui(Sub()
                Dim f = Aperto(Of Frm_FilatiTess)()

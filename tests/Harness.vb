@@ -92,7 +92,7 @@ Public Module Harness
         Return lista
     End Function
 
-    ''' <summary>The first message recorded since the index that contains the text.</summary>
+    ''' <summary>Whether a message recorded since the program was started contains the text.</summary>
     Public Function Messaggio(ByVal contiene As String) As Boolean
         Return Messaggi.Any(Function(m) m.Contains(contiene))
     End Function

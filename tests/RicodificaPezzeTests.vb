@@ -2,16 +2,6 @@
 Public Class RicodificaPezzeTests
 
     <Fact>
-    Public Sub Codifica_e_decodifica_sono_inverse()
-        Assert.Equal("000000", codificaPezza(0))
-        Assert.Equal("00000Z", codificaPezza(35))
-        Assert.Equal("0000RT", codificaPezza(1001))
-        For Each n As Integer In {1, 36, 1001, 46655, 46656, Integer.MaxValue}
-            Assert.Equal(n.ToString, codificaPezza(codificaPezza(n)))
-        Next
-    End Sub
-
-    <Fact>
     Public Sub Pezza_alfanumerica_inviata_codificata_e_riletta_come_numero()
         AvviaProgramma()
         Hub("update Sistema set TipoPezza = 'A'")

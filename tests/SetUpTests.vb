@@ -147,6 +147,7 @@ Public Class SetUpTests
         Ui(Sub() Premi(f, "Invio dati a Bradaren"))
         Assert.True(Messaggio("Dati inviati correttamente a Bradaren"))
         Assert.Equal(New List(Of String) From {r1, r2}, Ricevuti())
+        Assert.Equal("ADM", Hub("select utente from Ricevuti").Rows(0)(0))
         Assert.Equal("000123", Ricevuti()(0).Substring(44, 6))
         Assert.Equal(0, InCoda())
         Ui(Sub() Premi(f, "Invio dati a Bradaren"))

@@ -23,7 +23,6 @@ Public Class StartupTests
     <Fact>
     Public Sub Avvio_con_db_pieno_non_reimporta_e_download_dati_utente_si()
         AvviaProgramma()
-        Hub("update Utenti set Password = '7' where CodiceUtente = 'UNO'")
         AvviaProgramma(nuovoDb:=False)
         Hub("update Utenti set Password = '7' where CodiceUtente = 'UNO'")
         Risposte.Enqueue(DialogResult.No)

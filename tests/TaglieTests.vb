@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>B21 Taglie (Frm_Taglie), B22 Vendita capi per ubicazione (Frm_VenditaMali).</summary>
 Public Class TaglieTests
 

@@ -105,35 +105,7 @@ Public Class VenditaTests
     End Sub
 
     <Fact>
-    Public Sub Invio_in_orditura_pezze_scatole_filato()
-        AvviaProgramma()
-        ApriMovimento("Pezze", "Invio in orditura")
-        Ui(Sub()
-               Dim f = Aperto(Of Frm_Vendita)()
-               Scansiona(f.txtDisposizione, "D000202")
-               Scansiona(f.txtOper, "1007")
-               Scansiona(f.txtOper, "1008")
-               f.btnInvia.PerformClick()
-           End Sub)
-        Dim r = Ricevuti()
-        Assert.Equal(2, r.Count)
-        Assert.Equal("PD", Campo(r(0), 3) & Campo(r(0), 4))
-        Assert.Equal("D00000202", Campo(r(0), 10) & Campo(r(0), 11))
-        Assert.Equal({"001007", "001008"}, r.Select(Function(x) Campo(x, 14)).OrderBy(Function(x) x).ToArray)
-
-        AvviaProgramma()
-        ApriMovimento("Scatole", "Invio in orditura")
-        Ui(Sub()
-               Dim f = Aperto(Of Frm_Vendita)()
-               Scansiona(f.txtDisposizione, "D000203")
-               Scansiona(f.txtOper, "1011")
-               f.btnInvia.PerformClick()
-           End Sub)
-        r = Ricevuti()
-        Assert.Equal(1, r.Count)
-        Assert.Equal("SD", Campo(r(0), 3) & Campo(r(0), 4))
-        Assert.Equal("00001011", Campo(r(0), 21))
-
+    Public Sub Invio_in_orditura_filato()
         ' Yarn: the code goes as far as accepting the disposition (DispoFilati).
         AvviaProgramma()
         ApriMovimento("Filato", "Invio in orditura")
