@@ -5,7 +5,6 @@ cd "$(dirname "$0")"
 dotnet build stubs/Concentratore/Concentratore.vbproj -nologo -v q
 dotnet build tests/MovMag.Tests.vbproj -nologo -v q
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
-trap 'pkill -f "$PWD/stubs/Concentratore/bin" || true' EXIT
 out=$(mktemp)
 rc=0
 MONO_IOMAP=all xvfb-run -a mono "$runner" tests/bin/Debug/net48/MovMag.Tests.dll -noshadow -parallel none "$@" | tee "$out" || rc=$?
