@@ -58,8 +58,8 @@ Public Class Frm_Anagrafica
             Exit Sub
         End If
 
-        ' The menu is set only once the list stays open: under Mono a form closed in its Load
-        ' with a menu already set fails when the menu is attached after Load.
+        ' The menu is set only once the list stays open, so a list that closes in its Load
+        ' ("Nessun record") never gets one.
         'Creazione menù
         nMenuItem = addMenu(Me)
         'imposto la freccia stile per tornare indietro

@@ -579,7 +579,6 @@ Public Class Frm_InvioRientro
         Dim bErrore As Boolean
         Dim seq As Integer
         Dim txRecord As String
-        Dim bes As Boolean
         Dim sOra As String
         Dim txNumBolla As String
         Dim bBolla As Boolean
@@ -707,7 +706,7 @@ Public Class Frm_InvioRientro
 
             binvio_dati_bradaren = Not bErrore
 
-            bes = invio_fine()
+            invio_fine()
 
         ' Whatever was not sent is in the queue, so the list is emptied.
         Do While table.Rows.Count <> 0

@@ -70,8 +70,7 @@ Partial Class Frm_Prelievo
         'boxVel
         '
         Me.boxVel.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        ' A list, as on the handheld: Mono's text box of an editable 15-pixel combo loops for ever
-        ' when the form closes.
+        ' A list: the velocizza code is picked from those loaded, not typed in the 15-pixel combo.
         Me.boxVel.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.boxVel.Location = New System.Drawing.Point(59, 14)
         Me.boxVel.Name = "boxVel"
