@@ -109,7 +109,7 @@ Public Module Harness
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         hubProcess = Process.Start(psi)
         If Not fermaAllaFine Then
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() FermaHub()
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() FermaHub()
             fermaAllaFine = True
         End If
         hubProcess.StandardOutput.ReadLine()
