@@ -107,6 +107,27 @@ Public Class SetUpTests
     End Sub
 
     <Fact>
+    Public Sub C4_download_dati_utente_e_ritorno_al_set_up()
+        Dim f = ApriSetUp()
+        ' Done: the user's operations menu opens anew, and going back from it shows the set-up.
+        Ui(Sub() Premi(f, "Download dati utente"))
+        Assert.True(Messaggio("Aggiornamento completato"))
+        Ui(Sub()
+               Assert.Null(Aperto(Of Frm_SetUp)())
+               Indietro(operazione)
+           End Sub)
+        Ui(Sub() Assert.Same(f, Aperto(Of Frm_SetUp)()))
+        ' Declined, then failed with the hub stopped: the set-up menu stays.
+        Risposte.Enqueue(DialogResult.No)
+        Ui(Sub() Premi(f, "Download dati utente"))
+        Ui(Sub() Assert.Same(f, Aperto(Of Frm_SetUp)()))
+        FermaHub()
+        Ui(Sub() Premi(f, "Download dati utente"))
+        Assert.True(Messaggio("Aggiornamento non riuscito"))
+        Ui(Sub() Assert.Same(f, Aperto(Of Frm_SetUp)()))
+    End Sub
+
+    <Fact>
     Public Sub C5_invio_dati_a_Bradaren_svuota_la_coda()
         Dim f = ApriSetUp()
         FermaHub()
@@ -126,6 +147,7 @@ Public Class SetUpTests
         Ui(Sub() Premi(f, "Invio dati a Bradaren"))
         Assert.True(Messaggio("Dati inviati correttamente a Bradaren"))
         Assert.Equal(New List(Of String) From {r1, r2}, Ricevuti())
+        Assert.Equal("ADM", Hub("select utente from Ricevuti").Rows(0)(0))
         Assert.Equal("000123", Ricevuti()(0).Substring(44, 6))
         Assert.Equal(0, InCoda())
         Ui(Sub() Premi(f, "Invio dati a Bradaren"))

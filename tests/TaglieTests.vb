@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>B21 Taglie (Frm_Taglie), B22 Vendita capi per ubicazione (Frm_VenditaMali).</summary>
 Public Class TaglieTests
 
@@ -13,7 +11,7 @@ Public Class TaglieTests
         Ui(Sub()
                Dim f = Aperto(Of Frm_Taglie)()
                Assert.Equal("MAG001", f.boxMagIn.Text.Substring(0, 6))
-               Scansiona(f.txtUbic, "D01002")
+               Scansiona(f.txtUbic, "d01002")
                Scansiona(f.txtCapo, "800000000099")
                Scansiona(f.txtCapo, "800000000011")
                Scansiona(f.txtCapo, "800000000011")
