@@ -90,4 +90,25 @@ Public Class StartupTests
            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Percorso_RDA_avvio_ricerca_e_invio()
+        AvviaProgramma(url:="http://127.0.0.1/rda")
+        Assert.True(bOpImporta)
+        Login("ADMIN", "1")
+        Ui(Sub() Assert.NotNull(Aperto(Of Frm_Menu_operazioni)()))
+        Dim ds As New MovPalmDataSet
+        Ui(Sub()
+               Assert.True(esegui_Pull("PezzaTest 001,001001", ds.Tab_Appoggio))
+               Assert.Equal(1, get_nr_righe(ds.Tab_Appoggio))
+               Assert.True(invio_riga_bradaren("REC-RDA"))
+           End Sub)
+        Assert.Equal({"REC-RDA"}, Ricevuti())
+
+        FermaHub()
+        Ui(Sub() Assert.False(invio_riga_bradaren("REC-PERSO")))
+        Assert.Equal({"0:REC-PERSO"}, Coda())
+        Ui(Sub() Scrivi.Close())
+        Assert.Contains("errore invio_riga_bradaren nr.", File.ReadAllText("/configurazione/MovMag.log"))
+    End Sub
+
 End Class
