@@ -122,11 +122,8 @@ Public Class Frm_Stoccaggio
 #End Region
 
 #Region "Aggiunta riga al datagrid"
+    ''' <summary>check_value_oper has already refused a code that is in the list.</summary>
     Private Sub aggiungi_riga()
-        If ricerca_riga(table, txtOper.Text, labOper.Text, txtOper) Then
-            Exit Sub
-        End If
-
         NewRow = table.NewRow
         aggiungi_valori_riga()
         ' The newest row goes on top; btnInvia sends from the bottom, oldest first.

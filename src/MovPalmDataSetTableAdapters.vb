@@ -37,21 +37,16 @@ Namespace MovPalmDataSetTableAdapters
         End Function
 
         ''' <summary>
-        ''' Fills table with the rows of sql and returns their number. Columns the table lacks are
-        ''' added (the adapter's default MissingSchemaAction), so plain DataTables work too.
+        ''' Runs work on the connection, opening it only when it is closed and closing it again
+        ''' afterwards.
         ''' </summary>
-        Friend Shared Function Fill(ByVal connection As SqlCeConnection, ByVal table As Global.System.Data.DataTable, ByVal clearBeforeFill As Boolean, ByVal sql As String, ByVal ParamArray args() As Object) As Integer
-            If clearBeforeFill Then
-                table.Clear()
-            End If
+        Private Shared Function WithOpenConnection(Of T)(ByVal connection As SqlCeConnection, ByVal work As Global.System.Func(Of T)) As T
             Dim wasClosed As Boolean = (connection.State <> Global.System.Data.ConnectionState.Open)
             If wasClosed Then
                 connection.Open()
             End If
             Try
-                Using command As SqlCeCommand = NewCommand(connection, sql, args), adapter As New SqlCeDataAdapter(command)
-                    Return adapter.Fill(table)
-                End Using
+                Return work()
             Finally
                 If wasClosed Then
                     connection.Close()
@@ -59,25 +54,32 @@ Namespace MovPalmDataSetTableAdapters
             End Try
         End Function
 
+        ''' <summary>
+        ''' Fills table with the rows of sql and returns their number. Columns the table lacks are
+        ''' added (the adapter's default MissingSchemaAction), so plain DataTables work too.
+        ''' </summary>
+        Friend Shared Function Fill(ByVal connection As SqlCeConnection, ByVal table As Global.System.Data.DataTable, ByVal clearBeforeFill As Boolean, ByVal sql As String, ByVal ParamArray args() As Object) As Integer
+            If clearBeforeFill Then
+                table.Clear()
+            End If
+            Return WithOpenConnection(connection, Function()
+                                                      Using command As SqlCeCommand = NewCommand(connection, sql, args), adapter As New SqlCeDataAdapter(command)
+                                                          Return adapter.Fill(table)
+                                                      End Using
+                                                  End Function)
+        End Function
+
         ''' <summary>First column of the first row; Nothing when there is no row or it is NULL.</summary>
         Friend Shared Function Scalar(ByVal connection As SqlCeConnection, ByVal sql As String, ByVal ParamArray args() As Object) As Object
-            Dim wasClosed As Boolean = (connection.State <> Global.System.Data.ConnectionState.Open)
-            If wasClosed Then
-                connection.Open()
+            Dim value As Object = WithOpenConnection(connection, Function()
+                                                                     Using command As SqlCeCommand = NewCommand(connection, sql, args)
+                                                                         Return command.ExecuteScalar()
+                                                                     End Using
+                                                                 End Function)
+            If value Is Global.System.DBNull.Value Then
+                Return Nothing
             End If
-            Try
-                Using command As SqlCeCommand = NewCommand(connection, sql, args)
-                    Dim value As Object = command.ExecuteScalar()
-                    If (value Is Nothing) OrElse (value Is Global.System.DBNull.Value) Then
-                        Return Nothing
-                    End If
-                    Return value
-                End Using
-            Finally
-                If wasClosed Then
-                    connection.Close()
-                End If
-            End Try
+            Return value
         End Function
 
         Friend Shared Function ScalarInteger(ByVal connection As SqlCeConnection, ByVal sql As String, ByVal ParamArray args() As Object) As Global.System.Nullable(Of Integer)
@@ -90,19 +92,11 @@ Namespace MovPalmDataSetTableAdapters
 
         ''' <summary>Runs an INSERT/UPDATE/DELETE and returns the number of rows it touched.</summary>
         Friend Shared Function Execute(ByVal connection As SqlCeConnection, ByVal sql As String, ByVal ParamArray args() As Object) As Integer
-            Dim wasClosed As Boolean = (connection.State <> Global.System.Data.ConnectionState.Open)
-            If wasClosed Then
-                connection.Open()
-            End If
-            Try
-                Using command As SqlCeCommand = NewCommand(connection, sql, args)
-                    Return command.ExecuteNonQuery()
-                End Using
-            Finally
-                If wasClosed Then
-                    connection.Close()
-                End If
-            End Try
+            Return WithOpenConnection(connection, Function()
+                                                      Using command As SqlCeCommand = NewCommand(connection, sql, args)
+                                                          Return command.ExecuteNonQuery()
+                                                      End Using
+                                                  End Function)
         End Function
     End Class
 

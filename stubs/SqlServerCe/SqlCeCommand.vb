@@ -67,12 +67,8 @@ Namespace System.Data.SqlServerCe
             End Set
         End Property
 
-        Public Shadows Function CreateParameter() As SqlCeParameter
-            Return New SqlCeParameter()
-        End Function
-
         Protected Overrides Function CreateDbParameter() As DbParameter
-            Return CreateParameter()
+            Return New SqlCeParameter()
         End Function
 
         ''' <summary>SQLite prepares every statement when it runs it, so there is nothing to do.</summary>
@@ -185,24 +181,6 @@ Namespace System.Data.SqlServerCe
             Next
         End Sub
 
-        Default Public Shadows Property Item(index As Integer) As SqlCeParameter
-            Get
-                Return _items(index)
-            End Get
-            Set(value As SqlCeParameter)
-                _items(index) = value
-            End Set
-        End Property
-
-        Default Public Shadows Property Item(parameterName As String) As SqlCeParameter
-            Get
-                Return _items(IndexOrThrow(parameterName))
-            End Get
-            Set(value As SqlCeParameter)
-                _items(IndexOrThrow(parameterName)) = value
-            End Set
-        End Property
-
         Public Overrides ReadOnly Property Count As Integer
             Get
                 Return _items.Count
@@ -265,7 +243,7 @@ Namespace System.Data.SqlServerCe
         End Function
 
         Protected Overrides Function GetParameter(parameterName As String) As DbParameter
-            Return Item(parameterName)
+            Return _items(IndexOrThrow(parameterName))
         End Function
 
         Protected Overrides Sub SetParameter(index As Integer, value As DbParameter)
@@ -273,7 +251,7 @@ Namespace System.Data.SqlServerCe
         End Sub
 
         Protected Overrides Sub SetParameter(parameterName As String, value As DbParameter)
-            Item(parameterName) = DirectCast(value, SqlCeParameter)
+            _items(IndexOrThrow(parameterName)) = DirectCast(value, SqlCeParameter)
         End Sub
 
         Private Function IndexOrThrow(parameterName As String) As Integer

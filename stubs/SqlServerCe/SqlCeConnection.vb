@@ -20,9 +20,6 @@ Namespace System.Data.SqlServerCe
         Private _connectionString As String = ""
         Private _db As SqliteConnection
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(connectionString As String)
             Me.ConnectionString = connectionString
         End Sub
@@ -134,9 +131,6 @@ Namespace System.Data.SqlServerCe
         Implements IDisposable
 
         Public Property LocalConnectionString As String = ""
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(connectionString As String)
             LocalConnectionString = connectionString
