@@ -194,6 +194,9 @@ Partial Class Frm_AssegnDorneren
         '
         Me.boxMagIn.Enabled = False
         Me.boxMagIn.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        ' A list, as on the handheld: Mono's editable combo hangs on closing when it is 24 pixels
+        ' wide or narrower, as its text area is then under 3 pixels.
+        Me.boxMagIn.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.boxMagIn.Location = New System.Drawing.Point(118, 47)
         Me.boxMagIn.Name = "boxMagIn"
         Me.boxMagIn.Size = New System.Drawing.Size(24, 19)
@@ -204,6 +207,7 @@ Partial Class Frm_AssegnDorneren
         '
         Me.boxMagOut.Enabled = False
         Me.boxMagOut.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        Me.boxMagOut.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.boxMagOut.Location = New System.Drawing.Point(85, 47)
         Me.boxMagOut.Name = "boxMagOut"
         Me.boxMagOut.Size = New System.Drawing.Size(24, 19)

@@ -230,6 +230,9 @@ Partial Class Frm_Assegnazione
         '
         Me.boxMagOut.Enabled = False
         Me.boxMagOut.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        ' A list, as on the handheld: Mono's editable combo hangs on closing when it is 24 pixels
+        ' wide or narrower, as its text area is then under 3 pixels.
+        Me.boxMagOut.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.boxMagOut.Location = New System.Drawing.Point(155, 139)
         Me.boxMagOut.Name = "boxMagOut"
         Me.boxMagOut.Size = New System.Drawing.Size(24, 19)

@@ -130,6 +130,9 @@ Partial Class Frm_FilatiTess
         '
         Me.boxCau.Enabled = False
         Me.boxCau.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        ' A list, as on the handheld: Mono's editable combo hangs on closing when it is 24 pixels
+        ' wide or narrower, as its text area is then under 3 pixels.
+        Me.boxCau.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.boxCau.ForeColor = System.Drawing.Color.Black
         Me.boxCau.Location = New System.Drawing.Point(133, 24)
         Me.boxCau.Name = "boxCau"

@@ -160,6 +160,9 @@ Partial Class Frm_Resi
         '
         Me.boxCau.Enabled = False
         Me.boxCau.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        ' A list, as on the handheld: Mono's editable combo hangs on closing when it is 24 pixels
+        ' wide or narrower, as its text area is then under 3 pixels.
+        Me.boxCau.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.boxCau.Location = New System.Drawing.Point(208, 39)
         Me.boxCau.Name = "boxCau"
         Me.boxCau.Size = New System.Drawing.Size(23, 20)

@@ -45,6 +45,16 @@ Public Class AssegnazioneTests
     Public Sub Assegnazione_pezze_intera_parziale_e_lista()
         AvviaProgramma()
         ApriMovimento("Pezze", "Assegnazione")
+        ' Leaving after another incoming warehouse was chosen closes the form.
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_AssegnDorneren)()
+               Scansiona(f.txtOrd, "0003010001")
+               f.boxMagIn.Focus()
+               f.boxMagIn.SelectedIndex = 1
+           End Sub)
+        Ui(Sub() Indietro(Aperto(Of Frm_AssegnDorneren)()))
+        Assert.Null(Aperto(Of Frm_AssegnDorneren)())
+        Ui(Sub() Premi(Aperto(Of Frm_Menu_Movimenti)(), "Assegnazione"))
         Ui(Sub()
                Dim f = Aperto(Of Frm_AssegnDorneren)()
                Scansiona(f.txtOrd, "0003990001")
