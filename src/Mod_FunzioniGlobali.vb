@@ -791,6 +791,12 @@ L0:
 
         Dim Campo As New DataGridTextBoxColumn
 
+        If tbl.Columns.Count = 0 Then
+            ' Mono's grid repaints a row only when rows are added or it is clicked: a value the
+            ' program changes in a row shown is painted at once, as on the handheld.
+            Dim stile As DataGridTableStyle = dgts
+            AddHandler tbl.ColumnChanged, Sub(s, e) If stile.DataGrid IsNot Nothing Then stile.DataGrid.Invalidate()
+        End If
         tbl.Columns.Add(sNome)
         With Campo
             .MappingName = sNome

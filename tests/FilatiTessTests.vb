@@ -53,7 +53,8 @@ Public Class FilatiTessTests
                    f.dgArtCol.CurrentRowIndex = riga
                    Clicca(f.dgArtCol)
                    f.txtQta.Text = "5"
-                   f.btnOk.PerformClick()
+                   ' The chosen row shows the quantity returned.
+                   Assert.True(Ridipinge(f.dgArtCol, Sub() f.btnOk.PerformClick()))
                Next
                Assert.Equal("5", lista.Rows(1)("Prel"))
                f.btnInvia.PerformClick()

@@ -241,6 +241,16 @@ Public Module Harness
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Whether the grid is painted again for what the action changes.</summary>
+    Public Function Ridipinge(ByVal dg As DataGrid, ByVal azione As Action) As Boolean
+        Dim dipinta = False
+        Dim segna As InvalidateEventHandler = Sub() dipinta = True
+        AddHandler dg.Invalidated, segna
+        azione()
+        RemoveHandler dg.Invalidated, segna
+        Return dipinta
+    End Function
+
     ''' <summary>The "Indietro" item of the form's menu, as the user presses it.</summary>
     Public Sub Indietro(ByVal f As Form)
         f.Menu.MenuItems(0).PerformClick()

@@ -14,7 +14,8 @@ Public Class TaglieTests
                Scansiona(f.txtUbic, "d01002")
                Scansiona(f.txtCapo, "800000000099")
                Scansiona(f.txtCapo, "800000000011")
-               Scansiona(f.txtCapo, "800000000011")
+               ' The same garment again: its row shows the new quantity.
+               Assert.True(Ridipinge(f.dgCapi, Sub() Scansiona(f.txtCapo, "800000000011")))
                Scansiona(f.txtCapo, "800000000021")
                Assert.Equal("Invia 2", f.btnInvia.Text)
                f.btnInvia.PerformClick()
