@@ -7,6 +7,11 @@ Public Class Frm_SetUp
         ScaleForm(Me) ' rendo il form sensibile alla risoluzione
     End Sub
 
+    Private Sub Frm_SetUp_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        ' Shown again by a menu's Indietro, it comes to the front, as Show does on the handheld.
+        If Me.Visible Then Me.BeginInvoke(New MethodInvoker(AddressOf BringToFront))
+    End Sub
+
     Private Sub Lavorob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lavorob.Click
         Me.Hide()
         If iNumOperazioni > 1 Then

@@ -4,6 +4,7 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
+Imports System.Runtime.InteropServices
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -249,6 +250,39 @@ Public Module Harness
         azione()
         RemoveHandler dg.Invalidated, segna
         Return dipinta
+    End Function
+
+    <DllImport("libX11")>
+    Private Function XOpenDisplay(ByVal nome As IntPtr) As IntPtr
+    End Function
+    <DllImport("libX11")>
+    Private Function XQueryTree(ByVal d As IntPtr, ByVal w As IntPtr, ByRef radice As IntPtr, ByRef padre As IntPtr, ByRef figli As IntPtr, ByRef n As Integer) As Integer
+    End Function
+    <DllImport("libX11")>
+    Private Function XCloseDisplay(ByVal d As IntPtr) As Integer
+    End Function
+
+    ''' <summary>Whether form a lies above form b on the screen (the stacking of their X windows).</summary>
+    Public Function Sopra(ByVal a As Form, ByVal b As Form) As Boolean
+        Dim d = XOpenDisplay(IntPtr.Zero)
+        Dim radice, padre, figli As IntPtr
+        Dim n As Integer
+        ' A form's handle is a window inside its frame, the child of the root.
+        Dim cornice = Function(f As Form)
+                          Dim w = f.Handle
+                          Do
+                              XQueryTree(d, w, radice, padre, figli, n)
+                              If padre = radice Then Return w
+                              w = padre
+                          Loop
+                      End Function
+        Dim wa = cornice(a), wb = cornice(b)
+        XQueryTree(d, radice, radice, padre, figli, n)
+        ' The root's children come bottom first.
+        Dim pila(n - 1) As IntPtr
+        Marshal.Copy(figli, pila, 0, n)
+        XCloseDisplay(d)
+        Return Array.IndexOf(pila, wa) > Array.IndexOf(pila, wb)
     End Function
 
     ''' <summary>The "Indietro" item of the form's menu, as the user presses it.</summary>

@@ -109,7 +109,7 @@ Public Class SetUpTests
     <Fact>
     Public Sub C4_download_dati_utente_e_ritorno_al_set_up()
         Dim f = ApriSetUp()
-        ' Done: the user's operations menu opens anew, and going back from it shows the set-up.
+        ' Done: the user's operations menu opens anew, and going back from it shows the set-up on top.
         Ui(Sub() Premi(f, "Download dati utente"))
         Assert.True(Messaggio("Aggiornamento completato"))
         Ui(Sub()
@@ -117,6 +117,7 @@ Public Class SetUpTests
                Indietro(operazione)
            End Sub)
         Ui(Sub() Assert.Same(f, Aperto(Of Frm_SetUp)()))
+        Ui(Sub() Assert.True(Sopra(f, operazione)))
         ' Declined, then failed with the hub stopped: the set-up menu stays.
         Risposte.Enqueue(DialogResult.No)
         Ui(Sub() Premi(f, "Download dati utente"))
