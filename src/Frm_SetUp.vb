@@ -8,7 +8,8 @@ Public Class Frm_SetUp
     End Sub
 
     Private Sub Frm_SetUp_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
-        ' Shown again by a menu's Indietro, it comes to the front, as Show does on the handheld.
+        ' Shown again by a menu's Indietro, it comes to the front, as Show does on the handheld:
+        ' once it is on the screen, as Mono raises only a window that is mapped.
         If Me.Visible Then Me.BeginInvoke(New MethodInvoker(AddressOf BringToFront))
     End Sub
 
