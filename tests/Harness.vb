@@ -242,7 +242,7 @@ Public Module Harness
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Whether the grid is painted again for what the action changes.</summary>
+    ''' <summary>Whether what the action changes makes the grid ask to be painted again (Invalidated).</summary>
     Public Function Ridipinge(ByVal dg As DataGrid, ByVal azione As Action) As Boolean
         Dim dipinta = False
         Dim segna As InvalidateEventHandler = Sub() dipinta = True
