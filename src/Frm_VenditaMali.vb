@@ -171,6 +171,8 @@ Public Class Frm_VenditaMali
         table.Rows(riga).Item("qtaDa") = numQta.Value
         dgCapi.DataSource = Nothing
         dgCapi.DataSource = table
+        ' Mono's grid goes back to the first row on the rebind; the handheld's keeps the chosen one.
+        dgCapi.CurrentRowIndex = riga
 
     End Sub
 
