@@ -60,11 +60,21 @@ Public Class AssegnazioneTests
                Scansiona(f.txtOrd, "0003990001")
                Scansiona(f.txtOrd, "0003010001")
                Assert.Equal("ART00001", f.txtArt.Text)
+               ' Tabs from the piece field into the empty list, a tap on it and a Tab add no row.
+               f.txtPezza.Focus()
+               For i = 1 To 6
+                   Tasto(f, Keys.Tab)
+               Next
+               Tocca(f.dg, f.dg.GetCellBounds(0, 0).X + 2, f.dg.GetCellBounds(0, 0).Y + 2)
+               Tasto(f, Keys.Tab)
                Scansiona(f.txtPezza, "1011")
                Assert.False(f.pnlPez.Visible)
                Scansiona(f.txtPezza, "1007")
                Assert.Equal("55", f.txtQtaPez.Text)
                f.btnOkPez.PerformClick()
+               Tocca(f.dg, f.dg.GetCellBounds(0, 0).X + 2, f.dg.GetCellBounds(0, 0).Bottom + 4)
+               Tasto(f, Keys.Tab)
+               Assert.Equal(1, CType(f.dg.DataSource, DataTable).Rows.Count)
                ' "?": the pieces of the order's article and colour in the incoming warehouse (none
                ' in MAG002); the one scanned above is refused, one is taken in part.
                Dim magazzini = f.boxMagIn.Items.Cast(Of Object).ToList

@@ -242,6 +242,22 @@ Public Module Harness
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Presses a key in the form's active control, as the message loop hands it on.</summary>
+    Public Sub Tasto(ByVal f As Form, ByVal k As Keys)
+        Dim m = Message.Create(f.ActiveControl.Handle, &H100, New IntPtr(k), IntPtr.Zero)
+        f.ActiveControl.PreProcessControlMessage(m)
+    End Sub
+
+    ''' <summary>Taps a control at a point: it takes the focus, then mouse down, up and the click.</summary>
+    Public Sub Tocca(ByVal c As Control, ByVal x As Integer, ByVal y As Integer)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+        c.Focus()
+        For Each evento In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(evento, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
+        Next
+        Clicca(c)
+    End Sub
+
     ''' <summary>Whether what the action changes makes the grid ask to be painted again (Invalidated).</summary>
     Public Function Ridipinge(ByVal dg As DataGrid, ByVal azione As Action) As Boolean
         Dim dipinta = False

@@ -46,11 +46,12 @@ Public Class TaglieTests
                Scansiona(ubic, "A01001")
                Scansiona(ubic, "D01001")
                Assert.Equal(2, CType(f.dgCapi.DataSource, DataTable).Rows.Count)
-               ' The first row (size M, 5 garments): only 2 taken.
-               f.dgCapi.CurrentRowIndex = 0
+               ' The second row (size L, 3 garments): only 2 taken, sent alone; then all.
+               f.dgCapi.CurrentRowIndex = 1
                Clicca(f.dgCapi)
                f.numQta.Value = 2
                f.btnOkCapo.PerformClick()
+               f.btnInvio.PerformClick()
                f.btnInviaTutti.PerformClick()
                Indietro(f)
                Assert.Null(Aperto(Of Frm_VenditaMali)())
@@ -58,15 +59,17 @@ Public Class TaglieTests
            End Sub)
         Assert.True(Messaggio("Nessun capo all'ubicazione A01001"))
         Dim r = Ricevuti()
-        Assert.Equal(2, r.Count)
-        ' Sent from the last row: size L (3) first, then M with the 2 taken.
-        Assert.Equal("TV", r(1).Substring(pOper, 1) & r(1).Substring(pMov, 1))
-        Assert.Equal("CAPO0001000002", r(1).Substring(pArt, 8) & r(1).Substring(pCol, 6))
-        Assert.Equal("2".PadLeft(10), r(1).Substring(pQta, 10))
-        Assert.Equal("D01001MAG001", r(1).Substring(pUbic, 6) & r(1).Substring(pMagIn, 6))
-        Assert.Equal("1", r(1).Substring(pFlag3, 1))
-        Assert.Equal("M   ", r(1).Substring(pTaglia, 4))
-        Assert.Equal("3".PadLeft(10), r(0).Substring(pQta, 10))
+        Assert.Equal(3, r.Count)
+        ' The row changed: size L (position 2) with the 2 taken.
+        Assert.Equal("TV", r(0).Substring(pOper, 1) & r(0).Substring(pMov, 1))
+        Assert.Equal("CAPO0001000002", r(0).Substring(pArt, 8) & r(0).Substring(pCol, 6))
+        Assert.Equal("2".PadLeft(10), r(0).Substring(pQta, 10))
+        Assert.Equal("D01001MAG001", r(0).Substring(pUbic, 6) & r(0).Substring(pMagIn, 6))
+        Assert.Equal("2", r(0).Substring(pFlag3, 1))
+        Assert.Equal("L   ", r(0).Substring(pTaglia, 4))
+        ' Then all, read again from the hub, from the last row: L (3), then M (5).
+        Assert.Equal("3".PadLeft(10), r(1).Substring(pQta, 10))
+        Assert.Equal("M   ", r(2).Substring(pTaglia, 4))
     End Sub
 
 End Class
