@@ -792,15 +792,17 @@ L0:
         Dim Campo As New DataGridTextBoxColumn
 
         If tbl.Columns.Count = 0 Then
-            ' Mono's grid repaints a row only when rows are added or it is clicked: a value the
-            ' program changes in a row shown is painted at once, as on the handheld.
-            Dim stile As DataGridTableStyle = dgts
-            AddHandler tbl.ColumnChanged, Sub(s, e) If stile.DataGrid IsNot Nothing Then stile.DataGrid.Invalidate()
             ' The handheld's grid has no new row and takes no keys, so a Tab or a tap never adds a row
             ' of empty values. Mono's grid keeps its new row only while the list is empty: without
             ' one it fails when the first row comes in. The grid holds the column's edit box.
+            ' Mono's grid repaints a row only when rows are added or it is clicked: a value the
+            ' program changes in a row shown is painted at once, as on the handheld.
+            Dim stile As DataGridTableStyle = dgts
             Dim vista As DataView = tbl.DefaultView
-            AddHandler vista.ListChanged, Sub(s, e) vista.AllowNew = (vista.Count = 0)
+            AddHandler vista.ListChanged, Sub(s, e)
+                                              vista.AllowNew = (vista.Count = 0)
+                                              If stile.DataGrid IsNot Nothing Then stile.DataGrid.Invalidate()
+                                          End Sub
             AddHandler Campo.TextBox.ParentChanged, Sub(s, e) If Campo.TextBox.Parent IsNot Nothing Then AddHandler Campo.TextBox.Parent.PreviewKeyDown, Sub(g, k) k.IsInputKey = True
         End If
         tbl.Columns.Add(sNome)
