@@ -267,6 +267,7 @@ Partial Class Frm_FilatiTess
         'dgPezze
         '
         Me.dgPezze.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.dgPezze.Enabled = False
         Me.dgPezze.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.dgPezze.Location = New System.Drawing.Point(1, 24)
         Me.dgPezze.Name = "dgPezze"

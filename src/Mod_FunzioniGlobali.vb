@@ -637,10 +637,79 @@ L0:
             ' Width is scaled from a 240-pixel-wide screen: iLen 50 on a 480-pixel screen gives
             ' 100 pixels.
             .Width = iLen * Screen.PrimaryScreen.Bounds.Width / 240
+            colonna_palmare(Colonna)
             dgts.GridColumnStyles.Add(Colonna)
         End With
 
     End Sub
+    ''' <summary>
+    ''' A column of a list grid as on the handheld: the cell's edit box never takes the focus from
+    ''' the field being scanned, and the grid that shows the column works as GrigliaPalmare says.
+    ''' </summary>
+    Private Sub colonna_palmare(ByVal Campo As DataGridTextBoxColumn)
+
+        Campo.TextBox.Enabled = False
+        ' Mono puts the edit box in the grid when the column's table style is added to it.
+        AddHandler Campo.TextBox.ParentChanged, Sub(s, e) GrigliaPalmare.prepara(TryCast(Campo.TextBox.Parent, DataGrid))
+
+    End Sub
+    ''' <summary>
+    ''' A list grid as the handheld's: it has no new row, edits nothing and takes neither the focus
+    ''' nor keys, while a tap still picks the row tapped; an empty list has no current row
+    ''' (CurrentRowIndex -1); a list emptied and filled again shows its rows from the top; a value
+    ''' the program changes in a row shown is painted at once. Mono's grid reports row 0 on an empty
+    ''' list and keeps its current cell and first row shown when the list is emptied, which ends
+    ''' the program at the next tap or locks the grid's current cell; so the grid is bound to its
+    ''' table only while the table has rows.
+    ''' </summary>
+    Private Class GrigliaPalmare
+
+        Private ReadOnly dg As DataGrid
+        Private tabella As DataTable
+        Private bRilega As Boolean
+
+        Public Shared Sub prepara(ByVal griglia As DataGrid)
+            ' A grid that can't be selected has been set up already.
+            If griglia Is Nothing OrElse Not CBool(stile(griglia, "GetStyle")) Then Exit Sub
+            Dim g As New GrigliaPalmare(griglia)
+        End Sub
+
+        ''' <summary>Reads (GetStyle) or sets (SetStyle) whether the control can be selected.</summary>
+        Private Shared Function stile(ByVal c As Control, ByVal sMetodo As String, ByVal ParamArray valore As Object()) As Object
+            Dim argomenti As New List(Of Object)({ControlStyles.Selectable})
+            argomenti.AddRange(valore)
+            Return GetType(Control).GetMethod(sMetodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, argomenti.ToArray)
+        End Function
+
+        Private Sub New(ByVal griglia As DataGrid)
+            dg = griglia
+            dg.ReadOnly = True
+            ' A grid that can't be selected takes neither a Tab nor the focus of a tap.
+            stile(dg, "SetStyle", False)
+            AddHandler dg.DataSourceChanged, AddressOf fonte_cambiata
+            fonte_cambiata(dg, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>The program binds the grid to a table: the grid follows that table's rows.</summary>
+        Private Sub fonte_cambiata(ByVal sender As Object, ByVal e As EventArgs)
+            If bRilega OrElse dg.DataSource Is Nothing Then Exit Sub
+            If tabella IsNot Nothing Then RemoveHandler tabella.DefaultView.ListChanged, AddressOf lista_cambiata
+            tabella = CType(dg.DataSource, DataTable)
+            AddHandler tabella.DefaultView.ListChanged, AddressOf lista_cambiata
+            lista_cambiata(tabella, Nothing)
+        End Sub
+
+        Private Sub lista_cambiata(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+            Dim fonte As DataTable = If(tabella.DefaultView.Count = 0, Nothing, tabella)
+            If dg.DataSource IsNot fonte Then
+                bRilega = True
+                dg.DataSource = fonte
+                bRilega = False
+            End If
+            dg.Invalidate()
+        End Sub
+
+    End Class
     Public Sub configura_form(Optional ByRef boxMagIn As ComboBox = Nothing, Optional ByRef boxCau As ComboBox = Nothing, Optional ByRef boxMagOut As ComboBox = Nothing, _
                               Optional ByVal bDescrMag As Boolean = False, Optional ByVal bDescrCau As Boolean = False)
 
@@ -791,29 +860,13 @@ L0:
 
         Dim Campo As New DataGridTextBoxColumn
 
-        If tbl.Columns.Count = 0 Then
-            ' The handheld's grid has no new row and takes no keys, so a Tab or a tap never adds a row
-            ' of empty values. Mono's grid keeps its new row only while the list is empty: without
-            ' one it fails when the first row comes in. The grid holds the column's edit box.
-            ' Mono's grid repaints a row only when rows are added or it is clicked: a value the
-            ' program changes in a row shown is painted at once, as on the handheld.
-            Dim stile As DataGridTableStyle = dgts
-            Dim vista As DataView = tbl.DefaultView
-            AddHandler vista.ListChanged, Sub(s, e)
-                                              vista.AllowNew = (vista.Count = 0)
-                                              If stile.DataGrid IsNot Nothing Then stile.DataGrid.Invalidate()
-                                          End Sub
-            AddHandler Campo.TextBox.ParentChanged, Sub(s, e) If Campo.TextBox.Parent IsNot Nothing Then AddHandler Campo.TextBox.Parent.PreviewKeyDown, Sub(g, k) k.IsInputKey = True
-        End If
         tbl.Columns.Add(sNome)
         With Campo
             .MappingName = sNome
             .HeaderText = sNome
             .Width = iLen * Screen.PrimaryScreen.Bounds.Width / 240
-            ' The handheld's grid has no cell editing: the cell's edit box never takes the focus
-            ' from the field being scanned.
-            .TextBox.Enabled = False
         End With
+        colonna_palmare(Campo)
 
         dgts.GridColumnStyles.Add(Campo)
 

@@ -65,7 +65,7 @@ Public Class AssegnazioneTests
                For i = 1 To 6
                    Tasto(f, Keys.Tab)
                Next
-               Tocca(f.dg, f.dg.GetCellBounds(0, 0).X + 2, f.dg.GetCellBounds(0, 0).Y + 2)
+               Tocca(f.dg, 20, 30)
                Tasto(f, Keys.Tab)
                Scansiona(f.txtPezza, "1011")
                Assert.False(f.pnlPez.Visible)

@@ -9,11 +9,11 @@ Public Class DettaglioFilatoTests
         ApriMovimento("Filato", "Dati di dettaglio")
         Ui(Sub()
                Dim f = Aperto(Of Frm_dettaglioFilato)()
-               Dim righe = CType(f.dgF.DataSource, DataTable)
                Scansiona(f.txtUbicazione, "Z99999")
                Assert.True(Messaggio("Codice ubicazione Z99999 errato"))
                ' A yarn barcode lists every place its lot lies.
                Scansiona(f.txtFilato, "000000100001")
+               Dim righe = CType(f.dgF.DataSource, DataTable)
                Assert.Equal(3, righe.Rows.Count)
                Assert.Equal("E01001", righe.Rows(2)("Ubicaz."))
                Scansiona(f.txtUbicazione, "C03001")

@@ -46,6 +46,12 @@ Public Class FilatiTessTests
         ApriMovimento("Filato", "Rientro da tessitura")
         Ui(Sub()
                Dim f = Aperto(Of Frm_FilatiTess)()
+               ' A tap on the empty list opens nothing; Tabs from Dispo don't reach the grid behind it.
+               Tocca(f.dgArtCol, 20, 30)
+               Assert.False(f.pnlFilato.Visible)
+               For i = 1 To 4
+                   Tasto(f, Keys.Tab)
+               Next
                Scansiona(f.txtOper, "000203")
                Dim lista = CType(f.dgArtCol.DataSource, DataTable)
                Assert.Equal(2, lista.Rows.Count)

@@ -248,10 +248,10 @@ Public Module Harness
         f.ActiveControl.PreProcessControlMessage(m)
     End Sub
 
-    ''' <summary>Taps a control at a point: it takes the focus, then mouse down, up and the click.</summary>
+    ''' <summary>Taps a control at a point: it takes the focus if it can, then mouse down, up and the click.</summary>
     Public Sub Tocca(ByVal c As Control, ByVal x As Integer, ByVal y As Integer)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
-        c.Focus()
+        If c.CanSelect Then c.Focus()
         For Each evento In {"OnMouseDown", "OnMouseUp"}
             GetType(Control).GetMethod(evento, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
         Next

@@ -38,6 +38,8 @@ Public Class TaglieTests
     <Fact>
     Public Sub Vendita_capi_presi_da_una_ubicazione()
         AvviaProgramma()
+        Hub("insert into CapiGiacenze values ('001','MAG001','D01003','CAPO0001','000003',0,6),('001','MAG001','D01003','CAPO0001','000003',1,3)," &
+            "('001','MAG001','D01003','CAPO0001','000003',3,2),('001','MAG001','D01003','CAPO0001','000004',0,7),('001','MAG001','D01003','CAPO0002','000001',2,4)")
         ApriMovimento("Taglie", "Vendita")
         Ui(Sub()
                Assert.Null(Aperto(Of Frm_Taglie)())
@@ -53,13 +55,24 @@ Public Class TaglieTests
                f.btnOkCapo.PerformClick()
                f.btnInvio.PerformClick()
                f.btnInviaTutti.PerformClick()
+               ' A location of five rows scrolled to its last: that row sent alone, then a tap on
+               ' the second picks it, sent alone.
+               Scansiona(ubic, "D01003")
+               f.dgCapi.CurrentRowIndex = 4
+               For Each riga In {4, 1}
+                   Dim cella = f.dgCapi.GetCellBounds(riga, 0)
+                   Tocca(f.dgCapi, cella.X + 2, cella.Y + 2)
+                   f.numQta.Value = 2
+                   f.btnOkCapo.PerformClick()
+                   f.btnInvio.PerformClick()
+               Next
                Indietro(f)
                Assert.Null(Aperto(Of Frm_VenditaMali)())
                Assert.NotNull(Aperto(Of Frm_Menu_Movimenti)())
            End Sub)
         Assert.True(Messaggio("Nessun capo all'ubicazione A01001"))
         Dim r = Ricevuti()
-        Assert.Equal(3, r.Count)
+        Assert.Equal(5, r.Count)
         ' The row changed: size L (position 2) with the 2 taken.
         Assert.Equal("TV", r(0).Substring(pOper, 1) & r(0).Substring(pMov, 1))
         Assert.Equal("CAPO0001000002", r(0).Substring(pArt, 8) & r(0).Substring(pCol, 6))
@@ -70,6 +83,8 @@ Public Class TaglieTests
         ' Then all, read again from the hub, from the last row: L (3), then M (5).
         Assert.Equal("3".PadLeft(10), r(1).Substring(pQta, 10))
         Assert.Equal("M   ", r(2).Substring(pTaglia, 4))
+        Assert.Equal("CAPO0002000001|48  ", r(3).Substring(pArt, 8) & r(3).Substring(pCol, 6) & "|" & r(3).Substring(pTaglia, 4))
+        Assert.Equal("CAPO0001000003|M   |" & "2".PadLeft(10), r(4).Substring(pArt, 8) & r(4).Substring(pCol, 6) & "|" & r(4).Substring(pTaglia, 4) & "|" & r(4).Substring(pQta, 10))
     End Sub
 
 End Class

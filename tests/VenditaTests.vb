@@ -33,7 +33,14 @@ Public Class VenditaTests
             Ui(Sub()
                    Dim f = Aperto(Of Frm_Vendita)()
                    Scansiona(f.txtDisposizione, "V000101")
-                   Scansiona(f.txtOper, "1002")
+                   ' A tap below the rows of "Da prelevare" and a Tab add no row; after a tap on a
+                   ' row the scan still goes to the piece field.
+                   Tocca(f.dgPrelievoTeorico, 20, f.dgPrelievoTeorico.GetCellBounds(2, 0).Bottom + 4)
+                   Tasto(f, Keys.Tab)
+                   f.txtOper.Focus()
+                   Dim cella = f.dgPrelievoTeorico.GetCellBounds(0, 0)
+                   Tocca(f.dgPrelievoTeorico, cella.X + 2, cella.Y + 2)
+                   Scansiona(CType(f.ActiveControl, TextBox), "1002")
                    bConnessione_LAN = False
                    f.btnInvia.PerformClick()
                End Sub)
