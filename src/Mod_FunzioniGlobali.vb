@@ -693,9 +693,14 @@ L0:
         ''' <summary>The program binds the grid to a table: the grid follows that table's rows.</summary>
         Private Sub fonte_cambiata(ByVal sender As Object, ByVal e As EventArgs)
             If bRilega OrElse dg.DataSource Is Nothing Then Exit Sub
-            If tabella IsNot Nothing Then RemoveHandler tabella.DefaultView.ListChanged, AddressOf lista_cambiata
+            If tabella IsNot Nothing Then
+                RemoveHandler tabella.DefaultView.ListChanged, AddressOf lista_cambiata
+                RemoveHandler tabella.ColumnChanged, AddressOf valore_cambiato
+            End If
             tabella = CType(dg.DataSource, DataTable)
+            ' A value changed in a row being edited reaches the view only when the edit ends.
             AddHandler tabella.DefaultView.ListChanged, AddressOf lista_cambiata
+            AddHandler tabella.ColumnChanged, AddressOf valore_cambiato
             lista_cambiata(tabella, Nothing)
         End Sub
 
@@ -706,6 +711,10 @@ L0:
                 dg.DataSource = fonte
                 bRilega = False
             End If
+            dg.Invalidate()
+        End Sub
+
+        Private Sub valore_cambiato(ByVal sender As Object, ByVal e As DataColumnChangeEventArgs)
             dg.Invalidate()
         End Sub
 

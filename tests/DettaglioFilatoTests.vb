@@ -21,7 +21,8 @@ Public Class DettaglioFilatoTests
                Assert.Equal("000124", righe.Rows(1)("Partita"))
                f.dgF.Visible = True
                f.dgF.CurrentRowIndex = 0
-               Clicca(f.dgF)
+               ' The row picked shows its X at once.
+               Assert.True(Ridipinge(f.dgF, Sub() Clicca(f.dgF)))
                Assert.Equal("100", f.txtKg.Text)
                f.txtUbicNew.Text = "C03002"
                f.txtKg.Text = "40"
