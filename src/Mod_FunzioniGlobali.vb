@@ -670,22 +670,20 @@ L0:
 
         Public Shared Sub prepara(ByVal griglia As DataGrid)
             ' A grid that can't be selected has been set up already.
-            If griglia Is Nothing OrElse Not CBool(stile(griglia, "GetStyle")) Then Exit Sub
+            If griglia Is Nothing OrElse Not CBool(metodo_controllo("GetStyle").Invoke(griglia, {ControlStyles.Selectable})) Then Exit Sub
             Dim g As New GrigliaPalmare(griglia)
         End Sub
 
-        ''' <summary>Reads (GetStyle) or sets (SetStyle) whether the control can be selected.</summary>
-        Private Shared Function stile(ByVal c As Control, ByVal sMetodo As String, ByVal ParamArray valore As Object()) As Object
-            Dim argomenti As New List(Of Object)({ControlStyles.Selectable})
-            argomenti.AddRange(valore)
-            Return GetType(Control).GetMethod(sMetodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, argomenti.ToArray)
+        ''' <summary>A protected method of Control (GetStyle, SetStyle).</summary>
+        Private Shared Function metodo_controllo(ByVal sNome As String) As Reflection.MethodInfo
+            Return GetType(Control).GetMethod(sNome, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         End Function
 
         Private Sub New(ByVal griglia As DataGrid)
             dg = griglia
             dg.ReadOnly = True
             ' A grid that can't be selected takes neither a Tab nor the focus of a tap.
-            stile(dg, "SetStyle", False)
+            metodo_controllo("SetStyle").Invoke(dg, {ControlStyles.Selectable, False})
             AddHandler dg.DataSourceChanged, AddressOf fonte_cambiata
             fonte_cambiata(dg, EventArgs.Empty)
         End Sub

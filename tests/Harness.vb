@@ -258,6 +258,12 @@ Public Module Harness
         Clicca(c)
     End Sub
 
+    ''' <summary>Taps the first cell of a row of the grid.</summary>
+    Public Sub ToccaRiga(ByVal dg As DataGrid, ByVal riga As Integer)
+        Dim cella = dg.GetCellBounds(riga, 0)
+        Tocca(dg, cella.X + 2, cella.Y + 2)
+    End Sub
+
     ''' <summary>Whether what the action changes makes the grid ask to be painted again (Invalidated).</summary>
     Public Function Ridipinge(ByVal dg As DataGrid, ByVal azione As Action) As Boolean
         Dim dipinta = False

@@ -60,8 +60,7 @@ Public Class TaglieTests
                Scansiona(ubic, "D01003")
                f.dgCapi.CurrentRowIndex = 4
                For Each riga In {4, 1}
-                   Dim cella = f.dgCapi.GetCellBounds(riga, 0)
-                   Tocca(f.dgCapi, cella.X + 2, cella.Y + 2)
+                   ToccaRiga(f.dgCapi, riga)
                    f.numQta.Value = 2
                    f.btnOkCapo.PerformClick()
                    f.btnInvio.PerformClick()

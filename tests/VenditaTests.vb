@@ -38,8 +38,7 @@ Public Class VenditaTests
                    Tocca(f.dgPrelievoTeorico, 20, f.dgPrelievoTeorico.GetCellBounds(2, 0).Bottom + 4)
                    Tasto(f, Keys.Tab)
                    f.txtOper.Focus()
-                   Dim cella = f.dgPrelievoTeorico.GetCellBounds(0, 0)
-                   Tocca(f.dgPrelievoTeorico, cella.X + 2, cella.Y + 2)
+                   ToccaRiga(f.dgPrelievoTeorico, 0)
                    Scansiona(CType(f.ActiveControl, TextBox), "1002")
                    bConnessione_LAN = False
                    f.btnInvia.PerformClick()
