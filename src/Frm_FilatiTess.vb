@@ -930,6 +930,7 @@ Public Class Frm_FilatiTess
     ''' one. bFilato_ok follows the panel.
     ''' </summary>
     Private Sub set_filato(ByVal bVis As Boolean)
+        pnlFilato.Visible = bVis
         If bVis Then
             txtQta.Text = ""
             txtQta.Focus()
@@ -938,7 +939,6 @@ Public Class Frm_FilatiTess
             txtFilato.Focus()
         End If
 
-        pnlFilato.Visible = bVis
         bFilato_ok = bVis
     End Sub
 

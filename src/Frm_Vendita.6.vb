@@ -284,12 +284,12 @@ L0_:
         TableRicerca = Nothing
     End Sub
     '------------------------------------------------------------------------------------------------- 
-    Private Function test_tabella_reale_vuota() As Boolean
+    Private Function test_tabella_reale_vuota(ByVal dgReale As DataGrid) As Boolean
         Dim i As Integer
         For i = 0 To tableReale.Rows.Count - 1
             ' As a side effect this moves the grid's current row. An empty table returns True.
-            dgPrelievoReale.CurrentRowIndex = i
-            If tableReale.Rows(dgPrelievoReale.CurrentRowIndex).Item(0) <> "" Then
+            dgReale.CurrentRowIndex = i
+            If tableReale.Rows(dgReale.CurrentRowIndex).Item(0) <> "" Then
                 test_tabella_reale_vuota = False
                 Exit Function
             End If

@@ -244,7 +244,7 @@ Partial Public Class Frm_Vendita : Inherits System.Windows.Forms.Form
         End If
         ' The empty state is worked out again even when removal was refused, so the Remove and
         ' Send checks stay in step with the table.
-        bTableReale_vuota = test_tabella_reale_vuota()
+        bTableReale_vuota = test_tabella_reale_vuota(dgAssociazione)
 
         If Mod_VarPubbliche.idOperazSel = Mod_VarPubbliche.idPezze Then
             'se sto cercando i mandati per pezza dopo la rimozione della pezza refreshto la lista dei mandati

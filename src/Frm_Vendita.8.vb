@@ -118,7 +118,7 @@ Partial Public Class Frm_Vendita
 
             ' The empty flag is recomputed after every removal, so the next click sees the current
             ' state.
-            bTableReale_vuota = test_tabella_reale_vuota()
+            bTableReale_vuota = test_tabella_reale_vuota(dgPrelievoReale)
 
         Catch ex As Exception
             MsgBox("Errore: " & ex.ToString)

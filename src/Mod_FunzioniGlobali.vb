@@ -643,24 +643,27 @@ L0:
 
     End Sub
     ''' <summary>
-    ''' A column of a list grid as on the handheld: the cell's edit box never takes the focus from
-    ''' the field being scanned, and the grid that shows the column works as GrigliaPalmare says.
+    ''' A column of a list grid as on the handheld: the cell's edit box is never shown and never
+    ''' takes the focus from the field being scanned, and the grid that shows the column works as
+    ''' GrigliaPalmare says.
     ''' </summary>
     Private Sub colonna_palmare(ByVal Campo As DataGridTextBoxColumn)
 
         Campo.TextBox.Enabled = False
+        ' Mono shows the box on the cell tapped and leaves it drawn once the list is emptied or hidden.
+        AddHandler Campo.TextBox.VisibleChanged, Sub(s, e) Campo.TextBox.Visible = False
         ' Mono puts the edit box in the grid when the column's table style is added to it.
         AddHandler Campo.TextBox.ParentChanged, Sub(s, e) GrigliaPalmare.prepara(TryCast(Campo.TextBox.Parent, DataGrid))
 
     End Sub
     ''' <summary>
-    ''' A list grid as the handheld's: it has no new row, edits nothing and takes neither the focus
-    ''' nor keys, while a tap still picks the row tapped; an empty list has no current row
-    ''' (CurrentRowIndex -1); a list emptied and filled again shows its rows from the top; a value
-    ''' the program changes in a row shown is painted at once. Mono's grid reports row 0 on an empty
-    ''' list and keeps its current cell and first row shown when the list is emptied, which ends
-    ''' the program at the next tap or locks the grid's current cell; so the grid is bound to its
-    ''' table only while the table has rows.
+    ''' A list grid as the handheld's: it has no new row, edits nothing, sorts nothing on a header
+    ''' tap and takes neither the focus nor keys, while a tap still picks the row tapped; an empty
+    ''' list has no current row (CurrentRowIndex -1); a list emptied and filled again shows its rows
+    ''' from the top; a value the program changes in a row shown is painted at once. Mono's grid
+    ''' reports row 0 on an empty list and keeps its current cell and first row shown when the list
+    ''' is emptied, which ends the program at the next tap or locks the grid's current cell; so the
+    ''' grid is bound to its table only while the table has rows.
     ''' </summary>
     Private Class GrigliaPalmare
 
@@ -682,6 +685,7 @@ L0:
         Private Sub New(ByVal griglia As DataGrid)
             dg = griglia
             dg.ReadOnly = True
+            dg.AllowSorting = False
             ' A grid that can't be selected takes neither a Tab nor the focus of a tap.
             metodo_controllo("SetStyle").Invoke(dg, {ControlStyles.Selectable, False})
             AddHandler dg.DataSourceChanged, AddressOf fonte_cambiata

@@ -56,11 +56,9 @@ Public Class FilatiTessTests
                Dim lista = CType(f.dgArtCol.DataSource, DataTable)
                Assert.Equal(2, lista.Rows.Count)
                For Each riga In {1, 0, 0}
-                   f.dgArtCol.CurrentRowIndex = riga
-                   Clicca(f.dgArtCol)
-                   f.txtQta.Text = "5"
-                   ' The chosen row shows the quantity returned.
-                   Assert.True(Ridipinge(f.dgArtCol, Sub() f.btnOk.PerformClick()))
+                   ToccaRiga(f.dgArtCol, riga)
+                   ' The quantity typed after the tap; the chosen row shows it.
+                   Assert.True(Ridipinge(f.dgArtCol, Sub() Scansiona(CType(f.ActiveControl, TextBox), "5")))
                Next
                Assert.Equal("5", lista.Rows(1)("Prel"))
                f.btnInvia.PerformClick()

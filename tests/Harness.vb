@@ -258,10 +258,16 @@ Public Module Harness
         Clicca(c)
     End Sub
 
-    ''' <summary>Taps the first cell of a row of the grid.</summary>
+    ''' <summary>
+    ''' Taps the first cell of a row of the grid as on the screen: Mono hands a tap on a disabled box
+    ''' shown over the cell to the grid, at the point within the box.
+    ''' </summary>
     Public Sub ToccaRiga(ByVal dg As DataGrid, ByVal riga As Integer)
         Dim cella = dg.GetCellBounds(riga, 0)
-        Tocca(dg, cella.X + 2, cella.Y + 2)
+        cella.Offset(2, 2)
+        Dim sopra = dg.GetChildAtPoint(cella.Location, GetChildAtPointSkip.Invisible)
+        If sopra IsNot Nothing Then cella.Offset(-sopra.Left, -sopra.Top)
+        Tocca(dg, cella.X, cella.Y)
     End Sub
 
     ''' <summary>Whether what the action changes makes the grid ask to be painted again (Invalidated).</summary>

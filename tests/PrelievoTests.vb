@@ -86,11 +86,13 @@ Public Class PrelievoTests
                f.btnAdd.PerformClick()
                Scansiona(f.txtPartita, "123")
                Assert.True(f.dgF.Visible)
-               f.dgF.Focus()
-               f.dgF.CurrentRowIndex = 1
-               Clicca(f.dgF)
-               Scansiona(f.txtKg, "5")
-               f.btnAdd.PerformClick()
+               ' The list shown again: the row tapped the last time is tapped again.
+               For Each kg In {"5", "4"}
+                   If kg = "4" Then Scansiona(f.txtPartita, "123")
+                   ToccaRiga(f.dgF, 1)
+                   Scansiona(f.txtKg, kg)
+                   f.btnAdd.PerformClick()
+               Next
                Scansiona(f.txtBagno, "999")
                Scansiona(f.txtBagno, "47")
                Scansiona(f.txtKg, "6")
@@ -99,11 +101,11 @@ Public Class PrelievoTests
            End Sub)
         Assert.True(Messaggio("Nessun filato trovato"))
         Dim r = Ricevuti()
-        Assert.Equal(3, r.Count)
-        Assert.Equal({"C03001", "C03002", "C03002"}, r.Select(Function(x) Campo(x, 30)))
-        Assert.Equal({"000123", "000123", "000125"}, r.Select(Function(x) Campo(x, 17)))
-        Assert.Equal({"0000003000", "0000000500", "0000000600"}, r.Select(Function(x) Campo(x, 28)))
-        Assert.Equal("FIL00002", Campo(r(2), 15))
+        Assert.Equal(4, r.Count)
+        Assert.Equal({"C03001", "C03002", "C03002", "C03002"}, r.Select(Function(x) Campo(x, 30)))
+        Assert.Equal({"000123", "000123", "000123", "000125"}, r.Select(Function(x) Campo(x, 17)))
+        Assert.Equal({"0000003000", "0000000500", "0000000400", "0000000600"}, r.Select(Function(x) Campo(x, 28)))
+        Assert.Equal("FIL00002", Campo(r(3), 15))
         Assert.Equal("00003|MAG002|MAG001", Campi(r(0), 29, 31, 32))
     End Sub
 

@@ -19,9 +19,18 @@ Public Class TaglieTests
                Scansiona(f.txtCapo, "800000000021")
                Assert.Equal("Invia 2", f.btnInvia.Text)
                f.btnInvia.PerformClick()
+               ' A tap on a column header leaves the list as it is: the row tapped next is removed.
+               Scansiona(f.txtCapo, "800000000011")
+               Scansiona(f.txtCapo, "800000000021")
+               Dim intestazione = f.dgCapi.GetCellBounds(0, 1)
+               Tocca(f.dgCapi, intestazione.X + 2, intestazione.Y - 4)
+               ToccaRiga(f.dgCapi, 1)
+               f.btnRemove.PerformClick()
+               f.btnInvia.PerformClick()
            End Sub)
+        Assert.True(Messaggio("Articolo CAPO0001 Taglia M"))
         Assert.True(Messaggio("Codice Capo 800000000099 non definito"))
-        Assert.Equal(New String() {"tx2Server", "tx2Server"}, Hub("select procedura from Ricevuti order by id").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray)
+        Assert.Equal(New String() {"tx2Server", "tx2Server", "tx2Server"}, Hub("select procedura from Ricevuti order by id").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray)
         Dim r = Ricevuti()
         ' The oldest row first: CAPO0001 colour 000002 size M (position 1, from 0) twice.
         Assert.Equal("TS", r(0).Substring(pOper, 1) & r(0).Substring(pMov, 1))
@@ -33,6 +42,7 @@ Public Class TaglieTests
         Assert.Equal("CAPO0002000001", r(1).Substring(pArt, 8) & r(1).Substring(pCol, 6))
         Assert.Equal("0000000100", r(1).Substring(pQta, 10))
         Assert.Equal("44  ", r(1).Substring(pTaglia, 4))
+        Assert.Equal("CAPO0002000001", r(2).Substring(pArt, 8) & r(2).Substring(pCol, 6))
     End Sub
 
     <Fact>

@@ -116,17 +116,19 @@ Public Class VenditaTests
                f.txtTolleranza.Text = "20"
                Scansiona(f.txtOper, "1003")
                Assert.Equal("115", f.labMtPezze.Text)
+               ' The first piece, under the second, removed: the second is sent alone.
+               ToccaRiga(f.dgAssociazione, 1)
+               f.btnRimuovi.PerformClick()
+               Assert.Equal("60", f.labMtPezze.Text)
                f.btnInviaAss.PerformClick()
            End Sub)
         Assert.True(Messaggio("superano i metri della disposizione"))
-        Dim r = Ricevuti()
-        Assert.Equal(2, r.Count)
-        Assert.Equal("PA", Campo(r(0), 3) & Campo(r(0), 4))
-        Assert.Equal("PA00000301001", Campo(r(0), 9) & Campo(r(0), 10) & Campo(r(0), 11) & Campo(r(0), 12))
-        Assert.Equal("001013", Campo(r(0), 14))
-        Assert.Equal("0000005500", Campo(r(0), 28))
-        Assert.Equal("001003", Campo(r(1), 14))
-        Assert.Equal("0000006000", Campo(r(1), 28))
+        Assert.True(Messaggio("la pezza 1013?"))
+        Dim r = Ricevuti().Single()
+        Assert.Equal("PA", Campo(r, 3) & Campo(r, 4))
+        Assert.Equal("PA00000301001", Campo(r, 9) & Campo(r, 10) & Campo(r, 11) & Campo(r, 12))
+        Assert.Equal("001003", Campo(r, 14))
+        Assert.Equal("0000006000", Campo(r, 28))
     End Sub
 
     <Fact>
