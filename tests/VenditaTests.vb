@@ -116,7 +116,7 @@ Public Class VenditaTests
                f.txtTolleranza.Text = "20"
                Scansiona(f.txtOper, "1003")
                Assert.Equal("115", f.labMtPezze.Text)
-               ' The first piece, under the second, removed: the second is sent alone.
+               ' The first piece (row 1, under the newer one) removed: the other is sent alone.
                ToccaRiga(f.dgAssociazione, 1)
                f.btnRimuovi.PerformClick()
                Assert.Equal("60", f.labMtPezze.Text)
