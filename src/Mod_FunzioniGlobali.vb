@@ -659,11 +659,12 @@ L0:
     ''' <summary>
     ''' A list grid as the handheld's: it has no new row, edits nothing, sorts nothing on a header
     ''' tap and takes neither the focus nor keys, while a tap still picks the row tapped; an empty
-    ''' list has no current row (CurrentRowIndex -1); a list emptied and filled again shows its rows
-    ''' from the top; a value the program changes in a row shown is painted at once. Mono's grid
-    ''' reports row 0 on an empty list and keeps its current cell and first row shown when the list
-    ''' is emptied, which ends the program at the next tap or locks the grid's current cell; so the
-    ''' grid is bound to its table only while the table has rows.
+    ''' list has no current row (CurrentRowIndex -1), nor a list a current row past its end; a list
+    ''' emptied and filled again shows its rows from the top; a value the program changes in a row
+    ''' shown is painted at once. Mono's grid reports row 0 on an empty list and keeps its current
+    ''' cell and first row shown when the list is emptied, which ends the program at the next tap or
+    ''' locks the grid's current cell; so the grid is bound to its table only while the table has
+    ''' rows.
     ''' </summary>
     Private Class GrigliaPalmare
 
@@ -711,6 +712,15 @@ L0:
             If dg.DataSource IsNot fonte Then
                 bRilega = True
                 dg.DataSource = fonte
+                bRilega = False
+            ElseIf fonte IsNot Nothing AndAlso dg.CurrentRowIndex >= fonte.DefaultView.Count Then
+                ' The current row was deleted from the end: Mono keeps it past the end, and at the
+                ' next change of the current cell fails and locks it. Bound again, the grid takes
+                ' the last row as its current row, as the handheld's does.
+                bRilega = True
+                dg.DataSource = Nothing
+                dg.DataSource = fonte
+                dg.CurrentRowIndex = fonte.DefaultView.Count - 1
                 bRilega = False
             End If
             dg.Invalidate()

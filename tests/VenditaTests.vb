@@ -25,6 +25,28 @@ Public Class VenditaTests
         Assert.Equal("0000002500", Campo(r(0), 28))
         Assert.Equal("U", Campo(r(0), 35))
 
+        ' A send from the last row of "Prelevate" with a slot before it unpicked, then a new sale
+        ' in the same form: the row tapped is the one taken off.
+        Hub("update Scatole set sigla_dispo = 'V', dispo = '000102' where scatola = '00001003'")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Vendita)()
+               Scansiona(f.txtDisposizione, "V000102")
+               Scansiona(f.txtOper, "1001")
+               Scansiona(f.txtOper, "1003")
+               ToccaRiga(f.dgPrelievoReale, 2)
+               f.btnInvia.PerformClick()
+               Scansiona(f.txtDisposizione, "V000102")
+               For Each scatola In {"1001", "1002", "1003"}
+                   Scansiona(f.txtOper, scatola)
+               Next
+               ToccaRiga(f.dgPrelievoReale, 1)
+               f.btnRemove.PerformClick()
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.True(Messaggio("Eliminare dalla lista Scatola 1002?"))
+        r = Ricevuti()
+        Assert.Equal({"00001003", "00001001", "00001003", "00001001"}, r.Skip(1).Select(Function(x) Campo(x, 21)))
+
         ' Pieces, PezzaAlternativa 0: the piece is taken from the expected list; without the
         ' network the record is queued once.
         AvviaProgramma()
