@@ -44,6 +44,7 @@ Public Class VenditaTests
                f.btnInvia.PerformClick()
            End Sub)
         Assert.True(Messaggio("Eliminare dalla lista Scatola 1002?"))
+        ' Each send goes from the last row up: 1003 first, 1002 in neither.
         r = Ricevuti()
         Assert.Equal({"00001003", "00001001", "00001003", "00001001"}, r.Skip(1).Select(Function(x) Campo(x, 21)))
 
