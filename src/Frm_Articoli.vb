@@ -128,7 +128,7 @@ Public Class Frm_Articoli
         
 
         ' Only with more than 90 articles is the user asked about the full list. With 1 to 90
-        ' nothing is loaded here, and the grid keeps whatever it was bound to.
+        ' the full list is loaded directly.
         If numero_articoli_trovati > 90 Then
             If MessageBox.Show("Visualizzare la lista completa degli articoli?" & vbCrLf & "L'operazione può richiedere alcuni minuti", "Lista articoli", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                 ' Lets the dialog close and repaint before the long fill.
@@ -137,6 +137,8 @@ Public Class Frm_Articoli
             Else
                 DG.DataSource = Nothing
             End If
+        Else
+            visualizza_tabella_completa()
         End If
 
     End Sub
