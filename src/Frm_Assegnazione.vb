@@ -274,9 +274,14 @@ Public Class Frm_Assegnazione
         Dim oDs As MovPalmDataSet
 
         ' With piece type "A", the number is converted through codificaPezza. Otherwise it is
-        ' zero-padded to six digits, for example "42" becomes "000042". CInt raises an exception
-        ' on non-numeric input.
+        ' zero-padded to six digits, for example "42" becomes "000042". Non-numeric input is
+        ' rejected before CInt.
         If Sys.sTipoPezza = "A" Then
+            If Not IsNumeric(txtOper.Text) Then
+                MsgBox(labOper.Text & " non esiste o non è assegnabile", MsgBoxStyle.Critical, labOper.Text)
+                init_oper(True)
+                Exit Sub
+            End If
             ' Codifica ASCII 250 --> 0000249
             snPezza = RicodificaPezzeBradaren.codificaPezza(CInt(txtOper.Text))
         Else
