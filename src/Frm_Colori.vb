@@ -144,6 +144,10 @@ Public Class Frm_Colori
                 Exit Sub
             End If
 
+        Else
+
+            Call visualizza_tabella_completa()
+
         End If
 
     End Sub
