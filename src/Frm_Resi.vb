@@ -64,8 +64,8 @@ Public Class Frm_Resi
 
     Private Sub inizializza(ByVal bInit As Boolean)
 
-        ' Cleared on every reset so the next customer entry is decoded again on LostFocus.
-        bOper_ok = False
+        ' Cleared at start, and whenever the customer text changes, so a new customer entry is decoded on LostFocus.
+        If bInit Then bOper_ok = False
         txtQta.Text = "1"
         txtCapo.Text = ""
 
@@ -201,7 +201,11 @@ Public Class Frm_Resi
 
     Private Sub txtCliente_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCliente.KeyPress
         If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If bOper_ok Then Exit Sub
         decodifica_cliente()
+    End Sub
+    Private Sub txtCliente_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCliente.TextChanged
+        bOper_ok = False
     End Sub
     Private Sub txtCliente_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCliente.LostFocus
         ' This avoids a loop when a message box takes the focus.
@@ -280,13 +284,13 @@ Public Class Frm_Resi
             ' The scanned code is kept so the lookup panel can link it to an item as a barcode.
             myCod = txtCapo.Text
             bOp_ok = check_value_box(txtCapo, True, "T")
-            ' The location is cleared on every scan, so inventory needs it entered again for each
-            ' item.
-            If idMovSel = idInventario Then txtUbic.Text = ""
         Else
             bOp_ok = True
         End If
         If bOp_ok Then test_spostamento()
+        ' The location is cleared after every scan, so inventory needs it entered again for each
+        ' item.
+        If bCheck And idMovSel = idInventario Then txtUbic.Text = ""
         inizializza(False)
     End Sub
     Private Sub txtCapo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCapo.KeyPress
