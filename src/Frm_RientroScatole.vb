@@ -112,6 +112,7 @@ Public Class Frm_RientroScatole
     Private Sub chkDispo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDispo.CheckedChanged
         If chkDispo.Checked = False Then
             labOrd.Text = "Ordine"
+            txtOrdDsp.Enabled = True
             txtOrdDsp.Focus()
         Else
             labOrd.Text = "Disp."
