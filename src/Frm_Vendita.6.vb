@@ -510,6 +510,8 @@ L0_:
                     Else
                         Scrivi.WriteLine(Now & " VenditaPezze: Pezza " & sPezza & " già superata qTa teorica")
                         i = iposizOrdine
+                        sNumOrd = tableRigOrd.Rows(i).Item("NumOrdine").ToString
+                        sPrgOrd = tableRigOrd.Rows(i).Item("PrgOrdine").ToString
                     End If
                 End If
                 row.Item(5) = sNumOrd
