@@ -39,7 +39,7 @@ Partial Public Class Frm_Vendita : Inherits System.Windows.Forms.Form
                 'se la quantità è stata regolata, va eliminata dalla lista di prelievo
                 aggiorna_qta_reale(sQta, labQtaReale.Text, False)
                 ' Article and colour totals are kept only when alternative pieces are enabled.
-                If Mod_VarPubbliche.Sys.iPezzaAlternativa > 0 Then aggiorna_qta_ArtCol(sQta, True, sArticolo, sColore, sBagno)
+                If Mod_VarPubbliche.Sys.iPezzaAlternativa > 0 Then aggiorna_qta_ArtCol(sQta, False, sArticolo, sColore, sBagno)
                 MsgBox("Pezza " & sPezza & " eliminata dalla lista di prelievo", MsgBoxStyle.Exclamation, sTitle)
             End If
         Else
@@ -188,7 +188,7 @@ Partial Public Class Frm_Vendita : Inherits System.Windows.Forms.Form
                         newRow = tableReale.NewRow()
                         newRow.Item(0) = TableRicerca.Rows(0).Item(1)
                         newRow.Item(1) = TableRicerca.Rows(0).Item(4)
-                        tableReale.Rows.InsertAt(newRow, 0)
+                        tableReale.Rows.Add(newRow)
                         newRow = tableTeorica.NewRow()
                         For i = 0 To tableTeorica.Columns.Count - 1
                             newRow.Item(i) = tableTeorica.Rows(dgPrelievoTeorico.CurrentRowIndex).Item(i)
