@@ -151,6 +151,7 @@ Public Class Frm_VenditaMali
         Dim riga As Integer
 
         riga = dgCapi.CurrentRowIndex
+        If riga < 0 Then Exit Sub
 
         txtArt.Text = CType(table.Rows(riga).Item("Articolo"), String)
         txtCol.Text = CType(table.Rows(riga).Item("Colore"), String)
