@@ -452,7 +452,7 @@ Module Mod_InvioBradaren
 
         ' Date as ddMMyyyy (8 characters) and time as HHmmss on a 24-hour clock (6 characters),
         ' matching the initialized widths. For example, 9:05:07 gives "090507".
-        txData = Format(Date.Today.Day, "00") & _
+        txData = Format(DateAndTime.Day(c), "00") & _
             Format(Month(c), "00") & _
             Format(Year(c), "0000")
 
