@@ -44,6 +44,7 @@ Module Mod_Resize
     '         container control.     #
     '********************************#
     Public Sub ScaleForm(ByRef frm As System.Windows.Forms.Form)
+        Dim gDeviceGraphics As Graphics = Nothing
         Try
 
             'Il contenuto dell'IF definiva se maximizzare la finestra o meno.
@@ -73,7 +74,6 @@ Module Mod_Resize
             End If
 
             'Device Pixel per inch.
-            Dim gDeviceGraphics As Graphics
             gDeviceGraphics = frm.CreateGraphics
 
             'DpiX is the pixels per inch(Pocket PC 4.2 Emulator default=73/Device=96)
@@ -185,6 +185,8 @@ Module Mod_Resize
             MsgBox("ScaleForm: " & ex.ToString)
 
 
+        Finally
+            If gDeviceGraphics IsNot Nothing Then gDeviceGraphics.Dispose()
         End Try
 
     End Sub
