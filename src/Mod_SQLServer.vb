@@ -19,18 +19,10 @@ Module Mod_SQLServer
             'gestione errore DBConcentratore non trovato
             Windows.Forms.Cursor.Current = Cursors.Default
             'stringa di connessione senza password per il log
-            Dim connLog As String = ""
-            ' Keys are trimmed and lowercased before the check, so "Password=" and " PWD=" parts
-            ' are both left out of the log. Example: "Data Source=srv;User ID=u;Password=x" logs
-            ' as "Data Source=srv;User ID=u;". Every kept part gets its own ";", so a trailing ";"
-            ' in the source string adds one more from the empty last part.
-            For Each parte As String In Cfg.sConcentratore.Split(";"c)
-                Dim chiave As String = parte.Trim.ToLower
-                If Not (chiave.StartsWith("password") Or chiave.StartsWith("pwd")) Then connLog &= parte & ";"
-            Next
+            Dim connLog As String = connSenzaPassword()
             Scrivi.WriteLine(Now & vbCrLf & "conn: " & connLog)
             Scrivi.WriteLine(Now & vbCrLf & exc.ToString)
-            messaggio(cfg.sConcentratore & vbCrLf & exc.ToString, "ApriDBSQLServer")
+            messaggio(connLog & vbCrLf & exc.ToString, "ApriDBSQLServer")
             Return False
         Catch exc As Exception
             'gestione errore DBConcentratore non trovato
@@ -40,7 +32,7 @@ Module Mod_SQLServer
             ' here, so later failures of this kind only go to the log unless something else resets
             ' the flag.
             If Not errDBSql Then
-                messaggio(Cfg.sConcentratore & vbCrLf & exc.ToString, "ApriDBSQLServer")
+                messaggio(connSenzaPassword() & vbCrLf & exc.ToString, "ApriDBSQLServer")
                 errDBSql = True
             End If
             Return False
@@ -881,6 +873,21 @@ redo:
         ' and is sent as an empty string.
         If value <> "" Then parametro.Value = value.Replace("'", "")
     End Sub
+    '************************************************************************************
+    Private Function connSenzaPassword() As String
+        '************************************************************************************
+        'stringa di connessione senza password
+        Dim connLog As String = ""
+        ' Keys are trimmed and lowercased before the check, so "Password=" and " PWD=" parts
+        ' are both left out. Example: "Data Source=srv;User ID=u;Password=x" gives
+        ' "Data Source=srv;User ID=u;". Every kept part gets its own ";", so a trailing ";"
+        ' in the source string adds one more from the empty last part.
+        For Each parte As String In Cfg.sConcentratore.Split(";"c)
+            Dim chiave As String = parte.Trim.ToLower
+            If Not (chiave.StartsWith("password") Or chiave.StartsWith("pwd")) Then connLog &= parte & ";"
+        Next
+        Return connLog
+    End Function
 
 
 End Module
