@@ -753,7 +753,7 @@ Public Class Frm_FilatiTess
                 txNrMand = sTrans
                 ' The mandate date is day, month and the last two digits of the year, two digits
                 ' each.
-                txDataMand = Format(Today.Day, "00") & Format(Today.Month, "00") & Format(Today.Year, "0000").Substring(2)
+                txDataMand = Format(Today, "ddMMyy")
                 ' The first row sent is the last index, and it carries flag "S". The last row sent
                 ' is index 0, and it carries "E", but only if no earlier row failed. A list of one
                 ' row sets "S" and then "E", so it goes out as "E".

@@ -637,7 +637,7 @@ Public Class Frm_InvioRientro
 
                     txNrMand = txNumBolla
                     ' Date as ddMMyy, 6 characters, using the last two digits of the year.
-                    txDataMand = Format(Today.Day, "00") & Format(Today.Month, "00") & Format(Today.Year, "0000").Substring(2)
+                    txDataMand = Format(Today, "ddMMyy")
 
                     ' Only the first row sent in a pass is flagged "S", to open the note. The row
                     ' at index 0 gets "E" only if no send in this pass has failed yet.

@@ -734,7 +734,7 @@ Public Class Frm_Prelievo
                     txFlag1 = table.Rows(ii).Item("SiglaMand")
                     txNrMand = table.Rows(ii).Item("Numeratore")
                     ' Six characters: day, month and year minus 2000, each two digits.
-                    txDataMand = Format(Now.Day, "00") & Format(Now.Month, "00") & Format(Now.Year - 2000, "00")
+                    txDataMand = Format(Now, "ddMMyy")
                     txPrinter = table.Rows(ii).Item("Printer")
                     txNrCopie = table.Rows(ii).Item("NrCopie")
                     ' Row 0 is the last one sent, so "E" goes only on the final line of the batch.

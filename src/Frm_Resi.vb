@@ -402,7 +402,7 @@ Public Class Frm_Resi
                 ' selected.
                 txMagIn = (boxMagIn.Items(0)).ToString.Substring(0, 6)
                 ' ddmmyy with a two-digit year; for example, 5 March 2024 gives "050324".
-                txDataMand = Format(Now.Day, "00") & Format(Now.Month, "00") & Format(Now.Year - 2000, "00")
+                txDataMand = Format(Now, "ddMMyy")
             End If
             If idMovSel = idInventario Then
                 ' setta numero mandato
