@@ -488,6 +488,7 @@ Public Class Frm_dettaglioFilato
             If sTipoRicerca = TIPO_FILATO Then
                 Exit Sub
             End If
+            If dgF.CurrentRowIndex < 0 Then Exit Sub
 
             ' visualizza pannello dati invio
             panelUbic.Visible = True
