@@ -9,6 +9,9 @@ Public Class DettaglioFilatoTests
         ApriMovimento("Filato", "Dati di dettaglio")
         Ui(Sub()
                Dim f = Aperto(Of Frm_dettaglioFilato)()
+               ' A tap on the list before any search opens nothing.
+               Clicca(f.dgF)
+               Assert.False(f.panelUbic.Visible)
                Scansiona(f.txtUbicazione, "Z99999")
                Assert.True(Messaggio("Codice ubicazione Z99999 errato"))
                ' A yarn barcode lists every place its lot lies.

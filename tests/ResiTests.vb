@@ -13,6 +13,9 @@ Public Class ResiTests
                Scansiona(f.txtCliente, "123")
                Assert.Equal("Cliente Resi Bianchi", f.labCliente.Text)
                Scansiona(f.txtCapo, "800000000011")
+               ' Enter again in the customer field keeps the customer accepted.
+               Scansiona(f.txtCliente, f.txtCliente.Text)
+               Assert.Equal("950123", f.txtCliente.Text)
                ' An unknown garment, then given by article, colour and size in the "?" panel,
                ' which also links its barcode.
                Scansiona(f.txtCapo, "800000000013")

@@ -74,6 +74,7 @@ Public Class SetUpTests
         Messaggi.Clear()
         Ui(Sub() Premi(f, "Aggiorna configurazione"))
         Assert.True(Messaggio("ApriDBSQLServer"))
+        Assert.False(Messaggio("Password="))
         Assert.Equal("XYZ", Sys.sSiglaDitta)
     End Sub
 
@@ -222,6 +223,8 @@ Public Class SetUpTests
         Ui(Sub() Premi(Aperto(Of Frm_Anagrafiche)(), "Colori"))
         Ui(Sub()
                Dim c = Aperto(Of Frm_Colori)()
+               ' With 90 colours or fewer the full list is shown at once.
+               Assert.Equal(6, CType(c.DG.DataSource, DataTable).Rows.Count)
                c.codice.Text = "000001"
                c.Filtra.PerformClick()
                Dim t = CType(c.DG.DataSource, DataTable)

@@ -55,6 +55,8 @@ Public Class TaglieTests
                Assert.Null(Aperto(Of Frm_Taglie)())
                Dim f = Aperto(Of Frm_VenditaMali)()
                Dim ubic = TuttiControlli(f).OfType(Of TextBox).First(Function(t) t.Name = "txtUbic")
+               ' A tap on the list before a location is scanned does nothing.
+               Clicca(f.dgCapi)
                Scansiona(ubic, "A01001")
                Scansiona(ubic, "D01001")
                Assert.Equal(2, CType(f.dgCapi.DataSource, DataTable).Rows.Count)
