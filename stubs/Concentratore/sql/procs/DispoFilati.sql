@@ -1,5 +1,5 @@
 -- inputs: @ditta, @sigla, @dispo
--- Invio in orditura filati (Frm_Vendita.4.vb ricerca_disposizione, operation F): the yarn lines of a
+-- Invio in orditura filati (Frm_Vendita.Liste.vb ricerca_disposizione, operation F): the yarn lines of a
 -- disposition that can be picked (the caller only needs rows to accept the disposition).
 -- Gives rows: '001','D','000201' (FIL00001 lots 000123 and 000124). None: '001','D','000202'
 -- (a pieces disposition), '001','D','000299'.

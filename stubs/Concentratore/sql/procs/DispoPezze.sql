@@ -1,5 +1,5 @@
 -- inputs: @ditta, @sigla, @dispo
--- Vendita / Invio in orditura pezze (Frm_Vendita.4.vb ricerca_disposizione): the unsold pieces of a
+-- Vendita / Invio in orditura pezze (Frm_Vendita.Liste.vb ricerca_disposizione): the unsold pieces of a
 -- disposition that can be picked (Disposizioni.stato PR). One row a piece, in the order Frm_Vendita
 -- reads by position in Tab_Appoggio (0 numero, 1 piece, ... 5 metres, read with PezzaAlternativa 0:
 -- PEZZAFRDI2, FINITOMT), then the columns the other layouts read by name (PezzaAlternativa 1/2:

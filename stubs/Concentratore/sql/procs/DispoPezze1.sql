@@ -1,5 +1,5 @@
 -- inputs: @ditta, @sigla, @dispo
--- Vendita pezze with PezzaAlternativa 1 (Frm_Vendita.4.vb trova_quantita_vendute): what has already
+-- Vendita pezze with PezzaAlternativa 1 (Frm_Vendita.Liste.vb trova_quantita_vendute): what has already
 -- been sold on the disposition, by article, colour and bagno.
 -- Gives a row: '001','V','000101' (ART00001/000001/B00001, 48 m, 1 piece). None: '001','D','000202'.
 SELECT p.articolo AS Articolo, p.colore AS Colore, p.bagno AS Bagno, SUM(p.quantita) AS Qta,

@@ -1,5 +1,5 @@
 -- inputs: @ditta, @sigla, @dispo
--- Vendita pezze with PezzaAlternativa 1 (Frm_Vendita.4.vb trova_pezze_forzate): the pieces forced
+-- Vendita pezze with PezzaAlternativa 1 (Frm_Vendita.Liste.vb trova_pezze_forzate): the pieces forced
 -- onto the disposition; PezzaVenduta is the piece number once it is sold, else empty; NumOrdine/
 -- PrgOrdine '000000'/'0000' when the piece has no order (the record takes them at that width).
 -- Gives a row: '001','V','000101' (001010). None: '001','D','000202'.

@@ -1,5 +1,5 @@
 -- inputs: @ditta, @sigla, @dispo, @tiporec, @progdfm
--- Associazione (Frm_Vendita.4.vb ricerca_disposizione): the disposition line prgDFM (third field of
+-- Associazione (Frm_Vendita.Liste.vb ricerca_disposizione): the disposition line prgDFM (third field of
 -- the barcode) of a pieces disposition (tiporec P) that can be picked: its article, colour and the
 -- metres to associate (SOMMA).
 -- Gives a row: '001','A','000301','P','001' (ART00001/000002, 100), '001','A','000301','P','002'.

@@ -1,5 +1,5 @@
 -- inputs: @ditta, @sigla, @dispo
--- Vendita / Invio in orditura scatole (Frm_Vendita.4.vb ricerca_disposizione): the unsold boxes of a
+-- Vendita / Invio in orditura scatole (Frm_Vendita.Liste.vb ricerca_disposizione): the unsold boxes of a
 -- disposition that can be picked. Frm_Vendita reads them by position in Tab_Appoggio (0 numero,
 -- 1 KEYSDI, 2 ARTICOLO, 3 COLORE, 4 PARTITA, 6 CONFEZIONE, 7 KGNETTO), so keep this order.
 -- Gives rows: '001','V','000102' (00001001, 00001002), '001','D','000203' (00001010, 00001011).

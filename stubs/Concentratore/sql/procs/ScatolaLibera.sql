@@ -1,6 +1,6 @@
 -- inputs: @ditta, @scatola
--- Vendita scatole, a box not in the pick list (Frm_Vendita.5.vb ricerca_pezza_scatola,
--- Frm_Vendita.7.vb substitution): an unsold box; DISPO is the disposition it is on (sigla +
+-- Vendita scatole, a box not in the pick list (Frm_Vendita.Lettura.vb ricerca_pezza_scatola,
+-- Frm_Vendita.Sostituzione_Associazione.vb substitution): an unsold box; DISPO is the disposition it is on (sigla +
 -- number, empty if none) and STATO that disposition's state: a box on a disposition not in state PR
 -- cannot be picked.
 -- Gives a row: '001','00001008' (free, stands in for 00001001), '001','00001007' (on V000103, CH).
