@@ -1,4 +1,4 @@
-''' <summary>B16 Carico/scarico campionario (Frm_ArtCol).</summary>
+''' <summary>Carico/scarico campionario (Frm_ArtCol).</summary>
 Public Class ArtColTests
 
     <Fact>

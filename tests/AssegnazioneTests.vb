@@ -1,4 +1,4 @@
-''' <summary>B14 Assegnazione scatole (Frm_Assegnazione), B15 Assegnazione pezze (Frm_AssegnDorneren).</summary>
+''' <summary>Assegnazione scatole (Frm_Assegnazione), Assegnazione pezze (Frm_AssegnDorneren).</summary>
 Public Class AssegnazioneTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>B17 Carico/scarico subbi (Frm_CaricoScarico): the hub's GAS beams change.</summary>
+''' <summary>Carico/scarico subbi (Frm_CaricoScarico): the hub's GAS beams change.</summary>
 Public Class CaricoScaricoTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>B11 Dettaglio filati: look-up and relocation (Frm_dettaglioFilato).</summary>
+''' <summary>Dettaglio filati: look-up and relocation (Frm_dettaglioFilato).</summary>
 Public Class DettaglioFilatoTests
 
     <Fact>

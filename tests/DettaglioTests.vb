@@ -1,4 +1,4 @@
-''' <summary>B12 Dettaglio pezza (Frm_dettaglio).</summary>
+''' <summary>Dettaglio pezza (Frm_dettaglio).</summary>
 Public Class DettaglioTests
 
     <Fact>

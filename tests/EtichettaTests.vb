@@ -1,4 +1,4 @@
-''' <summary>B13 Etichette scatole (Frm_Etichetta).</summary>
+''' <summary>Etichette scatole (Frm_Etichetta).</summary>
 Public Class EtichettaTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>B10 Filati in tessitura, invio and rientro (Frm_FilatiTess).</summary>
+''' <summary>Filati in tessitura, invio and rientro (Frm_FilatiTess).</summary>
 Public Class FilatiTessTests
 
 

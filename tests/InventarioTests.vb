@@ -1,4 +1,4 @@
-''' <summary>B1 Inventario (Frm_Inventario): pieces, boxes, yarn, beams.</summary>
+''' <summary>Inventario (Frm_Inventario): pieces, boxes, yarn, beams.</summary>
 Public Class InventarioTests
 
     <Fact>

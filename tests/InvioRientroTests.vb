@@ -1,6 +1,6 @@
 Imports MovMag.MovPalmDataSetTableAdapters
 
-''' <summary>B7 Rientro pezze and B8 Subbi invio/rientro (Frm_InvioRientro).</summary>
+''' <summary>Rientro pezze and Subbi invio/rientro (Frm_InvioRientro).</summary>
 Public Class InvioRientroTests
 
     <Fact>

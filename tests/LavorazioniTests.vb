@@ -1,4 +1,4 @@
-''' <summary>B18 Lavorazioni: start and finish on machine 2901 (Frm_Lavorazioni).</summary>
+''' <summary>Lavorazioni: start and finish on machine 2901 (Frm_Lavorazioni).</summary>
 Public Class LavorazioniTests
 
     <Fact>

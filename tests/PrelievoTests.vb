@@ -1,4 +1,4 @@
-''' <summary>B5 Prelievo and B6 Invio pezze in lavorazione (Frm_Prelievo).</summary>
+''' <summary>Prelievo and Invio pezze in lavorazione (Frm_Prelievo).</summary>
 Public Class PrelievoTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>B19 Resi: customer, garments and the "?" panel, sent through tx2Server (Frm_Resi).</summary>
+''' <summary>Resi: customer, garments and the "?" panel, sent through tx2Server (Frm_Resi).</summary>
 Public Class ResiTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>B9 Rientro scatole by order and by disposition (Frm_RientroScatole).</summary>
+''' <summary>Rientro scatole by order and by disposition (Frm_RientroScatole).</summary>
 Public Class RientroScatoleTests
 
     Private Sub Scatole(ByVal ordine As String, ByVal da As String, ByVal a As String)

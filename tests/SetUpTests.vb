@@ -1,4 +1,4 @@
-''' <summary>C1-C8: the set-up menu Frm_SetUp and its jobs, reached from the menus.</summary>
+''' <summary>The set-up menu Frm_SetUp and its jobs, reached from the menus.</summary>
 Public Class SetUpTests
 
     ''' <summary>
@@ -33,7 +33,7 @@ Public Class SetUpTests
     End Function
 
     <Fact>
-    Public Sub C1_torna_al_lavoro_ed_esci()
+    Public Sub torna_al_lavoro_ed_esci()
         Dim f = ApriSetUp()
         Ui(Sub() Premi(f, "Torna al lavoro"))
         Ui(Sub()
@@ -63,7 +63,7 @@ Public Class SetUpTests
     End Sub
 
     <Fact>
-    Public Sub C2_aggiorna_configurazione_rilegge_sistema()
+    Public Sub aggiorna_configurazione_rilegge_sistema()
         Dim f = ApriSetUp()
         Hub("update Sistema set Sigla = 'XYZ', CausaleConsumo = 'TR'")
         Ui(Sub() Premi(f, "Aggiorna configurazione"))
@@ -79,7 +79,7 @@ Public Class SetUpTests
     End Sub
 
     <Fact>
-    Public Sub C3_aggiorna_anagrafiche_ricarica_le_tabelle()
+    Public Sub aggiorna_anagrafiche_ricarica_le_tabelle()
         Dim f = ApriSetUp()
         Hub("insert into A_Causali values (8, 'ZZ', 'Causale nuova')")
         Hub("insert into A_Magazzini values (3, 'MAG003', 'Magazzino nuovo')")
@@ -108,7 +108,7 @@ Public Class SetUpTests
     End Sub
 
     <Fact>
-    Public Sub C4_download_dati_utente_e_ritorno_al_set_up()
+    Public Sub download_dati_utente_e_ritorno_al_set_up()
         Dim f = ApriSetUp()
         ' Done: the user's operations menu opens anew, and going back from it shows the set-up on top.
         Ui(Sub() Premi(f, "Download dati utente"))
@@ -130,7 +130,7 @@ Public Class SetUpTests
     End Sub
 
     <Fact>
-    Public Sub C5_invio_dati_a_Bradaren_svuota_la_coda()
+    Public Sub invio_dati_a_Bradaren_svuota_la_coda()
         Dim f = ApriSetUp()
         FermaHub()
         Dim r1 = AccodaPezza("000123")
@@ -158,7 +158,7 @@ Public Class SetUpTests
     End Sub
 
     <Fact>
-    Public Sub C6_coda_per_Bradaren_mostra_e_cancella_una_riga()
+    Public Sub coda_per_Bradaren_mostra_e_cancella_una_riga()
         Dim f = ApriSetUp()
         Ui(Sub() Premi(f, "Anagrafiche"))
         ' Empty queue: the list says so and closes.
@@ -188,7 +188,7 @@ Public Class SetUpTests
     End Sub
 
     <Fact>
-    Public Sub C7_articoli_e_colori_filtrati_per_codice_e_descrizione()
+    Public Sub articoli_e_colori_filtrati_per_codice_e_descrizione()
         Dim f = ApriSetUp()
         ' More than 90 articles, so the full list (with its column styles) is offered.
         Dim righe As New List(Of String)
@@ -244,7 +244,7 @@ Public Class SetUpTests
     End Sub
 
     <Fact>
-    Public Sub C8_test_di_connessione_riportano_la_risposta_del_hub()
+    Public Sub test_di_connessione_riportano_la_risposta_del_hub()
         Dim f = ApriSetUp()
         Ui(Sub() Premi(f, "Test connessione server"))
         Ui(Sub() Premi(f, "Test connessione Bradaren"))

@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>A1 start-up, A2 login, A3 download of the user data.</summary>
+''' <summary>Start-up, login, download of the user data.</summary>
 Public Class StartupTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>B20 Stoccaggio (Frm_Stoccaggio): pieces and boxes put away at a location.</summary>
+''' <summary>Stoccaggio (Frm_Stoccaggio): pieces and boxes put away at a location.</summary>
 Public Class StoccaggioTests
 
     <Fact>

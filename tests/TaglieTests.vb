@@ -1,4 +1,4 @@
-''' <summary>B21 Taglie (Frm_Taglie), B22 Vendita capi per ubicazione (Frm_VenditaMali).</summary>
+''' <summary>Taglie (Frm_Taglie), Vendita capi per ubicazione (Frm_VenditaMali).</summary>
 Public Class TaglieTests
 
     ' Record positions (crea_dati_bradaren, txRecord "PAL", ditta "001", sigla "ABC").

@@ -1,4 +1,4 @@
-''' <summary>B2 Vendita, B3 Associazione, B4 Invio in orditura (Frm_Vendita).</summary>
+''' <summary>Vendita, Associazione, Invio in orditura (Frm_Vendita).</summary>
 Public Class VenditaTests
 
     <Fact>
