@@ -9,8 +9,8 @@ Public Class Frm_Articoli
     Private CC1, CC2, CC3, CC4 As DataGridTextBoxColumn
 
     Private Sub Frm_Articoli_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' 27 is Escape. KeyPreview lets the form see it before the focused control.
-        If Asc(e.KeyChar) = 27 Then        'funzione dell'esc
+        ' Escape: KeyPreview lets the form see it before the focused control.
+        If Asc(e.KeyChar) = Keys.Escape Then        'funzione dell'esc
             indietro()
         Else
             e.Handled = False

@@ -11,9 +11,9 @@ Public Class Frm_Colori
     Private CC4 As DataGridTextBoxColumn
 
     Private Sub Frm_Colori_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' 27 is Escape. KeyPreview is set on the form, so it sees the key even when a text box has
+        ' Escape: KeyPreview is set on the form, so it sees the key even when a text box has
         ' focus.
-        If Asc(e.KeyChar) = 27 Then
+        If Asc(e.KeyChar) = Keys.Escape Then
             Call indietro()
         Else
             e.Handled = False
@@ -128,9 +128,9 @@ Public Class Frm_Colori
         Me.DG.Enabled = True
 
         If Cont > 90 Then
-            ' 6 is the Yes result. Above 90 rows the full load is offered rather than done;
+            ' Above 90 rows the full load is offered rather than done;
             ' declining leaves the grid empty until a search is made.
-            If MessageBox.Show("Visualizzare la lista completa dei colori?" + Chr(13) + Chr(10) + "L'operazione può richiedere alcuni minuti", "Lista colori", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = 6 Then
+            If MessageBox.Show("Visualizzare la lista completa dei colori?" + vbCrLf + "L'operazione può richiedere alcuni minuti", "Lista colori", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
 
                 ' Lets the message box close and the screen repaint before the long Fill blocks
                 ' the UI thread.

@@ -9,9 +9,9 @@ Public Class Frm_dettaglio
     Dim table As DataTable
     Dim NewRow As DataRow
     Private Sub Frm_Dettaglio_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' Form has KeyPreview set, so Escape (27) is caught here even while a text box has focus,
+        ' Form has KeyPreview set, so Escape is caught here even while a text box has focus,
         ' and returns to the previous screen.
-        If Asc(e.KeyChar) = 27 Then
+        If Asc(e.KeyChar) = Keys.Escape Then
             indietro()
         Else
             e.Handled = False
@@ -46,7 +46,7 @@ Public Class Frm_dettaglio
     End Sub
     Private Sub txtOper_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOper.KeyPress
         ' Only Enter starts a lookup; other keys are typed normally.
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
 
         ' Enter does nothing unless the current operation is idPezze.
         If (idOperazSel = idPezze) Then

@@ -13,7 +13,7 @@ Public Class Frm_Etichetta
     Private Sub txtOper_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOper.KeyPress
         ' Any key clears bOper_ok, so an edited code is checked again when the field loses focus.
         bOper_ok = False
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If idOperazSel = idScatole Then
                 test_aggiungi_scatola()
             Else
@@ -210,7 +210,7 @@ Public Class Frm_Etichetta
     End Sub
 
     Private Sub txtPrinter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPrinter.KeyPress
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             Exit Sub
         End If
         check_value_numerico(txtPrinter, 2, True)
@@ -228,7 +228,7 @@ Public Class Frm_Etichetta
         check_value_numerico(txtCopie, 2, True)
     End Sub
     Private Sub txtCopie_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCopie.KeyPress
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             Exit Sub
         End If
         check_value_numerico(txtCopie, 2, True)

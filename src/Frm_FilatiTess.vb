@@ -7,8 +7,8 @@ Public Class Frm_FilatiTess
     Private sSubbio As String
 
     Private Sub Frm_FilatiTess_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Esc (27) goes back. KeyPreview lets the form see the key before the focused control.
-        If Asc(e.KeyChar) = 27 Then
+        ' Esc goes back. KeyPreview lets the form see the key before the focused control.
+        If Asc(e.KeyChar) = Keys.Escape Then
             indietro()
         Else
             e.Handled = False
@@ -965,8 +965,8 @@ Public Class Frm_FilatiTess
 
     Private Sub txtFilato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilato.KeyPress
         bFilato_ok = False
-        ' Enter (13) runs the check. Any other key marks the scan as not yet checked.
-        If Asc(e.KeyChar) = 13 Then
+        ' Enter runs the check. Any other key marks the scan as not yet checked.
+        If Asc(e.KeyChar) = Keys.Enter Then
             Call controlla_filato()
         End If
     End Sub
@@ -990,7 +990,7 @@ Public Class Frm_FilatiTess
 
     Private Sub txtOper_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOper.KeyPress
         bOper_ok = False
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             Call controlla_oper()
         End If
     End Sub
@@ -1012,7 +1012,7 @@ Public Class Frm_FilatiTess
     End Sub
 
     Private Sub txtQta_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQta.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             test_qta()
         End If
     End Sub

@@ -296,7 +296,7 @@ Public Class Frm_Inventario
         ' Any keystroke marks the code as unchecked, so an edited code is validated again on Enter
         ' or on LostFocus.
         bOper_ok = False
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             Exit Sub
         End If
         check_value_oper()
@@ -424,7 +424,7 @@ Public Class Frm_Inventario
 
 #Region "textbox"
     Private Sub ubicazione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUbicazione.KeyPress
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             bUbicazione_ok = False
         Else
             If check_value_ubicazione(txtUbicazione) Then
@@ -489,7 +489,7 @@ Public Class Frm_Inventario
         check_value_oper()
     End Sub
     Private Sub txtQuantita_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQuantita.KeyPress
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
         If txtQuantita.Text = "" Then Exit Sub
         If check_value_numerico(txtQuantita, 0, False) Then
             test_spostamento()
@@ -505,7 +505,7 @@ Public Class Frm_Inventario
     End Sub
 
     Private Sub txtCampo2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCampo2.KeyPress
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
         If txtCampo2.Text = "" Then Exit Sub
         If check_value_numerico(txtCampo2, 5, True) Then
             test_spostamento()

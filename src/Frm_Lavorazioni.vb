@@ -32,8 +32,8 @@ Public Class Frm_Lavorazioni
 
 
     Private Sub Frm_Lavorazioni_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' KeyPreview is on, so Esc (27) leaves the form from any control.
-        If Asc(e.KeyChar) = 27 Then
+        ' KeyPreview is on, so Esc leaves the form from any control.
+        If Asc(e.KeyChar) = Keys.Escape Then
             indietro()
         Else
             e.Handled = False
@@ -156,8 +156,8 @@ Public Class Frm_Lavorazioni
         bOper_ok = False
         If txtDsp.Text = "" Then Exit Sub
 
-        ' Enter (13) processes the code; empty text was already ignored above.
-        If Asc(e.KeyChar) = 13 Then
+        ' Enter processes the code; empty text was already ignored above.
+        If Asc(e.KeyChar) = Keys.Enter Then
             inizio_fine_lav()
         End If
     End Sub

@@ -431,7 +431,7 @@ Public Class Frm_Prelievo
         ' Any key invalidates the last check, so LostFocus re-validates an edited code.
         bOper_ok = False
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' Enter on an empty code moves to the dye lot field, where a search by dye lot or lot
             ' starts.
             If txtOper.Text = "" Then
@@ -459,7 +459,7 @@ Public Class Frm_Prelievo
     End Sub
 
     Private Sub txtPartita_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPartita.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If txtPartita.Text = "" Then
                 txtOper.Focus()
             Else
@@ -483,7 +483,7 @@ Public Class Frm_Prelievo
     End Sub
 
     Private Sub txtBagno_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBagno.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If txtBagno.Text = "" Then
                 txtPartita.Focus()
             Else
@@ -838,7 +838,7 @@ Public Class Frm_Prelievo
     End Sub
 
     Private Sub ubicazione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUbicazione.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             trova_dati_ubicazione()
         Else
             ' Typing after a check invalidates it, so LostFocus looks the location up again.
@@ -996,7 +996,7 @@ Public Class Frm_Prelievo
     End Sub
 
     Private Sub Mt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMt.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If idOperazSel = idPezze Then
                 If test_aggiungi_riga() Then
                     aggiungi_riga(txtOper.Text)
@@ -1189,7 +1189,7 @@ Public Class Frm_Prelievo
     End Sub
 
     Private Sub txtPrinter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPrinter.KeyPress
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
         check_value_numerico(txtPrinter, 2, True)
     End Sub
 
@@ -1199,7 +1199,7 @@ Public Class Frm_Prelievo
     End Sub
 
     Private Sub txtCopie_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCopie.KeyPress
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
         check_value_numerico(txtCopie, 2, True)
     End Sub
 

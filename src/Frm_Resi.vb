@@ -24,8 +24,8 @@ Public Class Frm_Resi
     Dim myCod As String
 
     Private Sub Frm_Resi_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' 27 is ESC; it goes back to the previous menu.
-        If Asc(e.KeyChar) = 27 Then
+        ' ESC goes back to the previous menu.
+        If Asc(e.KeyChar) = Keys.Escape Then
             ' Tasto ESC 
             trova_menu_precedente("R")
         Else
@@ -200,7 +200,7 @@ Public Class Frm_Resi
     End Sub
 
     Private Sub txtCliente_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCliente.KeyPress
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
         If bOper_ok Then Exit Sub
         decodifica_cliente()
     End Sub
@@ -294,7 +294,7 @@ Public Class Frm_Resi
         inizializza(False)
     End Sub
     Private Sub txtCapo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCapo.KeyPress
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
         decodifica_capo(True)
     End Sub
     Private Sub txtCapo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCapo.LostFocus
@@ -304,7 +304,7 @@ Public Class Frm_Resi
         decodifica_capo(True)
     End Sub
     Private Sub txtQta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQta.KeyPress
-        If Asc(e.KeyChar) = 13 Then test_qta()
+        If Asc(e.KeyChar) = Keys.Enter Then test_qta()
     End Sub
     Private Sub txtQta_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtQta.LostFocus
         ' evita recursive loop quando si fa msg box
@@ -321,7 +321,7 @@ Public Class Frm_Resi
         End If
     End Sub
     Private Sub txtUbic_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUbic.KeyPress
-        If Asc(e.KeyChar) = 13 Then test_ubic()
+        If Asc(e.KeyChar) = Keys.Enter Then test_ubic()
     End Sub
     Private Sub txtUbic_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUbic.LostFocus
         ' evita recursive loop quando si fa msg box

@@ -9,7 +9,7 @@ Public Class Frm_RientroScatole
 
     Private Sub Frm_RientroScatole_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         'controllo solo se uscita
-        If Asc(e.KeyChar) = 27 Then
+        If Asc(e.KeyChar) = Keys.Escape Then
             Indietro()
         Else
             e.Handled = False
@@ -125,7 +125,7 @@ Public Class Frm_RientroScatole
     End Sub
 
     Private Sub txtOrdDsp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOrdDsp.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             controlla_ordine_dispo()
         End If
     End Sub
@@ -242,7 +242,7 @@ Public Class Frm_RientroScatole
 
 #Region "Controllo Bolla"
     Private Sub txtBolla_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBolla.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             controlla_bolla()
         End If
     End Sub
@@ -269,7 +269,7 @@ Public Class Frm_RientroScatole
 
 #Region "Controllo Data Bolla"
     Private Sub txtDataBolla_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDataBolla.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             controlla_data_bolla()
         End If
     End Sub
@@ -354,7 +354,7 @@ Public Class Frm_RientroScatole
     Private Sub txtUbic_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUbic.KeyPress
         ' Any key typed here clears bOper_ok, so the LostFocus check runs again for the new text.
         bOper_ok = False
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             Exit Sub
         End If
 
@@ -385,7 +385,7 @@ Public Class Frm_RientroScatole
 
     Private Sub txtScatolaDa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtScatolaDa.KeyPress
         bOper_ok = False
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             Exit Sub
         End If
 
@@ -402,7 +402,7 @@ Public Class Frm_RientroScatole
 
     Private Sub txtScatolaA_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtScatolaA.KeyPress
         bOper_ok = False
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             Exit Sub
         End If
 

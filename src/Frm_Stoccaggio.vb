@@ -337,7 +337,7 @@ Public Class Frm_Stoccaggio
     Private Sub txtOper_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOper.KeyPress
         ' Any keystroke marks the code as unchecked, so an edited code is checked again.
         bOper_ok = False
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             Exit Sub
         End If
         check_value_oper()
@@ -351,7 +351,7 @@ Public Class Frm_Stoccaggio
     End Sub
 
     Private Sub ubicazione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUbicazione.KeyPress
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             bUbicazione_ok = False
         Else
             trova_dati_ubicazione()

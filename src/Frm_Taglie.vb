@@ -10,8 +10,8 @@ Public Class Frm_Taglie
     Dim NewRow As DataRow
 
     Private Sub Frm_Taglie_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' 27 is ESC; it goes back to the previous menu.
-        If Asc(e.KeyChar) = 27 Then
+        ' ESC goes back to the previous menu.
+        If Asc(e.KeyChar) = Keys.Escape Then
             indietro()
         Else
             e.Handled = False
@@ -134,7 +134,7 @@ Public Class Frm_Taglie
     End Sub
 
     Private Sub txtUbic_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUbic.KeyPress
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
         ' Location codes are kept upper case.
         txtUbic.Text = txtUbic.Text.ToUpper
         If check_value_ubicazione(txtUbic) Then test_spostamento()
@@ -144,11 +144,11 @@ Public Class Frm_Taglie
         txtUbic.Focus()
     End Sub
     Private Sub txtCapo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCapo.KeyPress
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
         If check_value_box(txtCapo, True, "T") Then test_spostamento()
     End Sub
     Private Sub txtQta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQta.KeyPress
-        If Asc(e.KeyChar) <> 13 Then Exit Sub
+        If Asc(e.KeyChar) <> Keys.Enter Then Exit Sub
         If check_value_numerico(txtQta, 0, False) Then
             test_spostamento()
         Else

@@ -52,9 +52,9 @@ Public Class Frm_Utente
    ByVal sender As Object, _
    ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
-        ' Enter (character 13) moves focus from user to password to OK; this form-level handler
+        ' Enter moves focus from user to password to OK; this form-level handler
         ' relies on KeyPreview being on.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If User.Focused Then
                 Pass.Focus()
             ElseIf Pass.Focused Then

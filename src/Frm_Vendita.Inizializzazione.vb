@@ -2,9 +2,9 @@ Partial Public Class Frm_Vendita
     Inherits System.Windows.Forms.Form
 
     Private Sub Frm_Vendita_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Escape (character code 27) acts like the back menu item; every other key is left
+        ' Escape acts like the back menu item; every other key is left
         ' unhandled so the focused control still gets it.
-        If Asc(e.KeyChar) = 27 Then
+        If Asc(e.KeyChar) = Keys.Escape Then
             indietro()
         Else
             e.Handled = False

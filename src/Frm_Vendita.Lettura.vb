@@ -220,8 +220,8 @@ Partial Public Class Frm_Vendita
     'il controllo dei metri associati in caso di assegnazioni o in alternativa permette
     'di caricare la lista di prelievo
     Private Sub disposizione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDisposizione.KeyPress
-        ' Only Enter (code 13) triggers the check; other keys are typed normally.
-        If Asc(e.KeyChar) = 13 Then
+        ' Only Enter triggers the check; other keys are typed normally.
+        If Asc(e.KeyChar) = Keys.Enter Then
             controlla_codice_disposizione()
         End If
     End Sub
@@ -316,7 +316,7 @@ Partial Public Class Frm_Vendita
         ' Every key clears bOper_ok, so editing the code after Enter makes Oper_LostFocus run the
         ' check again; only Enter itself runs it here.
         bOper_ok = False
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             Exit Sub
         End If
         If idOperazSel = idPezze Then

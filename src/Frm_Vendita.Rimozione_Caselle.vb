@@ -137,7 +137,7 @@ Partial Public Class Frm_Vendita
     End Sub
 
     Private Sub txtQta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQta.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             test_valori()
         End If
 

@@ -100,10 +100,10 @@ Module Mod_Menu_Operazioni
             MsgBox("Errore nella importazione/lettura della tabella Sistema", MsgBoxStyle.Critical, "Tabella Sistema")
 
         ElseIf iTipoErrore = 2 Then
-            MsgBox("Errore nel file di configurazione" & (Chr(13) & Chr(10)) & "Chiamare l'assistenza", MsgBoxStyle.Critical, "File di Configurazione")
+            MsgBox("Errore nel file di configurazione" & vbCrLf & "Chiamare l'assistenza", MsgBoxStyle.Critical, "File di Configurazione")
 
         ElseIf iTipoErrore = 3 Then
-            MsgBox("Il file MovPalm.sdf non è stato trovato" & (Chr(13) & Chr(10)) & "Chiamare l'assistenza", MsgBoxStyle.Critical, "File sdf")
+            MsgBox("Il file MovPalm.sdf non è stato trovato" & vbCrLf & "Chiamare l'assistenza", MsgBoxStyle.Critical, "File sdf")
 
         ElseIf iTipoErrore = 1 Then
             MsgBox("Errore di sincronizzazione: riavviare il servizio IIS sul server e riprovare", MsgBoxStyle.Critical, "Sincronizzazione")
@@ -113,11 +113,11 @@ Module Mod_Menu_Operazioni
 
         ElseIf iTipoErrore = 5 Then '5	movimenti non definiti
             test_Errore_attesa = False
-            MsgBox("Nessun movimento definito" & Chr(13) & Chr(10) & "Chiamare l'assistenza", MsgBoxStyle.Critical, "Tabella TipoMovimento")
+            MsgBox("Nessun movimento definito" & vbCrLf & "Chiamare l'assistenza", MsgBoxStyle.Critical, "Tabella TipoMovimento")
 
         ElseIf iTipoErrore = 6 Then
             test_Errore_attesa = False
-            MsgBox("Nessuna operazione definita" & Chr(13) & Chr(10) & "Chiamare l'assistenza", MsgBoxStyle.Critical, "Tabella TipoOperazione")
+            MsgBox("Nessuna operazione definita" & vbCrLf & "Chiamare l'assistenza", MsgBoxStyle.Critical, "Tabella TipoOperazione")
         End If
 
     End Function
