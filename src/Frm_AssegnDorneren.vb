@@ -358,7 +358,7 @@ Public Class Frm_AssegnDorneren
             ' Codifica a 6 cifre
             sPezza = RicodificaPezzeBradaren.codificaPezza(CInt(txtPezza.Text))
         Else
-            sPezza = txtPezza.Text.ToString.PadLeft(6, "0")
+            sPezza = txtPezza.Text.PadLeft(6, "0")
         End If
         Dim scmd As String = "PezzaLiberaPerOrdine"
 

@@ -285,7 +285,7 @@ Public Class Frm_Assegnazione
             ' Codifica ASCII 250 --> 0000249
             snPezza = RicodificaPezzeBradaren.codificaPezza(CInt(txtOper.Text))
         Else
-            snPezza = txtOper.Text.ToString().PadLeft(6, "0")
+            snPezza = txtOper.Text.PadLeft(6, "0")
         End If
 
         ' PEZZAORDINI
@@ -651,7 +651,7 @@ Public Class Frm_Assegnazione
                 snumScatola = RicodificaPezzeBradaren.codificaPezza(CInt(txtOper.Text))
             Else
                 ' 000000 - 999999
-                snumScatola = txtOper.Text.ToString().PadLeft(6, "0")
+                snumScatola = txtOper.Text.PadLeft(6, "0")
             End If
             snprocedura = "PezzaLiberaPerOrdine"
         Else

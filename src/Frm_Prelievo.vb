@@ -962,7 +962,7 @@ Public Class Frm_Prelievo
 
         If bBoxMagazzino_out Then
             If bMagazzino_out Or idMovSel = idInvio Then
-                If sMag = boxMagOut.Text.ToString.Substring(0, 6) Then
+                If sMag = boxMagOut.Text.Substring(0, 6) Then
                     'OK
                 Else
                     messaggio(LabOper.Text & " non proviene dal magazzino " & boxMagOut.Text, LabOper.Text)
@@ -1265,7 +1265,7 @@ Public Class Frm_Prelievo
                         iC = 0
                         For i = 0 To dAppoggio.Rows.Count - 1
                             ' Only rows of the selected out warehouse (first 6 characters) count.
-                            If dAppoggio.Rows(i).Item("MAGAZZINO") = boxMagOut.Text.ToString.Substring(0, 6) Then
+                            If dAppoggio.Rows(i).Item("MAGAZZINO") = boxMagOut.Text.Substring(0, 6) Then
                                 iC += 1
                             End If
                         Next
@@ -1296,7 +1296,7 @@ Public Class Frm_Prelievo
 
                             End If
                             For i = 0 To dAppoggio.Rows.Count - 1
-                                If dAppoggio.Rows(i).Item("MAGAZZINO") = boxMagOut.Text.ToString.Substring(0, 6) Then
+                                If dAppoggio.Rows(i).Item("MAGAZZINO") = boxMagOut.Text.Substring(0, 6) Then
                                     If iC = 1 Then
                                         '  assegno i dati prelevati
                                         Fil.sArticolo = CStr(dAppoggio.Rows(i).Item("ARTICOLO"))

@@ -207,7 +207,7 @@ L0_:
                         ' A non-numeric counter label is ignored so that it cannot stop the send.
                         Try
                             If idOperazSel = idPezze And Sys.iPezzaAlternativa > 0 Then
-                                labNrPezze.Text = CInt(labNrPezze.Text.ToString) - 1
+                                labNrPezze.Text = CInt(labNrPezze.Text) - 1
                             End If
                         Catch ex As Exception
 
@@ -439,7 +439,7 @@ L0_:
                     End If
                     aggiorna_qta_ArtCol(sQta, True, sArticolo, sColore, sBagno)
                     ' The piece counter rises here, before the order line is chosen.
-                    labNrPezze.Text = CInt(labNrPezze.Text.ToString) + 1
+                    labNrPezze.Text = CInt(labNrPezze.Text) + 1
                     bPrelevata = True
                     Exit For
                 End If

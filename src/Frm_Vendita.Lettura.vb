@@ -86,7 +86,7 @@ Partial Public Class Frm_Vendita
                 btnInvia = btnParAdd
                 titolo_prelevate(1)
                 ' labNrPezze must always hold an integer; CInt throws on anything else.
-                labNrPezze.Text = CInt(labNrPezze.Text.ToString) + 1
+                labNrPezze.Text = CInt(labNrPezze.Text) + 1
                 aggiorna_qta_ArtCol(tableTeorica.Rows(iindice)("Qta"), True, tableTeorica.Rows(iindice)("Articolo"), tableTeorica.Rows(iindice)("Colore"), tableTeorica.Rows(iindice)("Bagno"))
                 'controllo che sia stata prelevata una pezza della disposizione forzata
                 For i = 0 To tableRigOrd.Rows.Count - 1
@@ -476,7 +476,7 @@ Partial Public Class Frm_Vendita
                     ' "4567" becomes "00004567".
                     sOper = RicodificaPezzeBradaren.codificaPezza(txtOper.Text)
                 Else
-                    sOper = txtOper.Text.ToString.PadLeft(6, "0")
+                    sOper = txtOper.Text.PadLeft(6, "0")
                 End If
                 sTipo = "PezzaLibera"
             Else

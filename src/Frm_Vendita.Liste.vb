@@ -240,11 +240,11 @@ Partial Public Class Frm_Vendita
                     ' Nr. starts at "0" and Prel starts empty, so sold counts and quantities can
                     ' be added onto them later.
                     RigaProd("Nr.") = "0" 'resetta
-                    RigaProd("Qta") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("Qta"), Object)
+                    RigaProd("Qta") = ds.Tables("Tab_Appoggio").Rows(i).Item("Qta")
                     RigaProd("Prel") = ""
-                    RigaProd("Articolo") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("Articolo"), Object)
-                    RigaProd("Colore") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("Colore"), Object)
-                    RigaProd("Bagno") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("Bagno"), Object)
+                    RigaProd("Articolo") = ds.Tables("Tab_Appoggio").Rows(i).Item("Articolo")
+                    RigaProd("Colore") = ds.Tables("Tab_Appoggio").Rows(i).Item("Colore")
+                    RigaProd("Bagno") = ds.Tables("Tab_Appoggio").Rows(i).Item("Bagno")
                     tableArtCol.Rows.Add(RigaProd)
                 End If
                 sArtProd = ds.Tables("Tab_Appoggio").Rows(i).Item("Articolo").ToString
@@ -286,12 +286,12 @@ Partial Public Class Frm_Vendita
                     RigaProd("Pezza") = sPezzaProd
                     ' The quantity text gets a comma decimal separator: "12.5" becomes "12,5".
                     RigaProd("Qta") = Replace(CStr(ds.Tables("Tab_Appoggio").Rows(i).Item("Qta")), ".", ",")
-                    RigaProd("Articolo") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("Articolo"), Object)
-                    RigaProd("Colore") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("Colore"), Object)
-                    RigaProd("Bagno") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("Bagno"), Object)
-                    RigaProd("NumOrdine") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("NumOrdine"), Object)
-                    RigaProd("PrgOrdine") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("PrgOrdine"), Object)
-                    RigaProd("PrgCDI") = CType(ds.Tables("Tab_Appoggio").Rows(i).Item("PrgCDI"), Object)
+                    RigaProd("Articolo") = ds.Tables("Tab_Appoggio").Rows(i).Item("Articolo")
+                    RigaProd("Colore") = ds.Tables("Tab_Appoggio").Rows(i).Item("Colore")
+                    RigaProd("Bagno") = ds.Tables("Tab_Appoggio").Rows(i).Item("Bagno")
+                    RigaProd("NumOrdine") = ds.Tables("Tab_Appoggio").Rows(i).Item("NumOrdine")
+                    RigaProd("PrgOrdine") = ds.Tables("Tab_Appoggio").Rows(i).Item("PrgOrdine")
+                    RigaProd("PrgCDI") = ds.Tables("Tab_Appoggio").Rows(i).Item("PrgCDI")
                     tableTeorica.Rows.Add(RigaProd)
                 Next i 'fine del for che riempe la griglia artcol
                 dgPrelievoTeorico.Enabled = True
@@ -334,12 +334,12 @@ Partial Public Class Frm_Vendita
                     RigaProd("Pezza") = sPezzaProd
                     ' Same comma separator as the order rows: "12.5" becomes "12,5".
                     RigaProd("Qta") = Replace(CStr(T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("Qta")), ".", ",")
-                    RigaProd("Articolo") = CType(T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("Articolo"), Object)
-                    RigaProd("Colore") = CType(T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("Colore"), Object)
-                    RigaProd("Bagno") = CType(T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("Bagno"), Object)
-                    RigaProd("NumOrdine") = CType(T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("NumOrdine"), Object)
-                    RigaProd("PrgOrdine") = CType(T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("PrgOrdine"), Object)
-                    RigaProd("PrgCDI") = CType(T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("PrgCDI"), Object)
+                    RigaProd("Articolo") = T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("Articolo")
+                    RigaProd("Colore") = T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("Colore")
+                    RigaProd("Bagno") = T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("Bagno")
+                    RigaProd("NumOrdine") = T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("NumOrdine")
+                    RigaProd("PrgOrdine") = T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("PrgOrdine")
+                    RigaProd("PrgCDI") = T_dispo.Tables("Tab_Appoggio").Rows(Pezza).Item("PrgCDI")
                     tableTeorica.Rows.Add(RigaProd)
                     ' The array grows by one per piece and keeps the recoded piece numbers in the
                     ' order they were added to the grid.

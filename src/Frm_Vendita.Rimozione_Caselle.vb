@@ -94,7 +94,7 @@ Partial Public Class Frm_Vendita
                         End If
 
                         'aggiorno numero pezze
-                        labNrPezze.Text = CInt(labNrPezze.Text.ToString) - 1
+                        labNrPezze.Text = CInt(labNrPezze.Text) - 1
 
                         'rimuovo riga nella lista reale
                         tableReale.Rows.RemoveAt(dgPrelievoReale.CurrentRowIndex)

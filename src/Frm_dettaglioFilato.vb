@@ -460,7 +460,7 @@ Public Class Frm_dettaglioFilato
         If CInt(txtNr.Text) < 0 Then
             txColli = "-" & Math.Abs(CInt(txtNr.Text)).ToString.PadLeft(4, "0")
         Else
-            txColli = CType(txtNr.Text.ToString.PadLeft(5, "0"), String)
+            txColli = txtNr.Text.PadLeft(5, "0")
         End If
 
         txConfezione = dgF.Item(dgF.CurrentRowIndex, COL_CONF)
