@@ -107,6 +107,19 @@ Public Class VenditaTests
         Assert.Equal("ART00001000001", Campo(r(1), 15) & Campo(r(1), 16))
         ' Its own order line (0001), not the first open one (0003 of piece 001002): Colli with it.
         Assert.Equal("0003010001|00001", Campo(r(1), 23) & Campo(r(1), 26) & "|" & Campo(r(1), 29))
+        ' Every order line of the article, colour and bath already full: the piece goes to the
+        ' last of them, with its order and line.
+        Hub("update Pezze set sigla_dispo = '', dispo = '' where pezza = '001010'")
+        Hub("insert into Pezze (ditta, pezza, articolo, colore, bagno, quantita) values ('001', '001015', 'ART00001', '000001', 'B00001', 10)")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Vendita)()
+               Scansiona(f.txtDisposizione, "V000101")
+               For Each pezza In {"1001", "1002", "1015"}
+                   Scansiona(f.txtOper, pezza)
+               Next
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.Equal("001015|000301|0003", Campi(Ricevuti().Last, 14, 23, 26))
 
         ' Pieces, PezzaAlternativa 2: a piece of the list without an order.
         AvviaProgramma()
