@@ -64,7 +64,8 @@ Public Class Frm_Resi
 
     Private Sub inizializza(ByVal bInit As Boolean)
 
-        ' Cleared at start, and whenever the customer text changes, so a new customer entry is decoded on LostFocus.
+        ' Cleared at start, and whenever the customer text changes, so a new customer entry is
+        ' decoded on LostFocus.
         If bInit Then bOper_ok = False
         txtQta.Text = "1"
         txtCapo.Text = ""
