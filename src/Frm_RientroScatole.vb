@@ -532,7 +532,7 @@ Public Class Frm_RientroScatole
             ' "000123" becomes "00000123".
             sSql = "ScatolaLiberaPerRientro '" & Sys.sDitta & "','" & sScatola.Replace("'", "''") & "','" & "*" & "','" & txtOrdDsp.Text.PadLeft(8, "0").Replace("'", "''") & "'"
         Else
-            sSql = "ScatolaLiberaPerRientroOrdine '" & Sys.sDitta & "','" & sScatola & "','"
+            sSql = "ScatolaLiberaPerRientroOrdine '" & Sys.sDitta & "','" & sScatola & "'"
         End If
 
         If Not esegui_Pull(sSql, TableRicerca) Then Exit Function

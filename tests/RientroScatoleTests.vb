@@ -43,6 +43,12 @@ Public Class RientroScatoleTests
         Assert.Equal("R|00000501|000000|000002|0000000900", Campi(r(0), 10, 11, 23, 16, 28))
         Assert.Equal("000001|0000000600", Campi(r(1), 16, 28))
         Assert.False(Messaggio("Qta teorica"))
+
+        ' Under RDA a disposition's box is looked up by the text of the call.
+        AvviaProgramma(url:="http://127.0.0.1/rda")
+        ApriMovimento("Scatole", "Rientro in magazzino")
+        Scatole("", "2011", "2011")
+        Assert.Equal("00002011", Campo(Ricevuti().Single, 21))
     End Sub
 
 End Class

@@ -206,7 +206,8 @@ Public Module Program
     End Function
 
     ' A SQL batch: "[exec] <proc> arg1,arg2,..." calls a procedure (args: 'quoted' with '' for a
-    ' quote, N'quoted', bare tokens kept as text, or NULL); anything else runs on SQLite as is.
+    ' quote, N'quoted', bare tokens kept as text, or NULL; an unclosed quote is refused, as SQL
+    ' Server refuses it); anything else runs on SQLite as is.
     Public Function RunBatch(text As String) As SqlResult
         Dim t = text.Trim().TrimEnd(";"c).Trim()
         Dim m = Regex.Match(t, "^(exec(?:ute)?\s+)?([\w\.\[\]]+)(?:\s+(.*))?$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
@@ -228,14 +229,16 @@ Public Module Program
             Dim value As String
             If pos < s.Length AndAlso s(pos) = "'"c Then
                 Dim sb As New System.Text.StringBuilder
+                Dim closed = False
                 pos += 1
                 Do While pos < s.Length
                     If s(pos) = "'"c Then
                         If pos + 1 < s.Length AndAlso s(pos + 1) = "'"c Then sb.Append("'"c) : pos += 2 : Continue Do
-                        pos += 1 : Exit Do
+                        pos += 1 : closed = True : Exit Do
                     End If
                     sb.Append(s(pos)) : pos += 1
                 Loop
+                If Not closed Then Throw New HubError(105, "Unclosed quotation mark after the character string '" & sb.ToString() & "'.")
                 value = sb.ToString()
                 While pos < s.Length AndAlso s(pos) <> ","c : pos += 1 : End While
             Else
