@@ -167,10 +167,12 @@ Public Class Frm_FilatiTess
                             If fQtaArt > (CSng(tablePezze.Rows(iNrf).Item("Qta").ToString) - CSng(tablePezze.Rows(iNrf).Item("Prel").ToString)) Then
                                 fQtaOld = CSng(tablePezze.Rows(iNrf).Item("Qta").ToString) - CSng(tablePezze.Rows(iNrf).Item("Prel").ToString)
                             Else
-                                fQtaOld = CSng(tablePezze.Rows(iNrf).Item("Prel").ToString) + fQtaArt
+                                fQtaOld = fQtaArt
                             End If
 
-                            tablePezze.Rows(iNrf).Item("Prel") = fQtaOld
+                            ' fQtaOld is what this piece takes: all it has left, or the rest of
+                            ' the quantity.
+                            tablePezze.Rows(iNrf).Item("Prel") = CSng(tablePezze.Rows(iNrf).Item("Prel").ToString) + fQtaOld
                             fQtaArt = fQtaArt - fQtaOld
                             ' From here iNr holds a tablePezze index, not a tableArtCol index. The
                             ' remainder below is added to the last piece that was updated.

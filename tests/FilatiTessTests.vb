@@ -42,6 +42,21 @@ Public Class FilatiTessTests
         Assert.Equal("0000003000", Campo(r, 28))
         Assert.Equal("MAG002MAG001", Campo(r, 31) & Campo(r, 32))
 
+        ' A lot on two pieces: each scan takes what the first piece has left, then the second.
+        Hub("insert into FilatiTelata values ('001','000201','002004','FIL00001','000000','Naturale',30,'000124','000046','RO','000601')")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_FilatiTess)()
+               Scansiona(f.txtOper, "000201")
+               Dim pezze = CType(f.dgPezze.DataSource, DataTable)
+               For Each kg In {"10", "5", "25"}
+                   Assert.Equal("0", pezze.Rows(3)("Prel").ToString)
+                   Scansiona(f.txtFilato, "000000100002")
+                   f.txtQta.Text = kg
+                   f.btnOk.PerformClick()
+               Next
+               Assert.Equal("30|10", pezze.Rows(2)("Prel") & "|" & pezze.Rows(3)("Prel"))
+           End Sub)
+
         AvviaProgramma()
         ApriMovimento("Filato", "Rientro da tessitura")
         Ui(Sub()
