@@ -347,8 +347,9 @@ Public Class Frm_Prelievo
                 j = j + 1
 
             ElseIf bCauConsumo Then
+                ' Metres typed above the piece's stock are cut to it, in the metres column.
                 If CSng(Pez.sMetri) < CSng(txtMt.Text) Then
-                    NewRow(j) = Pez.sMetri
+                    NewRow(j - 1) = Pez.sMetri
                 End If
             End If
 
@@ -637,7 +638,7 @@ Public Class Frm_Prelievo
         ElseIf bBoxCausale And boxCau.Text = "" Then
             MsgBox("Dati incompleti: inserire codice causale", MsgBoxStyle.Exclamation, "Errore inserimento dati")
             boxCau.Focus()
-        ElseIf txtMt.Enabled And Not IsNumeric(txtMt.Text) Then
+        ElseIf txtMt.Visible And Not IsNumeric(txtMt.Text) Then
             MsgBox("Dati incompleti: inserire metri", MsgBoxStyle.Exclamation, "Errore inserimento dati")
             txtMt.Focus()
         ElseIf idOperazSel = idFilato And txtNrConf.Text = "" Then

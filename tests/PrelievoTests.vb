@@ -47,6 +47,16 @@ Public Class PrelievoTests
         Assert.Equal("A01001", Campo(r(0), 30))
         Assert.Equal("ubic  ", Campo(r(1), 30))
         Assert.Equal("A01001", Campo(r(2), 30))
+
+        ' With the consumption causale, metres typed above the piece's stock go out as its stock.
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Prelievo)()
+               f.boxCau.SelectedIndex = f.boxCau.Items.Cast(Of Object).ToList.FindIndex(Function(x) CStr(x).StartsWith("CO"))
+               Scansiona(f.txtOper, "1012")
+               Scansiona(f.txtMt, "70")
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.Equal("001012|0000004000|CO", Campi(Ricevuti().Last, 14, 28, 5))
     End Sub
 
     <Fact>
@@ -60,7 +70,9 @@ Public Class PrelievoTests
                Scansiona(f.txtUbicazione, "C03001")
                Scansiona(f.txtOper, "1003")
                Scansiona(f.txtOper, "1003")
-               Scansiona(f.txtOper, "1004")
+               ' A box added with Add needs no metres.
+               f.txtOper.Text = "1004"
+               f.btnAdd.PerformClick()
                f.txtPrinter.Text = "3"
                f.btnInvia.PerformClick()
            End Sub)
