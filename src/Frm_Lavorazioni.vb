@@ -187,15 +187,16 @@ Public Class Frm_Lavorazioni
             Dim d As New Dsp
 
             d.dit = Sys.sDitta
-            ' rep is the first character upper-cased; num is everything after it, dot suffix
-            ' included, which is why solo_cifre allows a dot for num.
+            ' rep is the first character upper-cased; num is everything after it up to the
+            ' first dot.
             d.rep = txtDsp.Text.Substring(0, 1).ToUpper
             d.num = txtDsp.Text.Substring(1)
             d.prg = "1"
-            ' prg is the text after the first dot. For example, "A12.3" gives prg "3", while
-            ' "A12." keeps the default "1".
-            For i As Integer = 0 To txtDsp.Text.Length - 1
+            ' prg is the text after the first dot. For example, "A12.3" gives num "12" and prg
+            ' "3", while "A12." gives num "12" and keeps the default "1".
+            For i As Integer = 1 To txtDsp.Text.Length - 1
                 If txtDsp.Text.Substring(i, 1) = "." Then
+                    d.num = txtDsp.Text.Substring(1, i - 1)
                     If i = txtDsp.Text.Length - 1 Then
                         Exit For
                     Else

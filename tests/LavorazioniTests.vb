@@ -29,6 +29,12 @@ Public Class LavorazioniTests
         Assert.Equal({"100|10|20|2", "201|10|0|0"}, aperte.Rows.Cast(Of DataRow).Select(Function(x) String.Join("|", x.ItemArray)))
         Dim fase = Hub("select saldata, metriLav from LavFasi where num = '200'").Rows(0)
         Assert.Equal("1|120", String.Join("|", fase.ItemArray))
+        ' A device with its progressive number after the dot: the number is what comes before it.
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_Lavorazioni)()
+               Scansiona(f.txtDsp, "A100.2")
+               Assert.Equal("A100.2", CType(f.dgDsp.DataSource, DataTable).Rows(0)("Disp."))
+           End Sub)
         ' The back key closes this form and shows the operations menu.
         Ui(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Aperto(Of Frm_Lavorazioni)(), {New KeyPressEventArgs(ChrW(27))}))
         Ui(Sub()
