@@ -354,7 +354,12 @@ Public Class Frm_AssegnDorneren
         Dim bOK As Boolean = False
         Dim sPezza As String
 
+        ' With piece type "A", a code that is not a number is refused before CInt.
         If Sys.sTipoPezza = "A" Then
+            If Not IsNumeric(txtPezza.Text) Then
+                MsgBox("Pezza non esiste o non è assegnabile", MsgBoxStyle.Critical, "Pezza")
+                Return False
+            End If
             ' Codifica a 6 cifre
             sPezza = RicodificaPezzeBradaren.codificaPezza(CInt(txtPezza.Text))
         Else
@@ -418,8 +423,9 @@ Public Class Frm_AssegnDorneren
     End Sub
 
     Private Sub btnOkPez_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOkPez.Click
-        ' Empty metres add nothing. The panel stays open until a value is entered.
-        If txtQtaPez.Text = "" Then Exit Sub
+        ' Empty metres, or metres that are not a number, add nothing. The panel stays open until
+        ' a value is entered.
+        If Not IsNumeric(txtQtaPez.Text) Then Exit Sub
 
         aggiungi_pezza(lblPez.Text, sCol, txtQtaPez.Text)
         init_pezza(False)

@@ -71,6 +71,11 @@ Public Class AssegnazioneTests
                Assert.False(f.pnlPez.Visible)
                Scansiona(f.txtPezza, "1007")
                Assert.Equal("55", f.txtQtaPez.Text)
+               ' Metres that are not a number add no piece.
+               f.txtQtaPez.Text = "5x"
+               f.btnOkPez.PerformClick()
+               Assert.True(f.pnlPez.Visible)
+               f.txtQtaPez.Text = "55"
                f.btnOkPez.PerformClick()
                Tocca(f.dg, f.dg.GetCellBounds(0, 0).X + 2, f.dg.GetCellBounds(0, 0).Bottom + 4)
                Tasto(f, Keys.Tab)
@@ -114,6 +119,16 @@ Public Class AssegnazioneTests
         Assert.Equal("001008", Campo(r(1), 14))
         Assert.Equal("0000003000", Campo(r(1), 28))
         Assert.Equal("A ", Campo(r(1), 34) & Campo(r(1), 35))
+
+        ' Alphanumeric pieces: a code that is not a number is refused.
+        Hub("update Sistema set TipoPezza = 'A'")
+        Ui(Sub()
+               rileggi_tabella_sistema()
+               Dim f = Aperto(Of Frm_AssegnDorneren)()
+               Scansiona(f.txtOrd, "0003010001")
+               Scansiona(f.txtPezza, "10A")
+           End Sub)
+        Assert.Equal(2, Messaggi.Where(Function(m) m.Contains("Pezza non esiste o non è assegnabile")).Count)
     End Sub
 
 End Class
