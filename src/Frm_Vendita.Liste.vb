@@ -424,9 +424,10 @@ Partial Public Class Frm_Vendita
             Next
             For i = 0 To T_RecOrd.Rows.Count - 1
                 iRigaOrd = -1
-                ' Both outcomes below leave the loop at the first row with the same article,
-                ' colour and lot, so J stops on that row whatever its QtaPrel is. J reaches
-                ' Rows.Count only when no order row matches.
+                ' J stops on the first row with the same article, colour and lot that still has
+                ' room. iRigaOrd remembers the last such row already full, which takes the
+                ' quantity when none has room. J reaches Rows.Count only when no order row
+                ' matches.
                 For J = 0 To tableRigOrd.Rows.Count - 1
                     If (T_RecOrd.Rows(i).Item("Articolo").ToString = tableRigOrd.Rows(J).Item("Articolo").ToString And _
                        T_RecOrd.Rows(i).Item("Colore").ToString = tableRigOrd.Rows(J).Item("Colore").ToString And _
@@ -436,7 +437,6 @@ Partial Public Class Frm_Vendita
                         Else
                             iRigaOrd = J
                         End If
-                        Exit For
                     End If
                 Next
                 If J = tableRigOrd.Rows.Count And iRigaOrd <> -1 Then J = iRigaOrd
