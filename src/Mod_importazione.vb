@@ -109,8 +109,9 @@ Module Mod_importazione
 
         Catch ex As Exception
             MsgBox("crea_tabelle_sdf: " & ex.ToString)
-            ' The half-built database file is deleted, so that a later crea_file_sdf can start
-            ' from an empty file.
+            ' The half-built database file is closed and deleted, so that a later crea_file_sdf
+            ' can start from an empty file.
+            cn.Close()
             System.IO.File.Delete(Cfg.sDblocale)
         End Try
         cn.Close()
@@ -146,7 +147,10 @@ Module Mod_importazione
         ' itipo 0 reloads everything, 1 reloads the user and barcode tables, and 2 reloads the
         ' Bradaren tables.
         If itipo = 1 Or itipo = 0 Then 'importo le tebelle utente
+            ' When InvioRientro can't be emptied, the tables emptied before it are given back.
             If cancella_tabelle_utente(cmd) = False Then
+                conn.Close()
+                recupera_file_sdf()
                 Exit Function
             End If
             If cancella_tabelle_barcode(cmd) = False Then
@@ -265,7 +269,9 @@ Module Mod_importazione
             bImporta_Tabelle = False
             bOpImporta = True
             If crea_dati = False Then
-                ' On failure, the saved copy overwrites the partly reloaded database.
+                ' On failure, the saved copy overwrites the partly reloaded database, once the
+                ' connection has let go of the file.
+                conn.Close()
                 recupera_file_sdf()
             Else
                 cancella_file_sdf_appoggio()
@@ -276,6 +282,7 @@ Module Mod_importazione
             bOpImporta = False
             Numero_errore = ex.NativeError
             Scrivi.WriteLine(Now & " errore importazione tabelle nr. " & Numero_errore & " - " & ex.ToString)
+            conn.Close()
             recupera_file_sdf()
         End Try
         If Cfg.sUrl = "" Then
