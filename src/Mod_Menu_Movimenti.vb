@@ -80,7 +80,7 @@ Module Mod_Menu_Movimenti
         ElseIf (idMovSel = idRientroMag) And (idOperazSel = idScatole) Then
             Fr_rientroscatole = New Frm_RientroScatole
             Fr_rientroscatole.Show()
-        ElseIf (idMovSel = idInvio) Or (idMovSel = idRientroMag) Or (idMovSel = idRientroOrd) Or (idOperazSel = idSubbi) And (idMovSel = idInvioTess) Then
+        ElseIf (idMovSel = idInvio) Or (idMovSel = idRientroMag) Or (idMovSel = idRientroOrd) Or (idOperazSel = idSubbi) And ((idMovSel = idInvioTess) Or (idMovSel = idRientroTess)) Then
             Fr_inviorientro = New Frm_InvioRientro
             Fr_inviorientro.Show()
         ElseIf (idOperazSel = idFilato) And ((idMovSel = idInvioTess) Or (idMovSel = idRientroTess)) Then

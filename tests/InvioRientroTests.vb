@@ -64,6 +64,19 @@ Public Class InvioRientroTests
            End Sub)
         r = Ricevuti()
         Assert.Equal("000203|RI|O|MAG001|MAG002|0120000|0000010000", Campi(r(0), 27, 5, 6, 31, 32, 47, 28))
+
+        ' Where it is configured, Rientro da tessitura of beams opens this form too.
+        AvviaProgramma()
+        Hub("insert into GestioneCampi values (7,11,1,'magazzino_in','s','s','n','s','MAG001',NULL), (7,11,1,'magazzino_out','s','s','n','s',NULL,NULL)")
+        Hub("insert into InvioRientro values (7,11,'Rientro subbi da tessitura',0,'R','RI','TR','SubbioRientroOrd','MAG001','MAG002',1,0,0)")
+        Ui(Sub() importa_tabelle_utenti())
+        ApriMovimento("Subbi", "Rientro da tessitura")
+        Ui(Sub()
+               Dim f = Aperto(Of Frm_InvioRientro)()
+               Scansiona(f.txtOper, "203")
+               f.btnInvia.PerformClick()
+           End Sub)
+        Assert.Equal("000203|B|E|RI", Campi(Ricevuti().Single, 27, 3, 4, 5))
     End Sub
 
 End Class
