@@ -149,8 +149,8 @@ Public Class Frm_InvioRientro
         Dim table As DataTable
         Dim bVis As Boolean
 
-        ' Any failure is swallowed, and Panel1 is still shown with whatever was set before the
-        ' error.
+        ' A failure is shown and Panel1 stays hidden, so nothing is added with what was set
+        ' before the error.
         Try
             tadInvioRientro.Fill_Descrizione(dstInvioRientro.InvioRientro, idOperazSel, idMovSel, idUtente, Me.boxDescr.Text)
             table = dstInvioRientro.InvioRientro
@@ -197,7 +197,9 @@ Public Class Frm_InvioRientro
             End If
 
         Catch ex As Exception
-
+            messaggio(ex.Message, Me.boxDescr.Text)
+            Me.Panel1.Visible = False
+            Exit Sub
         End Try
 
         table = Nothing
