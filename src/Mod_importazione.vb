@@ -149,7 +149,6 @@ Module Mod_importazione
         If itipo = 1 Or itipo = 0 Then 'importo le tebelle utente
             ' When InvioRientro can't be emptied, the tables emptied before it are given back.
             If cancella_tabelle_utente(cmd) = False Then
-                conn.Close()
                 recupera_file_sdf()
                 Exit Function
             End If
@@ -269,9 +268,7 @@ Module Mod_importazione
             bImporta_Tabelle = False
             bOpImporta = True
             If crea_dati = False Then
-                ' On failure, the saved copy overwrites the partly reloaded database, once the
-                ' connection has let go of the file.
-                conn.Close()
+                ' On failure, the saved copy overwrites the partly reloaded database.
                 recupera_file_sdf()
             Else
                 cancella_file_sdf_appoggio()
@@ -282,7 +279,6 @@ Module Mod_importazione
             bOpImporta = False
             Numero_errore = ex.NativeError
             Scrivi.WriteLine(Now & " errore importazione tabelle nr. " & Numero_errore & " - " & ex.ToString)
-            conn.Close()
             recupera_file_sdf()
         End Try
         If Cfg.sUrl = "" Then
@@ -797,7 +793,9 @@ Module Mod_importazione
     End Function
 
     Public Sub recupera_file_sdf()
-        ' The saved copy overwrites the live database file, and the copy is then deleted.
+        ' The saved copy overwrites the live database file, once the connection has let go of it,
+        ' and the copy is then deleted.
+        conn.Close()
         System.IO.File.Copy(Cfg.sNomeFile_App, Cfg.sPathFile & Cfg.sNomeFile, True)
         cancella_file_sdf_appoggio()
     End Sub
